@@ -1,0 +1,57 @@
+Partial Class GraphSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MarkerStyleTansducer16 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelTransducer16 As System.Windows.Forms.Label
+    Friend WithEvents LabelTransducer15 As System.Windows.Forms.Label
+    Friend WithEvents LineStyleTansducer16 As System.Windows.Forms.ComboBox
+    Friend WithEvents LineStyleTansducer15 As System.Windows.Forms.ComboBox
+    Friend WithEvents MarkerStyleTansducer15 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelTransducer14 As System.Windows.Forms.Label
+    Friend WithEvents LabelTransducer13 As System.Windows.Forms.Label
+    Friend WithEvents LabelTransducer12 As System.Windows.Forms.Label
+    Friend WithEvents LabelTransducer11 As System.Windows.Forms.Label
+    Friend WithEvents LabelTransducer10 As System.Windows.Forms.Label
+    Friend WithEvents LineStyleTansducer14 As System.Windows.Forms.ComboBox
+    Friend WithEvents MarkerStyleTansducer14 As System.Windows.Forms.ComboBox
+    Friend WithEvents LineStyleTansducer13 As System.Windows.Forms.ComboBox
+    Friend WithEvents MarkerStyleTansducer13 As System.Windows.Forms.ComboBox
+    Friend WithEvents LineStyleTansducer12 As System.Windows.Forms.ComboBox
+    Friend WithEvents MarkerStyleTansducer12 As System.Windows.Forms.ComboBox
+    Friend WithEvents LineStyleTansducer11 As System.Windows.Forms.ComboBox
+    Friend WithEvents MarkerStyleTansducer11 As System.Windows.Forms.ComboBox
+    Friend WithEvents LineStyleTansducer10 As System.Windows.Forms.ComboBox
+    Friend WithEvents MarkerStyleTansducer10 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelTransducer9 As System.Windows.Forms.Label
+    Friend WithEvents LineStyleTansducer9 As System.Windows.Forms.ComboBox
+    Friend WithEvents MarkerStyleTansducer9 As System.Windows.Forms.ComboBox
+    Friend WithEvents ColorTansducer12 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ColorTansducer16 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ColorTansducer9 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ColorTansducer15 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ColorTansducer10 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ColorTansducer14 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ColorTansducer11 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ColorTansducer13 As ColorComboTestApp.ColorComboBox
+    Friend WithEvents LabelMarkerStyle As System.Windows.Forms.Label
+    Friend WithEvents LabelLineStyle As System.Windows.Forms.Label
+    Friend WithEvents IxriniaGroupBox7 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents LabelTemperatureYaxisScaleType As System.Windows.Forms.Label
+    Friend WithEvents RadioButtonTemperatureYAxisLog10 As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckboxTemperatureYAxisGridLine As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButtonTemperatureYAxisLinear As System.Windows.Forms.RadioButton
+    Friend WithEvents TemperatureYAxisTitle As System.Windows.Forms.TextBox
+    Friend WithEvents LabelTemperatureYAxisTitle As System.Windows.Forms.Label
+    Friend WithEvents TemperatureYAxisMinScale As System.Windows.Forms.TextBox
+    Friend WithEvents TemperatureYAxisSpan As System.Windows.Forms.TextBox
+    Friend WithEvents LabelTemperatureYaxisMinScale As System.Windows.Forms.Label
+    Friend WithEvents LabelTemperatureYAxisSpan As System.Windows.Forms.Label
+    Friend WithEvents PressureBGGradientType As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents LabelLevelYAxisScaleType As System.Windows.Forms.Label
+    Friend WithEvents RadioButtonlevelYAxisLog10 As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckboxLevelYAxisGridLine As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButtonLevelYAxisLinear As System.Windows.Forms.RadioButton
+    Friend WithEvents PressureYAxisTitle As System.Windows.Forms.TextBox
+    Friend WithEvents LabelLevelYAxisTitle As System.Windows.Forms.Label
+    Friend WithEvents PressureYAxisMinScale As System.Windows.Forms.TextBox
+End Class

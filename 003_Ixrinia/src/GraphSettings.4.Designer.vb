@@ -1,0 +1,51 @@
+Partial Class GraphSettings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PressureYAxisSpan As System.Windows.Forms.TextBox
+    Friend WithEvents LabelLevelYAxisMinScale As System.Windows.Forms.Label
+    Friend WithEvents LabelLevelYAxisSpan As System.Windows.Forms.Label
+    Friend WithEvents IxriniaGroupBox2 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents LabelLevelBGEndColor As System.Windows.Forms.Label
+    Friend WithEvents PressureBGGradientEndcolor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents LabelLevelBGStartColor As System.Windows.Forms.Label
+    Friend WithEvents PressureBGGradientStartColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents PressureBGSolidColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents RadioButtonLevelBGGradient As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonLevelBGSolid As System.Windows.Forms.RadioButton
+    Friend WithEvents PressureBGGradientDirection As System.Windows.Forms.ComboBox
+    Friend WithEvents IxriniaGroupBoxYAxis As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents LabelCondictivityYaxisScaleType As System.Windows.Forms.Label
+    Friend WithEvents RadioButtonConductivityYAxisLog10 As System.Windows.Forms.RadioButton
+    Friend WithEvents CheckboxConductivityYAxisGridLine As System.Windows.Forms.CheckBox
+    Friend WithEvents RadioButtonConductivityYAxisLinear As System.Windows.Forms.RadioButton
+    Friend WithEvents ConductivityYAxisTitle As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCondictivityYAxisTitle As System.Windows.Forms.Label
+    Friend WithEvents ConductivityYAxisMinScale As System.Windows.Forms.TextBox
+    Friend WithEvents ConductivityYAxisSpan As System.Windows.Forms.TextBox
+    Friend WithEvents LabelCondictivityYaxisMinScale As System.Windows.Forms.Label
+    Friend WithEvents LabelConductivityYAxisSpan As System.Windows.Forms.Label
+    Friend WithEvents IxriniaGroupBoxBackGroundColor As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents LabelCondictivityBGEndColor As System.Windows.Forms.Label
+    Friend WithEvents ConductivityBGGradientEndColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents LabelCondictivityBGStartColor As System.Windows.Forms.Label
+    Friend WithEvents ConductivityBGGradientStartColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents ConductivityBGSolidColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents RadioButtonConductivityBGGradient As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonConductivityBGSolid As System.Windows.Forms.RadioButton
+    Friend WithEvents ConductivityBGGradientDirection As System.Windows.Forms.ComboBox
+    Friend WithEvents IxriniaGroupBox5 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents LabelTemperatureBGEndColor As System.Windows.Forms.Label
+    Friend WithEvents TemperatureBGGradientEndColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents LabelTemperatureBGStartColor As System.Windows.Forms.Label
+    Friend WithEvents TemperatureBGGradientStartColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents TemperatureBGSolidColor As ColorComboTestApp.ColorComboBox
+    Friend WithEvents RadioButtonTemperatureBGGradient As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonTemperatureBGSolid As System.Windows.Forms.RadioButton
+    Friend WithEvents TemperatureBGGradientDirection As System.Windows.Forms.ComboBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents IxriniaGroupBoxGraphSettings As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents ButtonMore As System.Windows.Forms.Button
+    Friend WithEvents AxiPlotPreview As AxiPlotLibrary.AxiPlotX
+    Friend WithEvents CheckBoxTemperatureApplyToAllGraph As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBoxConductivityApplyToAllGraph As System.Windows.Forms.CheckBox
+End Class
