@@ -216,7 +216,7 @@ Partial Public Class HomeScreen
             Dim strConductivityValue As String = ""
             ' One decimal for this unit and three for any other. For example, 12.34 shows as
             ' "12.3" or "12.340".
-            If FormMain.Common.TransducerList(ID).Conductivity.Unit = TemperatureUnits.Fahrenheit Then
+            If FormMain.Common.TransducerList(ID).Conductivity.Unit = ConductivityUnit.uSperCm Then
                 strConductivityValue = FormMain.Common.TransducerList(ID).Conductivity.Value.ToString("F1")
             Else
                 strConductivityValue = FormMain.Common.TransducerList(ID).Conductivity.Value.ToString("F3")

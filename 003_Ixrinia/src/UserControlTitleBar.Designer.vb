@@ -22,7 +22,7 @@ Partial Class UserControlTitleBar
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.PanelTitle = New SMP.PSIPanel()
+        Me.PanelTitle = New PSIPanel()
         Me.PictureBoxClose = New System.Windows.Forms.PictureBox()
         Me.Labelheader = New System.Windows.Forms.Label()
         Me.PanelTitle.SuspendLayout()
@@ -77,7 +77,7 @@ Partial Class UserControlTitleBar
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents PanelTitle As SMP.PSIPanel
+    Friend WithEvents PanelTitle As PSIPanel
     Friend WithEvents PictureBoxClose As System.Windows.Forms.PictureBox
     Friend WithEvents Labelheader As System.Windows.Forms.Label
 
