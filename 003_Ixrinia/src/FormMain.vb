@@ -144,7 +144,7 @@ Partial Public Class FormMain
     Private m_nColorRed As Integer
     Private m_nColorGreen As Integer
     Private m_nColorBlue As Integer
-    Private m_nCurrTestNumber As Integer
+    Public m_nCurrTestNumber As Integer
 
     Private m_bMouseLeave As Boolean
     Private m_bDataAcq As Boolean
