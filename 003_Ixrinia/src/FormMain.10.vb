@@ -12,11 +12,9 @@ Partial Public Class FormMain
 
 #Region "Variable"
 
-    Private Const UIUPDATETIME As Int32 = 100
 
     ' Flags to make sure we donot check software update more than once
 
-    Private Delegate Sub UpdateAcqTimeIndicatorDelegate(ByVal nTime As Int32)
 
 
 #End Region
@@ -843,7 +841,6 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Delegate Sub ConductivityUpdateDelegate(ByVal bUpdate As Boolean, ByVal bCalculate As Boolean)
 
     Private Sub TakeUserInputforConductivitycalib(ByVal bUpdate As Boolean, ByVal bCalculate As Boolean)
 

@@ -344,7 +344,7 @@ Partial Public Class FormMain
                     Dim aGUIUpdateParam As Common.GUIUpdateParam()
                     ' Twelve entries per transducer, all NoParam, so nothing is pushed to the GUI
                     ' until a reply sets an entry.
-                    aGUIUpdateParam = {Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam, Common.GUIUpdateParam.NoParam}
+                    aGUIUpdateParam = {Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam, Ixrinia.Common.GUIUpdateParam.NoParam}
                     m_GUIUpdateParamList.Add(aGUIUpdateParam)
                 Next
                 'Arrayset for chnaging Unit dynamically.	
@@ -459,7 +459,7 @@ Partial Public Class FormMain
                         HomeScreen.DataGridViewTransducer.Rows(nIndex).Cells(6).Value = bmp
                     End If
                     Dim objTrans As Common.Transducer = Me.Common.TransducerList(nIndex)
-                    objTrans.AlarmStatus = Common.AlarmWarningStatus.Clear
+                    objTrans.AlarmStatus = Ixrinia.Common.AlarmWarningStatus.Clear
                     Me.Common.TransducerList(nIndex) = objTrans
                 Next
             End If
@@ -493,9 +493,9 @@ Partial Public Class FormMain
                 ' The get runs before the set in the same pass, so the set string is built from
                 ' Unit and Precision as held after the read. If Unit.ToString gives "2" and
                 ' Precision.ToString "3", the string sent is "+23".
-                Me.SendNormalCommandToGetData(Common.TransducerList(nIndex).TransducerAddress, Common.CommandSet.LevelUnit, String.Empty, String.Empty, 0, True)
+                Me.SendNormalCommandToGetData(Common.TransducerList(nIndex).TransducerAddress, Ixrinia.Common.CommandSet.LevelUnit, String.Empty, String.Empty, 0, True)
                 strBuffer = "+" & Common.TransducerList(nIndex).Pressure.Unit.ToString & Common.TransducerList(nIndex).Pressure.Precision.ToString
-                Me.SendNormalCommandToSetData(Common.TransducerList(nIndex).TransducerAddress, Common.CommandSet.LevelUnit, String.Empty, strBuffer)
+                Me.SendNormalCommandToSetData(Common.TransducerList(nIndex).TransducerAddress, Ixrinia.Common.CommandSet.LevelUnit, String.Empty, strBuffer)
                 strBuffer = ""
             Next
             For nIndex = 0 To Me.Common.TransducerList.Count - 1
@@ -560,8 +560,8 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub ReadScaleFactor(ByVal nIndex As Integer)
-        Me.SendNormalCommandToGetData(Common.TransducerList(nIndex).TransducerAddress, Common.CommandSet.MLevelTOC, String.Empty, String.Empty, 0, True)
-        Me.SendNormalCommandToGetData(Common.TransducerList(nIndex).TransducerAddress, Common.CommandSet.ScaleFactor, String.Empty, String.Empty, 0, True)
+        Me.SendNormalCommandToGetData(Common.TransducerList(nIndex).TransducerAddress, Ixrinia.Common.CommandSet.MLevelTOC, String.Empty, String.Empty, 0, True)
+        Me.SendNormalCommandToGetData(Common.TransducerList(nIndex).TransducerAddress, Ixrinia.Common.CommandSet.ScaleFactor, String.Empty, String.Empty, 0, True)
     End Sub
 
     Public Sub InitConductanceBuffers()
@@ -618,7 +618,7 @@ Partial Public Class FormMain
                             ' not to ask other trans type			
                             Continue For
                     End Select
-                    Me.SendNormalCommandToGetData(Common.TransducerList(nCounter).TransducerAddress, Common.CommandSet.MPCBtemp, String.Empty, String.Empty, 0, True)
+                    Me.SendNormalCommandToGetData(Common.TransducerList(nCounter).TransducerAddress, Ixrinia.Common.CommandSet.MPCBtemp, String.Empty, String.Empty, 0, True)
 
                 End If
             Next

@@ -77,9 +77,9 @@ Partial Public Class FormMain
                 Dim nTestIndex As Integer = 0
                 ' Resets entries 0 through 15, sixteen in all, to Unknown.
                 For nTestIndex = 0 To 15
-                    Dim testparam As Common.TestNormalParam = tempTransducer.TransducerTestParameter(nTestIndex)
+                    Dim testparam As Common.TestNormalParam = tempTransducer(nTestIndex)
                     testparam.TestStatus = LogStatus.Unknown
-                    tempTransducer.TransducerTestParameter(nTestIndex) = testparam
+                    tempTransducer(nTestIndex) = testparam
                 Next
                 tempTransducerList.Add(tempTransducer)
 

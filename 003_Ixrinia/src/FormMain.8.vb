@@ -1218,7 +1218,7 @@ Partial Public Class FormMain
                             ' This branch only sets m_bPressureUnitChanged, never clears it;
                             ' TempUnit and GetCondUnit do the same with their flags.
                             If pres.Unit <> unitold Then
-                                m_bPressureUnitChanged = True
+                                Graph.m_bPressureUnitChanged = True
                             End If
                         End If
                         m_bCmdIssued = False
@@ -1244,7 +1244,7 @@ Partial Public Class FormMain
                             objTransducer.Temperature = temp
                             Common.TransducerList(Common.CurrentTransID) = objTransducer
                             If temp.Unit <> unitold Then
-                                m_bTemperatureUnitChanged = True
+                                Graph.m_bTemperatureUnitChanged = True
                             End If
                         End If
                         m_bCmdIssued = False
@@ -1269,7 +1269,7 @@ Partial Public Class FormMain
                             objTransducer.Conductivity = objConductivity
                             Common.TransducerList(Common.CurrentTransID) = objTransducer
                             If objConductivity.Unit <> unitold Then
-                                m_bCondUnitChanged = True
+                                Graph.m_bCondUnitChanged = True
                             End If
                         End If
                         m_bCmdIssued = False

@@ -278,7 +278,7 @@ Partial Public Class FormMain
 
                 'Upgrade the firmware version text on Software FW upgrade screen to reflect the new FW version
                 If (GetFirmwareVersion(TransId) = True) Then
-                    My.Forms.FormFwSwUpgrade.m_FirmwareVersion.Item(TransId).Text = Common.TransducerList.Item(TransId).TransducerFirmwareVersion
+                    My.Forms.FormFwSwUpgrade.m_FirmwareVersion(TransId).Text = Common.TransducerList.Item(TransId).TransducerFirmwareVersion
                 End If
 
                 'Update the transducer status bar

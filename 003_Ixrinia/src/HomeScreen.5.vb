@@ -69,7 +69,7 @@ Partial Public Class HomeScreen
 
                     ' Microsiemens per cm show one decimal (1234.56 gives "1234.6"). Other units
                     ' show three (0.12345 gives "0.123").
-                    If FormMain.Common.TransducerList(ID).Conductivity.Unit = Common.ConductivityUnit.microsiemens_per_cm Then
+                    If FormMain.Common.TransducerList(ID).Conductivity.Unit = Common.ConductivityUnit.uSperCm Then
                         Conductivity = FormMain.Common.TransducerList(ID).Conductivity.Value.ToString("F1")
                     Else
                         Conductivity = FormMain.Common.TransducerList(ID).Conductivity.Value.ToString("F3")
@@ -111,7 +111,7 @@ Partial Public Class HomeScreen
         Try
 
             For i = 0 To 15
-                Dim TestStatus As Common.LogStatus = FormMain.Common.TransducerList(nTransducerIndex).TestList(i).TestStatus
+                Dim TestStatus As Common.LogStatus = FormMain.Common.TransducerList(nTransducerIndex)(i).TestStatus
                 If (TestStatus = Common.LogStatus.Active) Then
                     bActiveTest = True
                     Exit For
@@ -121,7 +121,7 @@ Partial Public Class HomeScreen
 
 
             statusImage = Nothing
-            If (FormMain.IsAcquisitionRunning()) Then
+            If (FormMain.IsAcquisitionRunning) Then
                 If (bActiveTest) Then
                     statusImage = My.Resources.Resources.TestStatus_highlight
                 Else
@@ -199,7 +199,7 @@ Partial Public Class HomeScreen
             End If
 
             For i = 0 To 15
-                TestStatus = FormMain.Common.TransducerList(e.RowIndex).TestList(i).TestStatus
+                TestStatus = FormMain.Common.TransducerList(e.RowIndex)(i).TestStatus
                 If (TestStatus = Common.LogStatus.Active) Then
                     bActiveTest = True
                     Exit For
@@ -211,7 +211,7 @@ Partial Public Class HomeScreen
             ' The border image depends only on whether a test is active.
             If e.ColumnIndex = 5 Then
 
-                If (FormMain.IsAcquisitionRunning()) Then
+                If (FormMain.IsAcquisitionRunning) Then
                     If bActiveTest Then
                         bitmaps = My.Resources.TestStatus_highlight_border
                     Else
@@ -370,7 +370,7 @@ Partial Public Class HomeScreen
                 ' Chain images on leave: coloured while acquisition runs, grey otherwise, each in
                 ' a connected or disconnected variant.
                 If FormMain.Common.TransducerList(e.RowIndex).ConnStatus Then
-                    If FormMain.IsAcquisitionRunning() Then
+                    If FormMain.IsAcquisitionRunning Then
 
                         chainImage = New Bitmap(My.Resources.Color_ConMouseEnter)
                         chainImage.MakeTransparent(chainImage.GetPixel(0, 0))
@@ -381,7 +381,7 @@ Partial Public Class HomeScreen
                         DataGridViewTransducer.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = chainImage
                     End If
                 Else
-                    If FormMain.IsAcquisitionRunning() Then
+                    If FormMain.IsAcquisitionRunning Then
                         chainImage = New Bitmap(My.Resources.Color_DisConMouseEnter)
                         chainImage.MakeTransparent(chainImage.GetPixel(0, 0))
                         DataGridViewTransducer.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = chainImage

@@ -4,7 +4,6 @@ Imports System.Xml
 Imports Microsoft.Win32
 Imports System.IO
 
-Imports Interop.iPlotLibrary.PenType
 
 Partial Public Class TestSetupWizard
     Inherits System.Windows.Forms.Form
@@ -188,7 +187,7 @@ Partial Public Class TestSetupWizard
 
             For n = 0 To Common.IFC_MEM_TESTS - 1
 
-                eTestStatus = FormMain.Common.TransducerList.Item(Id).Item(n).TestStatus
+                eTestStatus = FormMain.Common.TransducerList.Item(Id)(n).TestStatus
 
                 ' Active slots are offered too, not only vacant ones.
                 If eTestStatus = Common.LogStatus.Vacant Or eTestStatus = Common.LogStatus.Active Then
@@ -238,7 +237,7 @@ Partial Public Class TestSetupWizard
             ' or less leaves the name box as it was.
             Dim nSelectedrowId As Integer = Convert.ToInt32(strTestCode.Trim("T"))
             If nSelectedrowId > 0 Then
-                If (FormMain.Common.TransducerList.Item(nTransducerID).Item(nSelectedrowId - 1).TestStatus = Common.LogStatus.Done) Then
+                If (FormMain.Common.TransducerList.Item(nTransducerID)(nSelectedrowId - 1).TestStatus = Common.LogStatus.Done) Then
 
                     TextBoxTestName.Enabled = False
                 Else

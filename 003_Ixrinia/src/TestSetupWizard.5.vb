@@ -81,7 +81,7 @@ Partial Public Class TestSetupWizard
             ' Only the first Active slot of the 16 is recorded. It is stored 1-based, so 0 means
             ' none is active.
             For nIndex As Integer = 0 To 15
-                Dim taritem As Common.TestNormalParam = FormMain.Common.TransducerList(ComboBoxTransducer.SelectedIndex).Item(nIndex)
+                Dim taritem As Common.TestNormalParam = FormMain.Common.TransducerList(ComboBoxTransducer.SelectedIndex)(nIndex)
                 Select Case taritem.TestStatus
                     Case Common.LogStatus.Active
                         m_nActiveTestNo(ComboBoxTransducer.SelectedIndex) = nIndex + 1

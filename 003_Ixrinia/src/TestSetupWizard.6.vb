@@ -310,7 +310,7 @@ Partial Public Class TestSetupWizard
                 ' Test numbers start at 1 and TestInfoList starts at 0, so test 2 is
                 ' TestInfoList(1). The end time is only set while the test is still Active.
                 nActiveTestNo = CInt(m_nActiveTestNo(m_nTransducerIndex))
-                If FormMain.Common.TransducerList(m_nTransducerIndex).TestInfoList(nActiveTestNo - 1).TestStatus = Common.LogStatus.Active Then
+                If FormMain.Common.TransducerList(m_nTransducerIndex)(nActiveTestNo - 1).TestStatus = Common.LogStatus.Active Then
                     FormMain.SetTestEndTime(m_nTransducerIndex, nActiveTestNo)
                 End If
 

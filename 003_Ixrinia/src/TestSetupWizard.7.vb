@@ -175,7 +175,7 @@ Partial Public Class TestSetupWizard
                 If (CheckBoxList.Item(CheckBoxCount).Checked = True) Then
                     If (flag = False) Then
                         For i = 0 To 15
-                            If (FormMain.Common.TransducerList.Item(ConnectedTransCount).Item(i).TestStatus = Common.LogStatus.Vacant) Or (FormMain.Common.TransducerList.Item(ConnectedTransCount).Item(i).TestStatus = Common.LogStatus.Active) Then
+                            If (FormMain.Common.TransducerList.Item(ConnectedTransCount)(i).TestStatus = Common.LogStatus.Vacant) Or (FormMain.Common.TransducerList.Item(ConnectedTransCount)(i).TestStatus = Common.LogStatus.Active) Then
                                 ComboBoxTestCode.Items.Add("T" + (i + 1).ToString)
                             End If
                         Next
@@ -188,7 +188,7 @@ Partial Public Class TestSetupWizard
                         End If
                     Else
                         For i = 0 To 15
-                            If (FormMain.Common.TransducerList.Item(ConnectedTransCount).Item(i).TestStatus <> Common.LogStatus.Vacant) Then
+                            If (FormMain.Common.TransducerList.Item(ConnectedTransCount)(i).TestStatus <> Common.LogStatus.Vacant) Then
                                 ComboBoxTestCode.Items.Remove("T" + (i + 1).ToString)
                             End If
                         Next
