@@ -495,7 +495,7 @@ Partial Public Class DormeRex
                     ' thread to read.
                     bBroadcastCmd = True
                     ' Clears stale input so only an answer to this broadcast counts.
-                    m_SerialPort.ReadExisting()
+                    m_SerialPort.DiscardInBuffer()
                     Trace.WriteLine("Broadcast Tx at COM Port-> " & CurPort)
                     SendBroadCastCommand()
                     Dim strResponse As String = ""
@@ -1648,6 +1648,7 @@ Partial Public Class DormeRex
         Try
             NoOfLinesToRead = 0
             TotalNoOfLines = 0
+            bFWUpgradeSuccess = False
             CurTransAddr = TransAddress
             ' ReadAllLines strips line breaks and WriteLine adds none, so each line goes to the
             ' device exactly as it stands in the file. A missing or unreadable file ends in the
