@@ -3,6 +3,7 @@
 #
 #   bash stubs/gage.sh start [ADDRESS[:MODEL]...]   default: 0 1:585 (model 555 unless given;
 #                                                   585, 285 and 288 also measure conductivity)
+#                                                   ADDRESS:MODEL:boot: a gage in its boot loader
 #   bash stubs/gage.sh stop
 #
 # start builds what is missing (stubs/cable/libptycable.so and stubs/ftd2xx/libftd2xx.so with gcc,

@@ -77,7 +77,7 @@ Partial Class DownloadSWUpdate
         'ButtonDownload
         '
         Me.ButtonDownload.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.ButtonDownload.DialogResult = System.Windows.Forms.DialogResult.OK
+        Me.ButtonDownload.DialogResult = System.Windows.Forms.DialogResult.None
         Me.ButtonDownload.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.ButtonDownload.Location = New System.Drawing.Point(317, 244)
         Me.ButtonDownload.Name = "ButtonDownload"

@@ -121,6 +121,7 @@ Public Class DownloadSWUpdate
                         If Not IsPathInsideFolder(strSWFolder, strSWFilePath) Then
                             rc = Status.Err
                         ElseIf File.Exists(strSWFilePath) = False Then
+                            Directory.CreateDirectory(strSWFolder)
                             webClient.DownloadFile(strRemote & "Software Update/" & strSWFileName, strSWFilePath)
                         End If
                     End If
@@ -134,6 +135,7 @@ Public Class DownloadSWUpdate
                         Dim strFWFilePath As String = strFWFolder & FWFileNames(k)
                         If FWFileNames(k) <> "" AndAlso IsPathInsideFolder(strFWFolder, strFWFilePath) Then
                             If File.Exists(strFWFilePath) = False Then
+                                Directory.CreateDirectory(strFWFolder)
                                 webClient.DownloadFile(strRemote & "Firmware Update/" & FWFileNames(k), strFWFilePath)
                             End If
                         End If

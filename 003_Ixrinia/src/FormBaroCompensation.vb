@@ -388,12 +388,12 @@ Public Class FormBaroCompensation
                             Dim newRow As DataRow = baroData.NewRow()
                             Dim timeCulumn As DataColumn = baroData.Columns("AQTIME")
                             Dim levelPsiCulumn As DataColumn = baroData.Columns("LEVELPSI")
-                            ' Same apostrophe handling as the level file. The date text is
-                            ' converted to DateTime by the typed AQTIME column.
+                            ' Same apostrophe handling as the level file. The date text and the
+                            ' time in column 4 are converted to DateTime by the typed AQTIME column.
                             If strSplitLine(3).Contains("'") Then
-                                newRow(timeCulumn.ColumnName) = splitline(1)
+                                newRow(timeCulumn.ColumnName) = splitline(1) & " " & strSplitLine(4)
                             Else
-                                newRow(timeCulumn.ColumnName) = splitline(0)
+                                newRow(timeCulumn.ColumnName) = splitline(0) & " " & strSplitLine(4)
                             End If
                             ' The baro level is always read from column 5; only its unit comes
                             ' from the header. strUnit must already have been set by the ID row
@@ -511,13 +511,13 @@ Public Class FormBaroCompensation
                         ' a level; rows with both empty are copied unchanged below.
                         If Not String.IsNullOrEmpty(strSplitLine(3)) Or Not String.IsNullOrEmpty(strSplitLine(5)) Then
                             ' When the date cell holds an apostrophe, the part after the first one
-                            ' is used, so "'11/22/2008" gives "11/22/2008". Only column 3 is
-                            ' parsed; the time in column 4 is not added.
+                            ' is used, so "'11/22/2008" gives "11/22/2008". The time in column 4
+                            ' is added to the date.
                             If strSplitLine(3).Contains("'") Then
                                 strseconSplit = strSplitLine(3).Split("'")
-                                levelDataObject.AqTime = CType(strseconSplit(1), Date)
+                                levelDataObject.AqTime = CType(strseconSplit(1) & " " & strSplitLine(4), Date)
                             Else
-                                levelDataObject.AqTime = CType(strSplitLine(3), Date)
+                                levelDataObject.AqTime = CType(strSplitLine(3) & " " & strSplitLine(4), Date)
                             End If
                             ' levelDataNumber stays -1 until the ID header row has been read, so a
                             ' data row before the header fails here and ends the run. The level is
@@ -728,15 +728,15 @@ Public Class FormBaroCompensation
                     result = "psi"
 
                 ' Converting from input Ft to ftH20 
-                Case "ft"
+                Case "ft", "ftH2O"
                     result = "ftH2O"
                 Case "kPa"
                     result = "kPa"
-                Case "cm"
+                Case "cm", "cmH2O"
                     result = "cmH2O"
-                Case "m"
+                Case "m", "mH2O"
                     result = "mH2O"
-                Case "mm"
+                Case "mm", "mmH2O"
                     result = "mmH2O"
             End Select
 

@@ -201,6 +201,7 @@ Public Class FormCondCalibration
     ''' <summary>
     ''' Reads how many calibrations the transducer has logged, then the date and the points
     ''' (conductance, intercept, cell constant) of each, and lists the points that were used.
+    ''' The transducer numbers its logs from 1 and their points from 0, as it was sent them.
     ''' </summary>
     Private Sub ReadCalibrationLog()
         Try
@@ -211,10 +212,10 @@ Public Class FormCondCalibration
             Dim nLogCount As Integer = Math.Min(FormMain.m_CondCalLogNumber, FormMain.m_CalLogInfoList.Length)
             For nLog As Integer = 0 To nLogCount - 1
                 FormMain.m_CurrentLogNoIndex = nLog
-                FormMain.ReadCondCalLogDateTime(m_nTransducerIndex, nLog)
+                FormMain.ReadCondCalLogDateTime(m_nTransducerIndex, nLog + 1)
                 For nPoint As Integer = 0 To FormMain.m_CalLogInfoList(nLog).strCalPoints.GetLength(0) - 1
                     FormMain.m_CurrentCalPointIndex = nPoint
-                    FormMain.ReadCondCalPointLog(m_nTransducerIndex, nLog, nPoint)
+                    FormMain.ReadCondCalPointLog(m_nTransducerIndex, nLog + 1, nPoint)
                 Next
             Next
             FormWait.CloseWaitDialog()

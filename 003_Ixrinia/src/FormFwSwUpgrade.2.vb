@@ -331,7 +331,7 @@ Partial Public Class FormFwSwUpgrade
         ' status message.
         Dim isAnySensorSelected As Boolean = False
         Try
-            For index As Integer = 0 To FormMain.Common.TransducerList.Count - 1
+            For index As Integer = 0 To m_nConnectedTransducer - 1
                 If CheckBoxList(index).Checked Then
                     isAnySensorSelected = True
                     Exit For
@@ -346,8 +346,11 @@ Partial Public Class FormFwSwUpgrade
             ' device.
             EnableControlsForFWUpgrade(False)
 
+            Dim nSlot As Integer = -1
             For index As Integer = 0 To FormMain.Common.TransducerList.Count - 1
-                If CheckBoxList(index).Checked Then
+                ' Slot n holds the n-th connected transducer (Init).
+                If FormMain.Common.TransducerList(index).Connected Then nSlot += 1
+                If FormMain.Common.TransducerList(index).Connected AndAlso CheckBoxList(nSlot).Checked Then
                     ' Errors are caught per device, so one failed upgrade does not stop the rest
                     ' of the selected devices.
                     Try

@@ -131,7 +131,7 @@ Partial Public Class FormMain
     End Function
 
 
-    Private Sub FormMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.ResizeEnd
 
         PanelCenter.Refresh()
 
@@ -397,7 +397,7 @@ Partial Public Class FormMain
 
     End Function
 
-    Private Sub XAxisZoomOutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XAxisZoomOutToolStripMenuItem.Click
+    Private Sub XAxisZoomOutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles XAxisZoomOutToolStripMenuItem.Click, ZoomInToolStripMenuItem.Click
         Try
             AxiPlotPressure.XAxis(0).UserSelected = False
             AxiPlotTemperature.XAxis(0).UserSelected = False
@@ -408,10 +408,10 @@ Partial Public Class FormMain
             AxiPlotConductivity.YAxis(0).UserSelected = False
 
             ' All axes are deselected first so that only the plot chosen from the context menu is
-            ' zoomed. Zoom(-2) zooms out.
+            ' zoomed. Zoom(-2) zooms out, Zoom(2) in ("X-Axis Zoom In").
             Graph.SetGraphInCenter(Graph.GraphControlList(ZoomPlotIndex))
 
-            Graph.GraphControlList(ZoomPlotIndex).XAxis(0).Zoom(-2)
+            Graph.GraphControlList(ZoomPlotIndex).XAxis(0).Zoom(If(sender Is ZoomInToolStripMenuItem, 2, -2))
 
             If eScreenType = ScreenType.Graph_Screen Then
                 Graph.Xaxis.MinScale = AxiPlotPressure.XAxis(0).Min
@@ -431,7 +431,7 @@ Partial Public Class FormMain
 
     End Sub
 
-    Private Sub YAxisZoomOutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YAxisZoomOutToolStripMenuItem.Click
+    Private Sub YAxisZoomOutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles YAxisZoomOutToolStripMenuItem.Click, ZoomOutToolStripMenuItem.Click
         Try
             AxiPlotPressure.XAxis(0).UserSelected = False
             AxiPlotTemperature.XAxis(0).UserSelected = False
@@ -443,7 +443,8 @@ Partial Public Class FormMain
 
             Graph.SetGraphInCenter(Graph.GraphControlList(ZoomPlotIndex))
 
-            Graph.GraphControlList(ZoomPlotIndex).YAxis(0).Zoom(-2)
+            ' ZoomOutToolStripMenuItem is the "Y-Axis Zoom In" item.
+            Graph.GraphControlList(ZoomPlotIndex).YAxis(0).Zoom(If(sender Is ZoomOutToolStripMenuItem, 2, -2))
 
             ' Copies the zoomed plot's time window to all three plots so their X axes stay aligned
             ' after the Y zoom.
@@ -686,14 +687,14 @@ Partial Public Class FormMain
         End If
     End Sub
 
-    Private Sub AxiPlotConductivity_OnMouseUpDataView(ByVal sender As Object, ByVal e As AxiPlotLibrary.IiPlotXEvents_OnMouseUpDataViewEvent) Handles AxiPlotConductivity.OnMouseUpDataView
+    Private Sub AxiPlotConductivity_OnMouseUpDataView(ByVal sender As Object, ByVal e As AxiPlotLibrary.IiPlotXEvents_OnMouseUpDataViewEvent) Handles AxiPlotConductivity.OnMouseUpDataView, AxiPlotPressure.OnMouseUpDataView, AxiPlotTemperature.OnMouseUpDataView
         Try
-            ' Button 2 is the right mouse button. Index 2 marks the conductivity plot as the one
-            ' the zoom menu items act on.
+            ' Button 2 is the right mouse button. The plot's index in GraphControlList (0 level,
+            ' 1 temperature, 2 conductivity) marks it as the one the zoom menu items act on.
             If (e.button = 2) Then
                 Dim Pt As New Point(e.x, e.y)
-                ContextMenuStripGraphZoom.Show(AxiPlotConductivity, Pt)
-                ZoomPlotIndex = 2
+                ContextMenuStripGraphZoom.Show(CType(sender, Control), Pt)
+                ZoomPlotIndex = Graph.GraphControlList.IndexOf(sender)
             End If
         Catch ex As Exception
             LogExceptionInfo(ex)

@@ -488,6 +488,23 @@ Partial Public Class FormMain
         AddToLog("------------- End:Loading CSV Temp File ---------------")
     End Sub
 
+    ''' <summary>
+    ''' Hosts the system screen (server path and update check, firmware upgrade, emergency
+    ''' upgrade) like the other Tools screens.
+    ''' </summary>
+    Private Sub SystemToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles SystemToolStripMenuItem.Click
+        Try
+            FormMainContainer.ClearContainer()
+            Me.eScreenType = ScreenType.Tools_Screen
+            Me.m_nLastPressedBtnIndex = 2
+            SetStatusBarText("", StatusBarAlarmLevel.AlarmLevel_Information)
+            FormMainContainer.AddItemsToContainer(FormFwSwUpgrade)
+            FormMainContainer.AddContainerToMainWindow()
+        Catch ex As Exception
+            LogExceptionInfo(ex)
+        End Try
+    End Sub
+
     Private Sub BaroCompensationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles BaroCompensationToolStripMenuItem.Click
         Dim frmtool As New FormBaroCompensation()
         FormMainContainer.ClearContainer()

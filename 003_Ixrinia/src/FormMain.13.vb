@@ -259,6 +259,87 @@ Partial Public Class FormMain
         End Try
     End Sub
 
+    ''' <summary>
+    ''' True when strVersion (e.g. "2.10.0") is later than this program's ProductVersion (without
+    ''' its "+" build part). The parts compare as numbers, so 10.0 is later than 9.0.
+    ''' </summary>
+    Private Function IsNewerSoftwareVersion(ByVal strVersion As String) As Boolean
+        Dim objVersion As Version = Nothing
+        Dim objCurrent As Version = Nothing
+        Return Version.TryParse(strVersion, objVersion) AndAlso Version.TryParse(Application.ProductVersion.Split("+"c)(0), objCurrent) _
+               AndAlso objVersion > objCurrent
+    End Function
+
+    ''' <summary>
+    ''' Looks for updates in the server folder m_strServerPath: the installer (*.msi) of the latest
+    ''' version in its "Software Update" folder, the version read from the file name (e.g.
+    ''' TruWare_2.1.0.msi), and the firmware files (*.hex) of its "Firmware Update" folder. They go
+    ''' into m_stcUpdateInfo. A newer installer, or a firmware file that the program's
+    ''' Update\Firmware Update folder does not hold yet, shows the tray icon; otherwise "no update" is
+    ''' reported. Runs on the worker thread and reaches the window only through the delegates.
+    ''' </summary>
+    Private Sub BackgroundWorkerCheckUpdate_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorkerCheckUpdate.DoWork
+        Dim stcInfo As New UpdateInfo With {.strSWFileName = "", .strSWVersion = "", .FWFileNames = New String() {}}
+        Dim bUpdate As Boolean = False
+        Try
+            ShowWaitUpdate(True)
+            Dim strServerPath As String = If(m_strServerPath, "").Trim()
+            If strServerPath = "" OrElse Not IO.Directory.Exists(strServerPath) Then
+                AddToLog("Check update: no server folder """ & strServerPath & """")
+            Else
+                Dim strSWFolder As String = IO.Path.Combine(strServerPath, "Software Update")
+                If IO.Directory.Exists(strSWFolder) Then
+                    Dim objLatest As Version = Nothing
+                    For Each strFile As String In IO.Directory.GetFiles(strSWFolder, "*.msi")
+                        Dim objMatch As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(IO.Path.GetFileNameWithoutExtension(strFile), "\d+(\.\d+)+", System.Text.RegularExpressions.RegexOptions.RightToLeft)
+                        Dim objVersion As Version = Nothing
+                        If objMatch.Success AndAlso Version.TryParse(objMatch.Value, objVersion) AndAlso (objLatest Is Nothing OrElse objVersion > objLatest) Then
+                            objLatest = objVersion
+                            stcInfo.strSWFileName = IO.Path.GetFileName(strFile)
+                            stcInfo.strSWVersion = objMatch.Value
+                        End If
+                    Next
+                End If
+                bUpdate = IsNewerSoftwareVersion(stcInfo.strSWVersion)
+
+                Dim strFWFolder As String = IO.Path.Combine(strServerPath, "Firmware Update")
+                If IO.Directory.Exists(strFWFolder) Then
+                    stcInfo.FWFileNames = Array.ConvertAll(IO.Directory.GetFiles(strFWFolder, "*.hex"), Function(s) IO.Path.GetFileName(s))
+                    For Each strFile As String In stcInfo.FWFileNames
+                        If Not IO.File.Exists(Application.StartupPath & "\Update\Firmware Update\" & strFile) Then
+                            bUpdate = True
+                        End If
+                    Next
+                End If
+            End If
+            m_stcUpdateInfo = stcInfo
+            If bUpdate Then
+                SoftwareUpdateMsg()
+            Else
+                SoftwareNoUpdateMsg(LangDef.LoadString("NoUpdateAvailableTxt"))
+            End If
+        Catch ex As Exception
+            LogExceptionInfo(ex)
+            SoftwareNoUpdateMsg(LangDef.LoadString("NoUpdateAvailableTxt"))
+        Finally
+            ShowWaitUpdate(False)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The tray icon offers what the last check found: the download dialog, which hides the icon
+    ''' when it closes.
+    ''' </summary>
+    Private Sub NotifyIconSwUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIconSwUpdate.Click
+        Try
+            ' The dialog adds "Software Update/" and "Firmware Update/" to the path.
+            DownloadSWUpdate.InitUpdateInfo(If(m_strServerPath, "").Trim().TrimEnd("/"c, "\"c) & "/", m_stcUpdateInfo.strSWFileName, m_stcUpdateInfo.FWFileNames)
+            DownloadSWUpdate.ShowDialog(Me)
+        Catch ex As Exception
+            LogExceptionInfo(ex)
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Display update"
@@ -458,6 +539,49 @@ Partial Public Class FormMain
 #Region "Data file views"
 
     ''' <summary>
+    ''' Data > View > Table and Data > View > Graph: a data file picked in the data folder is
+    ''' shown as a table or on the graph screen (CreateTempFile, by m_bTable). Acquisition stops
+    ''' meanwhile; the home screen starts it again.
+    ''' </summary>
+    Private Sub TableToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TableToolStripMenuItem.Click
+        ViewDataFile(True)
+    End Sub
+
+    Private Sub GraphToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GraphToolStripMenuItem.Click
+        ViewDataFile(False)
+    End Sub
+
+    Private Sub ViewDataFile(ByVal bTable As Boolean)
+        Try
+            Using dlgOpen As New OpenFileDialog()
+                dlgOpen.Filter = "CSV File (*.csv)|*.csv|All files (*.*)|*.*"
+                dlgOpen.InitialDirectory = m_strDataDirectry
+                If dlgOpen.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then
+                    Exit Sub
+                End If
+                AvoidCongesion()
+                m_bTable = bTable
+                m_bMenuItem = True
+                CreateTempFile(dlgOpen.FileName)
+            End Using
+        Catch ex As Exception
+            LogExceptionInfo(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Data > Extract: the test screen of the first connected transducer, from which a test's
+    ''' logged data is extracted (its list picks another transducer). Acquisition stops first.
+    ''' </summary>
+    Private Sub ExtractToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExtractToolStripMenuItem.Click
+        Dim nTransducerIndex As Integer = Common.TransducerList.FindIndex(Function(t) t.Connected)
+        If nTransducerIndex >= 0 Then
+            AvoidCongesion()
+            ShowTestStatus(nTransducerIndex, LogStatusViewType.EditLog)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Shows a data file (the temp copy CreateTempFile made) as a table, on the data tab.
     ''' </summary>
     Public Sub DisplayTableView(ByVal strFilePath As String)
@@ -574,6 +698,7 @@ Partial Public Class FormMain
 
             ' A plot is shown when the file has values for it.
             PanelGraphControl.Visible = True
+            PanelGraphControl.BringToFront()
             Graph.VisibleTransducerNo = 0
             For nPlot As Integer = 0 To 2
                 Dim bData As Boolean = False
@@ -603,6 +728,31 @@ Partial Public Class FormMain
 #End Region
 
 #Region "Screens opened for a transducer"
+
+    ''' <summary>
+    ''' Tools > Configure Test: the setup wizard with a new test for the first connected
+    ''' transducer (the wizard's list picks another), like the other tools screens. Acquisition
+    ''' stops while the wizard talks to the transducers.
+    ''' </summary>
+    Private Sub ConfigTestToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfigTestToolStripMenuItem.Click
+        Try
+            Dim nTransducerIndex As Integer = Common.TransducerList.FindIndex(Function(t) t.Connected)
+            If nTransducerIndex < 0 Then
+                Exit Sub
+            End If
+            AvoidCongesion()
+            FormMainContainer.ClearContainer()
+            eScreenType = ScreenType.Tools_Screen
+            m_nLastPressedBtnIndex = E_TabImageIndex.Tools
+            SetStatusBarText("", StatusBarAlarmLevel.AlarmLevel_Information)
+            Common.AutoLogParam.InitDeafult()
+            TestSetupWizard.EditTestNameComboForNewTest(nTransducerIndex)
+            FormMainContainer.AddItemsToContainer(TestSetupWizard)
+            FormMainContainer.AddContainerToMainWindow()
+        Catch ex As Exception
+            LogExceptionInfo(ex)
+        End Try
+    End Sub
 
     ''' <summary>
     ''' Shows the test screen (Test) of transducer nTransducerIndex in the container, on the data

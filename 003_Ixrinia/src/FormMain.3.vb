@@ -16,7 +16,7 @@ Partial Public Class FormMain
     Public Shared strDisplayPressureUnitForUploadData As String = "PSI"
 
 
-    Private Sub FormMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
         Try
 
             'When a new form gets focus
@@ -31,14 +31,14 @@ Partial Public Class FormMain
         End Try
     End Sub
 
-    Private Sub FormMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs)
+    Private Sub FormMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
     End Sub
 
     ''' <summary>
     ''' Every step shares one Try, so an exception from any call skips all later steps, including
     ''' the update prompt and the settings save.
     ''' </summary>
-    Private Sub FormMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub FormMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Dim ptLoc As Ixrinia.Common.InitialSettings
         Dim AppPath As Object
         Dim fs As FileStream

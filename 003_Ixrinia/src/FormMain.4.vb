@@ -16,7 +16,7 @@ Imports System.Runtime.InteropServices
 Partial Public Class FormMain
     Inherits System.Windows.Forms.Form
 
-    Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             m_nSelectedTransducerID = -1
 
@@ -573,6 +573,7 @@ Partial Public Class FormMain
                     SynchronizeDeviceDateTime(nTransIndex)
                 Next
                 m_bCommandInProgress = False
+                FormWait.CloseWaitDialog()
             Else
                 ' When a command is already running, "SyncAll:Transducer" is queued only if
                 ' FindList does not already report "SyncAll", and TimerOtherCmd is enabled.

@@ -359,6 +359,28 @@ Partial Public Class FormMain
 
     End Sub
 
+    ''' <summary>
+    ''' An item of the menu ShowDisplayInfo opened, for the transducer it recorded: Edit renames
+    ''' the transducer or changes its address, Info shows its identify details. A form still open
+    ''' for another transducer is hidden first, so that it is filled again.
+    ''' </summary>
+    Private Sub ContextMenuStripTransInfo_ItemClicked(ByVal sender As Object, ByVal e As ToolStripItemClickedEventArgs) Handles ContextMenuStripTransInfo.ItemClicked
+        Try
+            ContextMenuStripTransInfo.Close()
+            If e.ClickedItem Is EditToolStripMenuItem Then
+                FormEditTransducer.Hide()
+                FormEditTransducer.m_nTransducerIndex = m_nSelectedTransducerID
+                FormEditTransducer.Show()
+            ElseIf e.ClickedItem Is InfoToolStripMenuItem Then
+                TransducerInfo.Hide()
+                TransducerInfo.m_nTransducerIndex = m_nSelectedTransducerID
+                TransducerInfo.Show()
+            End If
+        Catch ex As Exception
+            LogExceptionInfo(ex)
+        End Try
+    End Sub
+
     Private Sub Transducer_ChainLinkClick(ByVal sender As Object, ByVal e As MouseEventArgs, ByVal TransducerID As Integer)
 
         'Check for LeftClick
@@ -660,6 +682,7 @@ Partial Public Class FormMain
                     ' "BatteryInfo:1:".
                     m_astrCmdStringList.Add("BatteryInfo:" + nTransducerIndex.ToString() + ":" + strDataToSend.ToString())
                     m_bSendOtherCommand = True
+                    TimerOtherCmd.Enabled = True
                 End If
             End If
         Catch ex As Exception

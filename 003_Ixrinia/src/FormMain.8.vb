@@ -276,11 +276,10 @@ Partial Public Class FormMain
 
 
                         ' While calibration point 1 to 5 is selected, the reading becomes that
-                        ' point's conductance instead of a live value; 6 or more falls through to
-                        ' the live display. The point is used as index m_nSelectedCalibPoint - 1,
-                        ' so it must be at least 1 here. The early Return leaves m_bGuiUpdate
-                        ' False, so no refresh is flagged for this reply.
-                        If m_nSelectedCalibPoint < 6 Then
+                        ' point's conductance instead of a live value; 0 (none selected) or 6
+                        ' and more fall through to the live display. The early Return leaves
+                        ' m_bGuiUpdate False, so no refresh is flagged for this reply.
+                        If m_nSelectedCalibPoint >= 1 AndAlso m_nSelectedCalibPoint < 6 Then
                             Dim CalibData As CalibrationData = m_CalibrationDataList(m_nSelectedCalibPoint - 1)
                             CalibData.m_aConductanceData = current_cond
                             m_CalibrationDataList(m_nSelectedCalibPoint - 1) = CalibData
@@ -1077,7 +1076,7 @@ Partial Public Class FormMain
                         Dim meas_parms() As String = strData.Split("=")
                         If (meas_parms.Length > 1) Then
                             If Common.AutoLogParam.bAlarmScanEnable = 1 Then
-                                Common.AutoLogParam.dConductivityWarnLo = Convert.ToDouble(meas_parms(1))
+                                Common.AutoLogParam.LevelWarnLo = Convert.ToDouble(meas_parms(1))
                             End If
                         End If
                         m_bCmdIssued = False
@@ -1094,7 +1093,7 @@ Partial Public Class FormMain
                         Dim meas_parms() As String = strData.Split("=")
                         If (meas_parms.Length > 1) Then
                             If Common.AutoLogParam.bAlarmScanEnable = 1 Then
-                                Common.AutoLogParam.dConductivityWarnHi = Convert.ToDouble(meas_parms(1))
+                                Common.AutoLogParam.LevelWarnHi = Convert.ToDouble(meas_parms(1))
                             End If
                         End If
                         m_bCmdIssued = False
@@ -1111,7 +1110,7 @@ Partial Public Class FormMain
                         Dim meas_parms() As String = strData.Split("=")
                         If (meas_parms.Length > 1) Then
                             If Common.AutoLogParam.bAlarmScanEnable = 1 Then
-                                Common.AutoLogParam.dConductivityAlarmLo = Convert.ToDouble(meas_parms(1))
+                                Common.AutoLogParam.LevelAlarmLo = Convert.ToDouble(meas_parms(1))
                             End If
                         End If
                         m_bCmdIssued = False

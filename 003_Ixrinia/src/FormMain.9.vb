@@ -92,6 +92,7 @@ Partial Public Class FormMain
                 Case CheckBoxTransducer16.Name
                     transducerNo = 15
             End Select
+            m_gChannel = Common.TransducerList(transducerNo).GraphChannel
 
             ' On the graph log screen per-channel trace visibility is left untouched, and only the
             ' conductivity handling below runs.
@@ -278,7 +279,7 @@ Partial Public Class FormMain
 
                 'Upgrade the firmware version text on Software FW upgrade screen to reflect the new FW version
                 If (GetFirmwareVersion(TransId) = True) Then
-                    My.Forms.FormFwSwUpgrade.m_FirmwareVersion(TransId).Text = Common.TransducerList.Item(TransId).TransducerFirmwareVersion
+                    My.Forms.FormFwSwUpgrade.m_FirmwareVersion(Common.TransducerList.FindAll(Function(t) t.Connected).IndexOf(Common.TransducerList(TransId))).Text = Common.TransducerList.Item(TransId).TransducerFirmwareVersion
                 End If
 
                 'Update the transducer status bar
@@ -415,13 +416,44 @@ Partial Public Class FormMain
     End Sub
 #End Region
 
+#Region "ConfigGraph and ConfigureUnit ToolStripMenuItem_Click: the graph settings and engineering unit screens"
+    ''' <summary>
+    ''' Hosts the graph settings screen like the other Tools screens, filled from the settings the
+    ''' graphs use now (InitSettingsScreens).
+    ''' </summary>
+    Private Sub ConfigGraphToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfigGraphToolStripMenuItem.Click
+        Try
+            FormMainContainer.ClearContainer()
+            eScreenType = ScreenType.Tools_Screen
+            m_nLastPressedBtnIndex = E_TabImageIndex.Tools
+            SetStatusBarText("", StatusBarAlarmLevel.AlarmLevel_Information)
+            ' Filled once hosted: its Load gives the date pickers the formats their texts are read in.
+            FormMainContainer.AddItemsToContainer(GraphSettings)
+            GraphSettings.InitSettingsScreens()
+            FormMainContainer.AddContainerToMainWindow()
+        Catch ex As Exception
+            LogExceptionInfo(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The engineering unit screen with a row per connected transducer and no cell chosen (-1
+    ''' matches no row). Acquisition stops for the configuration reads; the home screen starts it
+    ''' again.
+    ''' </summary>
+    Private Sub ConfigureUnitToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ConfigureUnitToolStripMenuItem.Click
+        AvoidCongesion()
+        ShowConfigureScreen(-1, 0)
+    End Sub
+#End Region
+
 #Region "IsRunning Function to check transducer is running or not"
     Public Function IsRunning() As Boolean
         Return IsAcquisitionRunning
     End Function
 #End Region
 
-    Private Sub FormMain_RegionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_RegionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.RegionChanged
 
     End Sub
 
@@ -431,7 +463,7 @@ Partial Public Class FormMain
     ''' The layout is designed for a 771 x 415 centre panel. A centre panel of 1542 x 830 gives
     ''' WFactor 2.0 and HFactor 2.0, doubling every control.
     ''' </summary>
-    Private Sub FormMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormMain_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         Try
 
             PanelCenter.Left = 0

@@ -249,7 +249,7 @@ Partial Public Class FormMain
     Public m_strDataFolderPath As String
     Public m_strTestFolderPath As String
     Public m_strConfiguredTestFolderPath As String
-    Public m_nEditRowIndex As Integer
+    Public m_nEditRowIndex As Integer = -1
     Public IsAutoDiscoverInProgress As Boolean
     Public m_objAutoLog As WriteATD
     Public m_bTestUploading As Boolean

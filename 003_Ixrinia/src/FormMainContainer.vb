@@ -72,6 +72,11 @@ Partial Public Class FormMainContainer
         Dim fScaleX As Double = (FormMain.PanelCenter.Width / 771) * FormMain.Common.m_DPIFactor
         Dim fScaleY As Double = (FormMain.PanelCenter.Height / 415) * FormMain.Common.m_DPIFactor
         Try
+            ' A form loads when it joins the shown container. The first time, the container goes
+            ' into the main window first, so that the form loads before the layout below.
+            If Me.Parent Is Nothing Then
+                AddContainerToMainWindow()
+            End If
             Me.Size = frm.Size
 
             ' The base size is taken before scaling so it holds the form's unscaled size.
@@ -81,6 +86,9 @@ Partial Public Class FormMainContainer
             ' A top-level form cannot be added as a child control, so this must come before
             ' Controls.Add.
             frm.TopLevel = False
+            ' Placed by the container: Mono would centre a form shown with StartPosition
+            ' CenterScreen on the screen even inside another control.
+            frm.StartPosition = FormStartPosition.Manual
             ' The form is centred in the unscaled container, and the container is scaled
             ' afterwards.
             frm.Top = (Me.Height / 2) - (frm.Height / 2)

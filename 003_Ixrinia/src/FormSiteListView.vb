@@ -243,7 +243,7 @@ Public Class FormSiteListView
                 UpdateSiteList()
                 Exit Try
             End If
-            Dim getCell As Integer = DataGridViewSites.GetCellCount(DataGridViewElementStates.Selected)
+            Dim getCell As Integer = DataGridViewSites.SelectedCells.Count
             Dim nColumnIndex As Integer
             If getCell > 0 Then
                 ' With FullRowSelect every cell of a selected row is selected, so one row shows up

@@ -68,6 +68,13 @@ Public Class GraphPlot
     ' Showing Graph Plot
     Public Sub ShowGraphPlot(Optional ByVal bAutoLogFile = True)
         FormMain.PanelGraphControl.Visible = True
+        ' Placed again in the centre panel, over the home screen: where the home screen does not
+        ' let what lies beneath show through (WS_EX_TRANSPARENT), and where the panel's window was
+        ' left outside the centre panel's (Mono, after the home screen form joined the panel).
+        ' ShowCurrentView brings the home screen back to the front.
+        FormMain.PanelCenter.Controls.Remove(FormMain.PanelGraphControl)
+        FormMain.PanelCenter.Controls.Add(FormMain.PanelGraphControl)
+        FormMain.PanelGraphControl.BringToFront()
         Dim GraphNo As Integer
         Dim bFirstTime As Boolean
         Dim yMax, yMin As Double
@@ -467,6 +474,10 @@ Public Class GraphPlot
         Dim i As Integer
         Dim nNoOfTransducer As Integer = FormMain.Common.TransducerList.Count
 
+        ' Every model but 285 and 288 measures level, and every model temperature.
+        bPressureSupport = FormMain.Common.TransducerList.Exists(Function(t) t.ModelNumber <> 285 And t.ModelNumber <> 288)
+        bTemperatureSupport = nNoOfTransducer > 0
+
         If FormMain.eScreenType = FormMain.ScreenType.Graph_Screen Then
 
             ' The panel is hidden while its rows are rebuilt and shown again at the end on both
@@ -576,6 +587,17 @@ Public Class GraphPlot
 
             PTCStatus = New Boolean(2) {True, True, True}
             VisibleTransducerNo = 0
+
+            ' Places of the plots in the 771 x 415 layout, right of the legend (PanelName and
+            ' PanelMainGraph): one plot takes the whole height (type 3), two share it (first and
+            ' fourth location, type 2), three are stacked (first, second, third, type 1).
+            FirstGraphLocation = New Point(160, 5)
+            SecondGraphLocation = New Point(160, 141)
+            ThirdGraphlocation = New Point(160, 277)
+            fourthGraphlocation = New Point(160, 210)
+            GraphSizeType1 = New Size(606, 133)
+            GraphSizeType2 = New Size(606, 200)
+            GraphSizeType3 = New Size(606, 405)
 
             ' Initializing Check Box Array and legend array and List
 
@@ -997,6 +1019,7 @@ Public Class GraphPlot
             Next
 
             UsedChannel.Add(UsedChannel.Count)
+            Return UsedChannel.Count - 1
         Catch ex As Exception
             FormMain.LogExceptionInfo(ex)
         End Try

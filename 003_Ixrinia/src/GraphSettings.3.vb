@@ -208,7 +208,7 @@ Partial Public Class GraphSettings
     ''' Runs after focus has left one of the numeric fields. Only empty text and a lone minus sign
     ''' are caught here. Focus then returns to the field.
     ''' </summary>
-    Private Sub Text_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TemperatureYAxisSpan.Validated, TemperatureYAxisMinScale.Validated, PressureYAxisSpan.Validated, PressureYAxisMinScale.Validated, ConductivityYAxisSpan.Validated, ConductivityYAxisMinScale.Validated, XAxisSpan.Validated, XAxisMinScale.Validated
+    Private Sub Text_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles TemperatureYAxisSpan.Validated, TemperatureYAxisMinScale.Validated, PressureYAxisSpan.Validated, PressureYAxisMinScale.Validated, ConductivityYAxisSpan.Validated, ConductivityYAxisMinScale.Validated, XAxisSpan.Validated
         Try
             Dim tb As TextBox = CType(sender, TextBox)
             If (tb.Text = "" OrElse tb.Text = "-") Then

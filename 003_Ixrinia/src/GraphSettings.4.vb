@@ -438,7 +438,7 @@ Partial Public Class GraphSettings
     ''' <summary>
     ''' The same rule: outside a copy, clearing all three apply-to-all boxes.
     ''' </summary>
-    Private Sub ConductivityBGGradientStartColor_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ConductivityBGGradientStartColor_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ConductivityBGGradientStartColor.MouseClick
         Try
             If Not SettingChanged Then
 
@@ -472,7 +472,7 @@ Partial Public Class GraphSettings
     ''' <summary>
     ''' The same rule: outside a copy, clearing all three apply-to-all boxes.
     ''' </summary>
-    Private Sub BGColor_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub BGColor_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ConductivityBGGradientEndColor.MouseClick, ConductivityBGSolidColor.MouseClick, PressureBGGradientEndcolor.MouseClick, PressureBGGradientStartColor.MouseClick, PressureBGSolidColor.MouseClick, TemperatureBGGradientEndColor.MouseClick, TemperatureBGGradientStartColor.MouseClick, TemperatureBGSolidColor.MouseClick
         Try
             If Not SettingChanged Then
 

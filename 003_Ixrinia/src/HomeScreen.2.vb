@@ -280,7 +280,7 @@ Partial Public Class HomeScreen
             Else
                 PictureBoxConduct.Visible = False
 
-                PictureBoxLevel.Dispose()
+                PictureBoxLevel.Visible = False
             End If
 
             'PictureBoxTemperature

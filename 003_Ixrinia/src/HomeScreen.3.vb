@@ -14,7 +14,7 @@ Partial Public Class HomeScreen
 
     '#Region "Events for Changing Image in Dataview"
 
-    Private Sub DataGridViewTransducer_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs)
+    Private Sub DataGridViewTransducer_CellPainting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellPaintingEventArgs) Handles DataGridViewTransducer.CellPainting
 
         Dim bHighlight As Boolean
         Dim bIsAnyChannelActive As Boolean
@@ -194,7 +194,7 @@ Partial Public Class HomeScreen
 
     End Sub
 
-    Private Sub DataGridViewTransducer_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewTransducer_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTransducer.CellValueChanged
         Try
             If e.RowIndex > -1 Then
                 If e.ColumnIndex = 0 Then
@@ -235,7 +235,7 @@ Partial Public Class HomeScreen
 
     End Sub
 
-    Private Sub DataGridViewTransducer_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DataGridViewTransducer_CurrentCellDirtyStateChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewTransducer.CurrentCellDirtyStateChanged
         Try
             'This event occurs when the Connect is Click 
             m_bUpdateHeaderAndRow = True
@@ -284,7 +284,7 @@ Partial Public Class HomeScreen
 
     '#Region "Events to Display Alarm Status"
 
-    Private Sub TimerAlarm_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TimerAlarm_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerAlarm.Tick
         ' Static locals keep their values between ticks and are shared by all rows, so every alarm
         ' blinks in step.
         Static bAlarm As Boolean = False      ' Alarm shown - or not
@@ -345,11 +345,11 @@ Partial Public Class HomeScreen
 
     End Sub
 
-    Private Sub DataGridViewTransducer_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewTransducer_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTransducer.CellClick
 
     End Sub
 
-    Private Sub DataGridViewTransducer_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs)
+    Private Sub DataGridViewTransducer_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DataGridViewTransducer.CellMouseClick
 
         Try
             ' Clicks are ignored while auto-discover is running.
@@ -537,8 +537,8 @@ Partial Public Class HomeScreen
                         '-----------------------------------------------------------------------
                         'IF Field Offset  Clicked if required then Display Field Offset Info dlg
                         If FormMain.IsTransducerConnected(e.RowIndex) _
-                        And (FormMain.Common.TransducerList(0).ModelNumber <> 285) _
-                        And (FormMain.Common.TransducerList(0).ModelNumber <> 288) Then
+                        And (FormMain.Common.TransducerList(e.RowIndex).ModelNumber <> 285) _
+                        And (FormMain.Common.TransducerList(e.RowIndex).ModelNumber <> 288) Then
 
                             FormMain.TryDisplayFieldOffsetInfo(nTransducerIndex)
                         End If
@@ -620,7 +620,10 @@ Partial Public Class HomeScreen
 
     Public Sub RePopulatedataGridviewTransducer(ByVal TotalNumber As Integer)
         ' Row i is refreshed from TransducerList(i), so the grid must have at least as many rows
-        ' as the list.
+        ' as the list. Rows beyond TotalNumber belonged to transducers no longer listed.
+        While DataGridViewTransducer.Rows.Count > TotalNumber
+            DataGridViewTransducer.Rows.RemoveAt(DataGridViewTransducer.Rows.Count - 1)
+        End While
         For i As Integer = 0 To FormMain.Common.TransducerList.Count - 1
             UpdateListView(i)
         Next
@@ -628,19 +631,19 @@ Partial Public Class HomeScreen
 
     '#Region "Events to Display Tooltip to PictureBox"
 
-    Private Sub PictureBoxAlarm_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxAlarm_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxAlarm.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxAlarm, LangDef.LoadString("AlarmWarningTxt"))
     End Sub
 
-    Private Sub PictureBoxBattery_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxBattery_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxBattery.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxBattery, LangDef.LoadString("BatteryAvailableTxt"))
     End Sub
 
-    Private Sub PictureBoxMemory_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxMemory_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxMemory.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxMemory, LangDef.LoadString("MemoryAvailableTxt"))
     End Sub
 
-    Private Sub PictureBoxTest_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxTest_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxTest.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxTest, LangDef.LoadString("ActiveTestAvailableTxt"))
     End Sub
 

@@ -153,7 +153,7 @@ Partial Public Class HomeScreen
     ''' Copies the header checkbox state into column 0 of every row. RefreshEdit pushes each value
     ''' into a cell that may be in edit mode, and Update repaints once at the end.
     ''' </summary>
-    Private Sub CheckBoxConnectAll_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub CheckBoxConnectAll_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles CheckBoxConnectAll.MouseUp
         Dim bCheckBoxConnectAll As Boolean = CheckBoxConnectAll.Checked
         Try
             For i As Integer = 0 To DataGridViewTransducer.Rows.Count - 1
@@ -168,7 +168,7 @@ Partial Public Class HomeScreen
         End Try
     End Sub
 
-    Private Sub DataGridViewTransducer_CellMouseEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewTransducer_CellMouseEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTransducer.CellMouseEnter
         Dim bActiveTest As Boolean = False
         Dim chainImage As Bitmap
         Dim TestStatus As Common.LogStatus
@@ -232,10 +232,10 @@ Partial Public Class HomeScreen
             If Not FormMain.IsAcquisitionRunning Then
 
                 ' Gives a hand cursor over actionable cells. Column 6 never gets one. Column 7
-                ' gets one only when the first list entry's model is neither 285 nor 288. Column 9
+                ' gets one only when the row's model is neither 285 nor 288. Column 9
                 ' gets one only when its cell text is non-empty.
                 If (e.ColumnIndex = 0 Or e.ColumnIndex = 1 Or e.ColumnIndex = 2 Or e.ColumnIndex = 3 Or e.ColumnIndex = 4 Or e.ColumnIndex = 5 _
-                    Or (e.ColumnIndex = 7 And (FormMain.Common.TransducerList(0).ModelNumber <> 285) And (FormMain.Common.TransducerList(0).ModelNumber <> 288)) Or e.ColumnIndex = 8 _
+                    Or (e.ColumnIndex = 7 And (FormMain.Common.TransducerList(e.RowIndex).ModelNumber <> 285) And (FormMain.Common.TransducerList(e.RowIndex).ModelNumber <> 288)) Or e.ColumnIndex = 8 _
                     Or (e.ColumnIndex = 9 AndAlso (DataGridViewTransducer.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString() <> ""))) Then
                     DataGridViewTransducer.Cursor = Cursors.Hand
                 End If
@@ -287,7 +287,7 @@ Partial Public Class HomeScreen
 
             ElseIf e.RowIndex <> -1 And e.ColumnIndex <> -1 Then
                 If (e.ColumnIndex = 0 Or e.ColumnIndex = 1 Or e.ColumnIndex = 2 Or e.ColumnIndex = 3 Or e.ColumnIndex = 4 Or e.ColumnIndex = 5 _
-                    Or (e.ColumnIndex = 7 And (FormMain.Common.TransducerList(0).ModelNumber <> 285) And (FormMain.Common.TransducerList(e.RowIndex).ModelNumber <> 288)) Or e.ColumnIndex = 8 Or (e.ColumnIndex = 9 AndAlso (DataGridViewTransducer.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString() <> ""))) Then
+                    Or (e.ColumnIndex = 7 And (FormMain.Common.TransducerList(e.RowIndex).ModelNumber <> 285) And (FormMain.Common.TransducerList(e.RowIndex).ModelNumber <> 288)) Or e.ColumnIndex = 8 Or (e.ColumnIndex = 9 AndAlso (DataGridViewTransducer.Rows(e.RowIndex).Cells(e.ColumnIndex).Value.ToString() <> ""))) Then
                     DataGridViewTransducer.Cursor = Cursors.Hand
                 End If
 
@@ -341,7 +341,7 @@ Partial Public Class HomeScreen
         End Try
     End Sub
 
-    Private Sub DataGridViewTransducer_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewTransducer_CellMouseLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTransducer.CellMouseLeave
         Dim chainImage As Bitmap
         Try
             If FormMain.IsAutoDiscoverInProgress Then
@@ -446,27 +446,27 @@ Partial Public Class HomeScreen
         Return bIsSynchonized
     End Function
 
-    Private Sub PictureBoxName_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxName_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxName.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxName, LangDef.LoadString("NameSLTxt"))
     End Sub
 
-    Private Sub PictureBoxTime_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxTime_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxTime.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxTime, LangDef.LoadString("TransducerTimeTxt"))
     End Sub
 
-    Private Sub PictureBoxLevel_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxLevel_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxLevel.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxLevel, LangDef.LoadString("LevelTxt"))
     End Sub
 
-    Private Sub PictureBoxTemperature_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PictureBoxTemperature_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxTemperature.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(PictureBoxTemperature, LangDef.LoadString("TemperatureTxt"))
     End Sub
 
-    Private Sub PictureBoxConductivity_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
-        FormMain.IxriniaToolTip.SetToolTip(PictureBoxTemperature, LangDef.LoadString("ConductivityTxt"))
+    Private Sub PictureBoxConductivity_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PictureBoxConduct.MouseEnter
+        FormMain.IxriniaToolTip.SetToolTip(PictureBoxConduct, LangDef.LoadString("ConductivityTxt"))
     End Sub
 
-    Private Sub CheckBoxConnectAll_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckBoxConnectAll_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CheckBoxConnectAll.MouseEnter
         FormMain.IxriniaToolTip.SetToolTip(CheckBoxConnectAll, LangDef.LoadString("ConnDisAllTxt"))
     End Sub
 

@@ -96,7 +96,7 @@ Partial Public Class HomeScreen
 
 #End Region
 
-    Private Sub DataGridViewTransducer_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridViewTransducer_CellLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTransducer.CellLeave
         Try
             ' Header cells report -1 and are ignored.
             If (e.RowIndex = -1) Or (e.ColumnIndex = -1) Then Exit Sub

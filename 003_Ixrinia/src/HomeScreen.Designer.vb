@@ -406,7 +406,7 @@ Partial Class HomeScreen
         DataGridViewCellStyle8.NullValue = CType(resources.GetObject("DataGridViewCellStyle11.NullValue"), Object)
         Me.Column7Broadcast.DefaultCellStyle = DataGridViewCellStyle8
         Me.Column7Broadcast.HeaderText = ""
-        Me.Column7Broadcast.MinimumWidth = 40
+        Me.Column7Broadcast.MinimumWidth = 37
         Me.Column7Broadcast.Name = "Column7Broadcast"
         Me.Column7Broadcast.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         '

@@ -21,6 +21,11 @@ Partial Public Class Test
     ''' Number of scans asked from the gage in one ReadScannedData command.
     ''' </summary>
     Private Const SCANS_PER_READ As Integer = 20
+    ''' <summary>
+    ''' Baud rate of the USB driver link that carries the logged scans when high-speed transfer
+    ''' is on in the settings.
+    ''' </summary>
+    Private Const HIGH_SPEED_BAUD_RATE As Integer = 115200
 
     ''' <summary>
     ''' Index in FormMain.Common.TransducerList of the gage shown; -1 before any is shown.
@@ -201,6 +206,13 @@ Partial Public Class Test
                 Dim nTo As Integer = Math.Min(nFrom + SCANS_PER_READ - 1, nTotalScans)
                 FormMain.nScanFrom = nFrom
                 FormMain.m_nScanTo = nTo
+                If FormMain.DormeRex1.bIsHighSpeedDataTransfer Then
+                    ' The USB driver reads the binary block whole: the address, per scan a 7-byte
+                    ' time stamp and a 4-byte value per measured parameter, then CR LF NUL.
+                    FormMain.DormeRex1.HighSpeedBaudRate = HIGH_SPEED_BAUD_RATE
+                    FormMain.DormeRex1.BytesToRead = 1 + (nTo - nFrom + 1) * (7 + 4 * FormMain.DormeRex1.iMesCounter) + 3
+                    FormMain.DormeRex1.totalBytesToRead = FormMain.DormeRex1.BytesToRead
+                End If
                 FormMain.SendNormalCommandToGetData(strAddress, Common.CommandSet.ReadScannedData, nTest.ToString(), "+" & nFrom.ToString() & "+" & (nTo - nFrom + 1).ToString(), 0, True)
                 Dim nPercent As Integer = CInt(nTo * 100 / nTotalScans)
                 ModuleProgress.Progress(nPercent)

@@ -271,7 +271,7 @@ Partial Public Class TestSetupWizard
                 Next
                 FormMain.Common.TransducerList(m_nTransducerIndex) = XducerInfo
 
-                If ComboBoxTestCode.Items.Count > 0 Then
+                If ComboBoxTestCode.Items.Count = 0 Then
                     ComboBoxTestCode.Items.Add("Test Limit Reached")
                 End If
                 If ComboBoxTestCode.Items.Count > 0 Then
@@ -465,7 +465,7 @@ Partial Public Class TestSetupWizard
                 LabelEventParam.Visible = False
             End If
 
-            LabelBroadcastNormalEnable.Text = LangDef.LoadString("BroadcastNormalEnableTxt") + " " + FormMain.Common.AutoLogParam.bBroadcastAlarmLog.ToString()
+            LabelBroadcastNormalEnable.Text = LangDef.LoadString("BroadcastNormalEnableTxt") + " " + FormMain.Common.AutoLogParam.bBroadcastNormalLog.ToString()
             LabelBroadcastAlarmEnable.Text = LangDef.LoadString("BroadcastAlarmEnableTxt") + " " + FormMain.Common.AutoLogParam.bBroadcastAlarmLog.ToString()
             LabelMemoryWrapEnable.Text = LangDef.LoadString("MemoryWrapEnableTxt") + " " + FormMain.Common.AutoLogParam.bMemoryWrap.ToString()
             ' Only the value 1 shows True; any other value shows False.
@@ -478,9 +478,9 @@ Partial Public Class TestSetupWizard
 
 
             LabelHighAlarm_PTC.Text = LangDef.LoadString("HighAlarm:Txt") + " " + FormMain.Common.AutoLogParam.LevelAlarmHi.ToString()
-            LabelLowAlarm_PTC.Text = LangDef.LoadString("LowAlarm:Txt") + " " + FormMain.Common.AutoLogParam.dConductivityAlarmLo.ToString()
-            LabelHighWarn_PTC.Text = LangDef.LoadString("HighWarn:Txt") + " " + FormMain.Common.AutoLogParam.dConductivityWarnHi.ToString()
-            LabelLowWarn_PTC.Text = LangDef.LoadString("LowWarn:Txt") + " " + FormMain.Common.AutoLogParam.dConductivityWarnLo.ToString()
+            LabelLowAlarm_PTC.Text = LangDef.LoadString("LowAlarm:Txt") + " " + FormMain.Common.AutoLogParam.LevelAlarmLo.ToString()
+            LabelHighWarn_PTC.Text = LangDef.LoadString("HighWarn:Txt") + " " + FormMain.Common.AutoLogParam.LevelWarnHi.ToString()
+            LabelLowWarn_PTC.Text = LangDef.LoadString("LowWarn:Txt") + " " + FormMain.Common.AutoLogParam.LevelWarnLo.ToString()
         Catch Exp As Exception
             FormMain.LogExceptionInfo(Exp)
         End Try

@@ -155,10 +155,10 @@ Partial Public Class TestSetupWizard
 
             strTestCodeSelectedVal = ComboBoxTestCode.SelectedItem
             ComboBoxTestCode.Items.Clear()
-            ComboBoxTransducer.SelectedIndex = 0
             ' Set before the index change below so that ComboBoxTransducer_SelectedIndexChanged
             ' ignores it and does not reset the test setup.
             m_bChangeTransducerNameCheckBox = True
+            ComboBoxTransducer.SelectedIndex = 0
             ConnectedTransCount = 0
             k = 0
             For CheckBoxCount = 0 To ConnectedTransducer - 1
@@ -179,7 +179,7 @@ Partial Public Class TestSetupWizard
                                 ComboBoxTestCode.Items.Add("T" + (i + 1).ToString)
                             End If
                         Next
-                        ComboBoxTransducer.SelectedIndex = CheckBoxCount
+                        ComboBoxTransducer.SelectedIndex = ConnectedTransCount
                         flag = True
                         ' Only the first checked transducer can add this entry, and later removals
                         ' can still leave the list empty.

@@ -16,7 +16,9 @@
 ' Firmware upgrade: "XRBL" starts the boot loader, which sends "^", answers "@&$!" with "~",
 ' each valid Intel HEX record with "~" (a record with a bad checksum gets no answer) and the
 ' end-of-file record with "@", then restarts with "^". The version is the three characters after
-' "VER" in the loaded image; a boot loader left idle for 3 s restarts the old firmware.
+' "VER" in the loaded image; a boot loader left idle for 3 s restarts the old firmware. A gage given
+' as ADDRESS:MODEL:boot starts in its boot loader, as one reset with no working firmware: it answers
+' no command and sends "^" after each 2 s without a byte, for the emergency upgrade.
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
@@ -102,6 +104,7 @@ Module Program
         For Each spec As String In If(args.Length > 1, args.Skip(1), {"0", "1"})
             Gages.Add(New Gage(spec))
         Next
+        BootGage = Gages.Find(Function(g) g.Boot)
         Console.Error.WriteLine("gages " & String.Join(" ", Gages.Select(Function(g) g.Addr & ":" & g.Model)) & " on " & args(0))
         For Each work As ThreadStart In New ThreadStart() {AddressOf Sender, AddressOf Ticker}
             Dim worker As New Thread(work) With {.IsBackground = True}
@@ -161,7 +164,9 @@ Module Program
         While True
             Thread.Sleep(200)
             SyncLock Gate
-                If BootGage IsNot Nothing AndAlso (Date.Now - BootLastByte).TotalSeconds > 3 Then
+                If BootGage IsNot Nothing AndAlso BootGage.Boot Then
+                    If (Date.Now - BootLastByte).TotalSeconds > 2 Then BootLastByte = Date.Now : Send(0, {AscW("^"c)})
+                ElseIf BootGage IsNot Nothing AndAlso (Date.Now - BootLastByte).TotalSeconds > 3 Then
                     Console.Error.WriteLine("boot loader idle: old firmware " & BootGage.Firmware & " restarts")
                     BootGage = Nothing
                     Send(0, {AscW("^"c)})
@@ -296,6 +301,7 @@ Module Program
                 Dim m As Match = Regex.Match(image, "VER([ -~]{3})")
                 If m.Success Then BootGage.Firmware = m.Groups(1).Value
                 Console.Error.WriteLine("firmware " & BootGage.Firmware & " loaded")
+                BootGage.Boot = False
                 BootGage = Nothing
                 Send(20, {AscW("@"c)})
                 Send(1000, {AscW("^"c)})
@@ -413,7 +419,7 @@ Class Gage
     Public Slope As Double = 2.3073
     Public Offset, FieldOffset As Double
     Public Gravity As Double = 9.80665
-    Public Toc, Locked As Boolean
+    Public Toc, Locked, Boot As Boolean
     Public ClockOffset As TimeSpan
     Public BatteryType As Integer = 2
     Public BatteryCapacity As Double = 19
@@ -429,6 +435,7 @@ Class Gage
     Sub New(spec As String)
         Addr = spec.Substring(0, 1).ToUpperInvariant()
         Model = If(spec.Contains(":"), spec.Split(":"c)(1), "555")
+        Boot = spec.EndsWith(":boot")
         Serial = 240100 + Convert.ToInt32(Addr, 16)
         Locked = True
         BatteryInstalled = Date.Now.Date.AddDays(-60)

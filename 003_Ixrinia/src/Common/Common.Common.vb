@@ -67,9 +67,10 @@ Namespace Common
         Public Shared m_strDataAcqInterval As String = "900"
         Public Shared m_bContAutoDisc As Boolean
         ''' <summary>
-        ''' How many transducers a discovery looks for, 1 to 16.
+        ''' How many transducers a discovery looks for, 1 to 16. Until the settings file says
+        ''' otherwise, two, as DormeRex.DiscoverTransducers itself takes by default.
         ''' </summary>
-        Public Shared m_nNoTransToAutoDiscover As Integer = 1
+        Public Shared m_nNoTransToAutoDiscover As Integer = 2
         Public Shared m_bGlobalUnitChecked As Boolean
         Public Shared m_strGlobalLevelUnit As String = ""
         Public Shared m_strGlobalTempUnit As String = ""
