@@ -1097,46 +1097,39 @@ Partial Public Class FormMain
     ''' (Transducer_ConductivityMouseEnter/Leave).
     ''' </summary>
     Private Sub Transducer_LevelMouseEnter(ByVal TransducerID As Integer)
-        Try
-            TransducerControls(TransducerID).Pressure.BackColor = Color.Transparent
-            HomeScreen.SetBackgroundImage(TransducerControls(TransducerID).Pressure, My.Resources.TransducerLevel, True)
-            TransducerControls(TransducerID).Pressure.BackgroundImageLayout = ImageLayout.Stretch
-            TransducerControls(TransducerID).Pressure.Cursor = Cursors.Hand
-            IxriniaToolTip.SetToolTip(TransducerControls(TransducerID).Pressure, If(IsAcquisitionRunning, LangDef.LoadString("FirstStopAcquisitionthen"), "") & LangDef.LoadString("ConfigureFieldOffsetTxt"))
-        Catch ex As Exception
-            LogExceptionInfo(ex)
-        End Try
+        Transducer_ValueMouseEnter(TransducerControls(TransducerID).Pressure, "ConfigureFieldOffsetTxt")
     End Sub
 
     Private Sub Transducer_LevelMouseLeave(ByVal TransducerID As Integer)
-        Try
-            If (Not TransducerControls(TransducerID).Pressure.BackgroundImage Is Nothing) Then
-                TransducerControls(TransducerID).Pressure.BackgroundImage.Dispose()
-            End If
-            TransducerControls(TransducerID).Pressure.BackgroundImage = Nothing
-        Catch ex As Exception
-            LogExceptionInfo(ex)
-        End Try
+        Transducer_ValueMouseLeave(TransducerControls(TransducerID).Pressure)
     End Sub
 
     Private Sub Transducer_TempMouseEnter(ByVal TransducerID As Integer)
+        Transducer_ValueMouseEnter(TransducerControls(TransducerID).Temperature, "ChangeTemperatureTxt")
+    End Sub
+
+    Private Sub Transducer_TempMouseLeave(ByVal TransducerID As Integer)
+        Transducer_ValueMouseLeave(TransducerControls(TransducerID).Temperature)
+    End Sub
+
+    Private Sub Transducer_ValueMouseEnter(ByVal LabelValue As Label, ByVal strToolTipKey As String)
         Try
-            TransducerControls(TransducerID).Temperature.BackColor = Color.Transparent
-            HomeScreen.SetBackgroundImage(TransducerControls(TransducerID).Temperature, My.Resources.TransducerLevel, True)
-            TransducerControls(TransducerID).Temperature.BackgroundImageLayout = ImageLayout.Stretch
-            TransducerControls(TransducerID).Temperature.Cursor = Cursors.Hand
-            IxriniaToolTip.SetToolTip(TransducerControls(TransducerID).Temperature, If(IsAcquisitionRunning, LangDef.LoadString("FirstStopAcquisitionthen"), "") & LangDef.LoadString("ChangeTemperatureTxt"))
+            LabelValue.BackColor = Color.Transparent
+            HomeScreen.SetBackgroundImage(LabelValue, My.Resources.TransducerLevel, True)
+            LabelValue.BackgroundImageLayout = ImageLayout.Stretch
+            LabelValue.Cursor = Cursors.Hand
+            IxriniaToolTip.SetToolTip(LabelValue, If(IsAcquisitionRunning, LangDef.LoadString("FirstStopAcquisitionthen"), "") & LangDef.LoadString(strToolTipKey))
         Catch ex As Exception
             LogExceptionInfo(ex)
         End Try
     End Sub
 
-    Private Sub Transducer_TempMouseLeave(ByVal TransducerID As Integer)
+    Private Sub Transducer_ValueMouseLeave(ByVal LabelValue As Label)
         Try
-            If (Not TransducerControls(TransducerID).Temperature.BackgroundImage Is Nothing) Then
-                TransducerControls(TransducerID).Temperature.BackgroundImage.Dispose()
+            If (Not LabelValue.BackgroundImage Is Nothing) Then
+                LabelValue.BackgroundImage.Dispose()
             End If
-            TransducerControls(TransducerID).Temperature.BackgroundImage = Nothing
+            LabelValue.BackgroundImage = Nothing
         Catch ex As Exception
             LogExceptionInfo(ex)
         End Try

@@ -8,35 +8,19 @@ Imports System.Reflection
 ''' update from a server folder.
 ''' </summary>
 Public Class FileAndUpdateTests
-    Implements IClassFixture(Of FileAndUpdateTests.Program), IDisposable
-
-    ''' <summary>The program, started from its defaults, as the fixture of these tests.</summary>
-    Public Class Program
-        Inherits RunningProgram
-        Public Sub New()
-            MyBase.New(False)
-        End Sub
-    End Class
+    Implements IClassFixture(Of RunningProgram), IDisposable
 
     Private ReadOnly p As RunningProgram
     Private ReadOnly Dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "fileandupdate" & Guid.NewGuid().ToString("N"))).FullName
 
-    Public Sub New(ByVal program As Program)
+    Public Sub New(ByVal program As RunningProgram)
         p = program
         ' A program run before in this process (the helper runs one per test class) leaves behind
-        ' its wait dialog, on a thread that has ended, which message boxes take as their owner; and,
-        ' under Mono, the one control through which every WinForms synchronization context posts
-        ' (BackgroundWorker completions), made on that program's thread.
+        ' its wait dialog, on a thread that has ended, which message boxes take as their owner.
         p.OnUI(Function()
                    For Each frmLeft As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.InvokeRequired).ToArray()
                        frmLeft.Dispose()
                    Next
-                   Dim fiPost As FieldInfo = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static)
-                   If fiPost IsNot Nothing AndAlso CType(fiPost.GetValue(Nothing), Control).InvokeRequired Then
-                       Dim ctlPost As New Control()
-                       ctlPost.CreateControl()
-                       fiPost.SetValue(Nothing, ctlPost)
-                   End If
                    Return True
                End Function)
         ' The first discovery ends on the home screen; the screens are opened after it.

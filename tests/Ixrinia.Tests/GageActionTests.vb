@@ -258,7 +258,8 @@ Public Class GageActionTests
                 End Sub)
             Run(Sub() Main.SendMCommandsForLTCData(True, False))
             Assert.Equal(If(bList, TemperatureUnit.Centigrade, TemperatureUnit.Fahrenheit), CType(Gage(0).Temperature.Unit, TemperatureUnit))
-            Assert.InRange(Gage(0).Temperature.Value - If(bList, dCelsius, dCelsius * 9 / 5 + 32), -2, 2)
+            ' The stand-in's temperature drifts by up to 0.03 degC a second; C and F stay about 45 apart.
+            Assert.InRange(Gage(0).Temperature.Value - If(bList, dCelsius, dCelsius * 9 / 5 + 32), -5, 5)
         Next
     End Sub
 

@@ -1,4 +1,5 @@
 Imports System.Linq
+Imports System.Reflection
 Imports System.Threading
 
 ''' <summary>
@@ -18,12 +19,17 @@ Public Class RunningProgram
     ''' <summary>A control of the UI thread that outlives its forms, to reach that thread.</summary>
     Private UI As Control
 
+    ''' <summary>Starts the program from its defaults, e.g. as the fixture of a test class.</summary>
+    Public Sub New()
+        Me.New(False)
+    End Sub
+
     ''' <summary>
     ''' Starts the program from its defaults (no settings file left in its folder by an earlier
     ''' run, unless bKeepSettings: a start that reads what the last close saved), its discovery
     ''' looking for as many transducers as the stand-in has (two by default).
     ''' </summary>
-    Public Sub New(Optional ByVal bKeepSettings As Boolean = False)
+    Friend Sub New(ByVal bKeepSettings As Boolean)
         Dim created As New ManualResetEvent(False)
         If Not bKeepSettings Then IO.File.Delete(IO.Path.Combine(Application.StartupPath, "InitialFormSettings.bin"))
         Ixrinia.Common.Common.m_nNoTransToAutoDiscover = Addresses.Length
@@ -31,6 +37,11 @@ Public Class RunningProgram
                                   Dim bClosed As Boolean = False
                                   UI = New Control()
                                   UI.CreateControl()
+                                  ' Under Mono every WinForms synchronization context posts (BackgroundWorker
+                                  ' completions) through one control, made on the thread of the first program
+                                  ' run in this process: each program here takes it on its own thread.
+                                  Dim fiPost As FieldInfo = GetType(WindowsFormsSynchronizationContext).GetField("invoke_control", BindingFlags.NonPublic Or BindingFlags.Static)
+                                  If fiPost IsNot Nothing Then fiPost.SetValue(Nothing, UI)
                                   Form = Ixrinia.My.MyProject.Forms.FormMain
                                   AddHandler Form.FormClosed, Sub() bClosed = True
                                   created.Set()
