@@ -217,6 +217,7 @@ Public Class FileAndUpdateTests
         File.WriteAllText(Path.Combine(strFW, strFWName), ":00000001FF")
         CheckForUpdate(strServer)
         Assert.Equal("Software Update Version 10.0.1", p.OnUI(Function() If(p.Form.NotifyIconSwUpdate.Visible, p.Form.NotifyIconSwUpdate.BalloonTipText, "no icon")))
+        Assert.True(p.OnUI(Function() p.Form.NotifyIconSwUpdate.Icon IsNot Nothing), "the notify icon has no image, so the tray shows nothing to click")
 
         p.OnUI(Function() p.Form.BeginInvoke(New Action(Sub() GetType(NotifyIcon).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.Form.NotifyIconSwUpdate, {EventArgs.Empty}))) IsNot Nothing)
         Dim dlg As Ixrinia.DownloadSWUpdate = Nothing
