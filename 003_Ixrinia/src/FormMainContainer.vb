@@ -54,6 +54,7 @@ Partial Public Class FormMainContainer
 
             ' Hosted forms are closed first. Clear only detaches controls and does not close them.
             Me.Controls.Clear()
+            Me.Hide()
 
         Catch ex As Exception
             FormMain.LogExceptionInfo(ex)
@@ -72,9 +73,11 @@ Partial Public Class FormMainContainer
         Dim fScaleX As Double = (FormMain.PanelCenter.Width / 771) * FormMain.Common.m_DPIFactor
         Dim fScaleY As Double = (FormMain.PanelCenter.Height / 415) * FormMain.Common.m_DPIFactor
         Try
-            ' A form loads when it joins the shown container. The first time, the container goes
-            ' into the main window first, so that the form loads before the layout below.
-            If Me.Parent Is Nothing Then
+            ' A form loads when it joins the shown container. The first time, and after
+            ' ClearContainer hid it (an emptied container would stay above the home screen and
+            ' take its clicks), the container goes into the main window first, so that the form
+            ' loads before the layout below.
+            If Me.Parent Is Nothing OrElse Not Me.Visible Then
                 AddContainerToMainWindow()
             End If
             Me.Size = frm.Size

@@ -155,7 +155,8 @@ Public Class ToolsTests
                        Return True
                    End Function)
             Dim lstAfter As List(Of Transducer) = P.OnUI(Function() New List(Of Transducer)(Ixrinia.Common.Common.TransducerList))
-            Assert.True(P.OnUI(Function() ToolsUse.Screens.HomeScreen.Visible AndAlso Not ToolsUse.Hosts(frm)))
+            ' Back home, the emptied container is hidden: above the home screen it would take the meters' clicks.
+            Assert.True(P.OnUI(Function() ToolsUse.Screens.HomeScreen.Visible AndAlso Not ToolsUse.Hosts(frm) AndAlso Not ToolsUse.Screens.FormMainContainer.Visible))
             Assert.All(lstAfter, Sub(t)
                                      Assert.Equal({LevelUnit.kPa, 2, TemperatureUnit.Fahrenheit}, {t.Pressure.Unit, t.Pressure.Precision, t.Temperature.Unit})
                                      ' The stand-in's gages stand at 9 to 13 psi, i.e. 62 to 90 kPa.
