@@ -23,6 +23,8 @@ Partial Class FormEditTransducer
         Me.TextBoxName = New System.Windows.Forms.TextBox
         Me.LabelAddress = New System.Windows.Forms.Label
         Me.ComboBoxAddress = New System.Windows.Forms.ComboBox
+        Me.LabelSite = New System.Windows.Forms.Label
+        Me.ComboBoxSite = New System.Windows.Forms.ComboBox
         Me.ButtonSave = New System.Windows.Forms.Button
         Me.ButtonCancel = New System.Windows.Forms.Button
         Me.SuspendLayout()
@@ -59,21 +61,37 @@ Partial Class FormEditTransducer
         Me.ComboBoxAddress.Size = New System.Drawing.Size(60, 22)
         Me.ComboBoxAddress.TabIndex = 3
         '
+        'LabelSite
+        '
+        Me.LabelSite.Location = New System.Drawing.Point(12, 79)
+        Me.LabelSite.Name = "LabelSite"
+        Me.LabelSite.Size = New System.Drawing.Size(100, 20)
+        Me.LabelSite.TabIndex = 4
+        Me.LabelSite.Text = "Site"
+        '
+        'ComboBoxSite
+        '
+        Me.ComboBoxSite.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBoxSite.Location = New System.Drawing.Point(118, 76)
+        Me.ComboBoxSite.Name = "ComboBoxSite"
+        Me.ComboBoxSite.Size = New System.Drawing.Size(150, 22)
+        Me.ComboBoxSite.TabIndex = 5
+        '
         'ButtonSave
         '
-        Me.ButtonSave.Location = New System.Drawing.Point(92, 82)
+        Me.ButtonSave.Location = New System.Drawing.Point(92, 114)
         Me.ButtonSave.Name = "ButtonSave"
         Me.ButtonSave.Size = New System.Drawing.Size(83, 29)
-        Me.ButtonSave.TabIndex = 4
+        Me.ButtonSave.TabIndex = 6
         Me.ButtonSave.Text = "Save"
         Me.ButtonSave.UseVisualStyleBackColor = True
         '
         'ButtonCancel
         '
-        Me.ButtonCancel.Location = New System.Drawing.Point(185, 82)
+        Me.ButtonCancel.Location = New System.Drawing.Point(185, 114)
         Me.ButtonCancel.Name = "ButtonCancel"
         Me.ButtonCancel.Size = New System.Drawing.Size(83, 29)
-        Me.ButtonCancel.TabIndex = 5
+        Me.ButtonCancel.TabIndex = 7
         Me.ButtonCancel.Text = "Cancel"
         Me.ButtonCancel.UseVisualStyleBackColor = True
         '
@@ -84,11 +102,13 @@ Partial Class FormEditTransducer
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.LightSkyBlue
         Me.CancelButton = Me.ButtonCancel
-        Me.ClientSize = New System.Drawing.Size(280, 123)
+        Me.ClientSize = New System.Drawing.Size(280, 155)
         Me.Controls.Add(Me.LabelName)
         Me.Controls.Add(Me.TextBoxName)
         Me.Controls.Add(Me.LabelAddress)
         Me.Controls.Add(Me.ComboBoxAddress)
+        Me.Controls.Add(Me.LabelSite)
+        Me.Controls.Add(Me.ComboBoxSite)
         Me.Controls.Add(Me.ButtonSave)
         Me.Controls.Add(Me.ButtonCancel)
         Me.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -105,6 +125,8 @@ Partial Class FormEditTransducer
     Friend WithEvents TextBoxName As System.Windows.Forms.TextBox
     Friend WithEvents LabelAddress As System.Windows.Forms.Label
     Friend WithEvents ComboBoxAddress As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelSite As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxSite As System.Windows.Forms.ComboBox
     Friend WithEvents ButtonSave As System.Windows.Forms.Button
     Friend WithEvents ButtonCancel As System.Windows.Forms.Button
 End Class

@@ -1,8 +1,8 @@
 ''' <summary>
-''' Renames a transducer or changes its bus address. FormMain sets m_nTransducerIndex before
-''' showing it. A new address is sent with the A command ("0A5!"); the ChangeAddress reply
-''' stores it in FormMain.Common.TransducerList. An empty name or an address that another
-''' listed transducer already uses is refused.
+''' Renames a transducer, changes its bus address or puts it in a site of Sites.xml. FormMain sets
+''' m_nTransducerIndex before showing it. A new address is sent with the A command ("0A5!"); the
+''' ChangeAddress reply stores it in FormMain.Common.TransducerList. An empty name or an address
+''' that another listed transducer already uses is refused.
 ''' </summary>
 Public Class FormEditTransducer
 
@@ -12,6 +12,7 @@ Public Class FormEditTransducer
         Try
             Me.Text = LangDef.LoadString("EditTxt")
             LabelName.Text = LangDef.LoadString("TransducerNameTxt")
+            LabelSite.Text = LangDef.LoadString("SiteTxt")
             ButtonSave.Text = LangDef.LoadString("Save")
             ButtonCancel.Text = LangDef.LoadString("CancelTxt")
 
@@ -32,6 +33,13 @@ Public Class FormEditTransducer
             End If
             TextBoxName.Text = FormMain.Common.TransducerList(m_nTransducerIndex).TransducerName
             ComboBoxAddress.SelectedItem = FormMain.Common.TransducerList(m_nTransducerIndex).TransducerAddress
+            ' The sites of Sites.xml, after an empty item for none.
+            ComboBoxSite.Items.Clear()
+            ComboBoxSite.Items.Add("")
+            For Each stcSite As Common.SiteInfo In FormMain.Common.m_astcSiteInfoCollection
+                ComboBoxSite.Items.Add(stcSite.m_strName)
+            Next
+            ComboBoxSite.SelectedItem = FormMain.Common.TransducerList(m_nTransducerIndex).SiteName
         Catch ex As Exception
             FormMain.LogExceptionInfo(ex)
         End Try
@@ -65,10 +73,11 @@ Public Class FormEditTransducer
                 FormMain.AddToLog(objTransducer.TransducerName & " address " & objTransducer.TransducerAddress & " -> " & strAddress)
             End If
 
-            If strName <> objTransducer.TransducerName Then
+            If strName <> objTransducer.TransducerName OrElse ComboBoxSite.Text <> objTransducer.SiteName Then
                 ' The list entry is read again, since the address reply may have replaced it.
                 objTransducer = FormMain.Common.TransducerList(m_nTransducerIndex)
                 objTransducer.TransducerName = strName
+                objTransducer.SiteName = ComboBoxSite.Text
                 FormMain.Common.TransducerList(m_nTransducerIndex) = objTransducer
 
                 ' The meter title exists only while fewer than five transducers are listed.

@@ -188,7 +188,8 @@ Public Class ToolsTests
 
     ''' <summary>
     ''' The site read at start shows beside gage 0's name and in the list; a site is added and one
-    ''' edited; View lists gage 0 under its site; Delete takes the site off the gage and both files.
+    ''' edited; View lists gage 0 under its site, and gage 1 under the site chosen on its Edit screen;
+    ''' Delete takes the site off the gage and both files.
     ''' </summary>
     <Fact>
     Public Sub Sites_ListAddEditViewDelete_KeptInTheirFiles()
@@ -209,12 +210,24 @@ Public Class ToolsTests
         Assert.Equal({"North Well/Field 4", "South Pond/"}, astrRows)
         Assert.Contains("<Location>Field 4</Location>", File.ReadAllText(Path.Combine(ToolsUse.Dir, "Sites.xml")))
 
-        Dim astrView As String() = P.OnUI(Function()
-                                              ToolsUse.Raise(Sites(), "OnCellClick", New DataGridViewCellEventArgs(10, 0))
-                                              Dim grid As DataGridView = ToolsUse.Screens.FormSiteTransducer.DataGridViewTransducers
-                                              Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "/" & CStr(r.Cells(1).Value)).ToArray()
-                                          End Function)
-        Assert.Equal({P.OnUI(Function() Ixrinia.Common.Common.TransducerList(0).TransducerSerialNumber) & "/Pump"}, astrView)
+        Dim View As Func(Of Integer, String()) = Function(nRow) P.OnUI(Function()
+                                                                           ToolsUse.Raise(Sites(), "OnCellClick", New DataGridViewCellEventArgs(10, nRow))
+                                                                           Dim grid As DataGridView = ToolsUse.Screens.FormSiteTransducer.DataGridViewTransducers
+                                                                           Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value) & "/" & CStr(r.Cells(1).Value)).ToArray()
+                                                                       End Function)
+        Assert.Equal({P.OnUI(Function() Ixrinia.Common.Common.TransducerList(0).TransducerSerialNumber) & "/Pump"}, View(0))
+
+        ' Gage 1 is put in South Pond on its Edit screen, as its menu item opens it.
+        Dim strGage1 As String = P.OnUI(Function()
+                                            Dim frm As Ixrinia.FormEditTransducer = ToolsUse.Screens.FormEditTransducer
+                                            frm.m_nTransducerIndex = 1
+                                            frm.Show()
+                                            frm.ComboBoxSite.SelectedItem = "South Pond"
+                                            frm.ButtonSave.PerformClick()
+                                            ToolsUse.Tab(P, 3)
+                                            Return Ixrinia.Common.Common.TransducerList(1).TransducerSerialNumber & "/" & Ixrinia.Common.Common.TransducerList(1).TransducerName
+                                        End Function)
+        Assert.Equal({strGage1}, View(1))
 
         Dim strTitle As String = P.OnUI(Function()
                                             ToolsUse.Tab(P, 3)
