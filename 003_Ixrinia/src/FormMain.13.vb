@@ -698,7 +698,7 @@ Partial Public Class FormMain
 
             ' A plot is shown when the file has values for it.
             PanelGraphControl.Visible = True
-            PanelGraphControl.BringToFront()
+            Graph.PlaceGraphPanel()
             Graph.VisibleTransducerNo = 0
             For nPlot As Integer = 0 To 2
                 Dim bData As Boolean = False

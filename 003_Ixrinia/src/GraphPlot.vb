@@ -68,13 +68,7 @@ Public Class GraphPlot
     ' Showing Graph Plot
     Public Sub ShowGraphPlot(Optional ByVal bAutoLogFile = True)
         FormMain.PanelGraphControl.Visible = True
-        ' Placed again in the centre panel, over the home screen: where the home screen does not
-        ' let what lies beneath show through (WS_EX_TRANSPARENT), and where the panel's window was
-        ' left outside the centre panel's (Mono, after the home screen form joined the panel).
-        ' ShowCurrentView brings the home screen back to the front.
-        FormMain.PanelCenter.Controls.Remove(FormMain.PanelGraphControl)
-        FormMain.PanelCenter.Controls.Add(FormMain.PanelGraphControl)
-        FormMain.PanelGraphControl.BringToFront()
+        PlaceGraphPanel()
         Dim GraphNo As Integer
         Dim bFirstTime As Boolean
         Dim yMax, yMin As Double
@@ -187,6 +181,18 @@ Public Class GraphPlot
         End Try
     End Sub
 
+
+    ''' <summary>
+    ''' Places the graph panel again in the centre panel, over the home screen: where the home screen
+    ''' does not let what lies beneath show through (WS_EX_TRANSPARENT), and where the panel's window
+    ''' was left outside the centre panel's (Mono, after the home screen form joined the panel), for the
+    ''' live graph and the graph view of a file. ShowCurrentView brings the home screen back to the front.
+    ''' </summary>
+    Public Sub PlaceGraphPanel()
+        FormMain.PanelCenter.Controls.Remove(FormMain.PanelGraphControl)
+        FormMain.PanelCenter.Controls.Add(FormMain.PanelGraphControl)
+        FormMain.PanelGraphControl.BringToFront()
+    End Sub
 
     ' Hiding all the Graph Plot
     Public Sub HideGraph()
