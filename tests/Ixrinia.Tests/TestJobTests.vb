@@ -301,6 +301,9 @@ Public Class TestJobTests
 
         Ask(Sub() Main.GraphToolStripMenuItem.PerformClick(), strFile)
         Assert.Equal({2, 2, 0}, P.OnUI(Function() Main.Graph.GraphControlList.Select(Function(g) g.Channel(Main.Graph.FileLogChannelList.Single()).Count).ToArray()))
+        ' On a fresh program the panel's window lies in the centre panel's, where the screen shows it.
+        Assert.True(P.OnUI(Function() Main.PanelGraphControl.Visible AndAlso Main.PanelGraphControl.Parent Is Main.PanelCenter))
+        Assert.Equal(P.OnUI(Function() Main.PanelCenter.PointToScreen(Main.PanelGraphControl.Location)), P.OnUI(Function() Main.PanelGraphControl.PointToScreen(Drawing.Point.Empty)))
         File.Delete(strFile)
     End Sub
 
