@@ -1761,7 +1761,7 @@ Partial Public Class DormeRex
                         If intBytesToRead > 0 Then
                             ' Here previousCount is the byte count of this read, not a loop
                             ' counter. The states below zero it once they have used the message.
-                            previousCount = m_SerialPort.Read(m_byteData, 0, intBytesToRead)
+                            previousCount = m_SerialPort.Read(m_byteData, 0, Math.Min(intBytesToRead, m_byteData.Length))
                             msgRx = System.Text.Encoding.ASCII.GetString(m_byteData, 0, previousCount)
                             Trace.WriteLine("Recv. Msg -> " & msgRx)
                         End If
