@@ -276,9 +276,11 @@ Public Class EmergencyUpgradeTests
             Using prog As New RunningProgram()
                 Assert.True(prog.WaitUntilOnUI(Function() prog.Form.Formload AndAlso Not prog.Form.FirstAutoDiscoverTimer.Enabled AndAlso Not prog.Form.IsAutoDiscoverInProgress, 60))
                 ' As when the user starts it minutes later: the boot loader's "^" prompts fill more
-                ' than the firmware loop's 11-byte receive buffer.
+                ' than the firmware loop's 11-byte receive buffer. (Not when a prompt came just
+                ' after one of the discovery's broadcasts: taken for an answer, it lets the
+                ' receive loop read the prompts as they come, and none wait.)
                 Dim port As IO.Ports.SerialPort = CType(GetType(DormeRex.DormeRex).GetField("m_SerialPort", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(prog.Form.DormeRex1), IO.Ports.SerialPort)
-                Assert.True(prog.WaitUntilOnUI(Function() port.BytesToRead > 11, 60))
+                prog.WaitUntilOnUI(Function() port.BytesToRead > 11, 60)
                 Dim frm As Ixrinia.FormFwSwUpgrade = prog.OnUI(Function()
                                                                     prog.Form.SystemToolStripMenuItem.PerformClick()
                                                                     Return Ixrinia.My.MyProject.Forms.FormFwSwUpgrade

@@ -225,7 +225,8 @@ Public Class TestJobTests
         Dim wizard As Ixrinia.TestSetupWizard = P.OnUI(Function() Ixrinia.My.MyProject.Forms.TestSetupWizard)
         Assert.Equal({"T2", "Well B", "True"}, P.OnUI(Function() {wizard.ComboBoxTestCode.Text, wizard.TextBoxTestName.Text, wizard.ButtonEndActiveTest.Enabled.ToString()}))
         Ask(Sub() wizard.ButtonEndActiveTest.PerformClick(), "OK")
-        Assert.Equal(LogStatus.Done, Gage(1)(1).TestStatus)
+        ' While a reading is under way the stop is queued and sent after it.
+        Assert.True(P.WaitUntilOnUI(Function() Main.Common.TransducerList(1)(1).TestStatus = LogStatus.Done, 30))
         Assert.True(P.OnUI(Function() wizard.IxriniaGroupBoxSummary.Visible))
         Assert.EndsWith("T2-Well B", P.OnUI(Function() wizard.LabelLogNameSummary.Text))
 
