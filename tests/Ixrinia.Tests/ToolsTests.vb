@@ -75,6 +75,8 @@ Public Class ToolsUse
         Using p As RunningProgram = Start(bKeepSettings)
             Assert.True(If(bLoadOnly, p.WaitUntilOnUI(Function() p.Form.Formload, 30), Ready(p)))
             act(p)
+            ' A discovery left running would go on after the close and take the next program's replies.
+            If bLoadOnly Then p.WaitUntilOnUI(Function() Not Answer(False) AndAlso Not p.Form.FirstAutoDiscoverTimer.Enabled AndAlso Not p.Form.IsAutoDiscoverInProgress, 120)
         End Using
     End Sub
 
