@@ -105,7 +105,7 @@ Partial Public Class FormMain
             Dim m_strInstallFile As String = ""
             ' Dir$ gives the first matching file name, or an empty string when no .msi is present;
             ' only the presence of a package is tested here.
-            m_strInstallFile = Dir$(Application.StartupPath & "\update\Software Update\*.msi")
+            m_strInstallFile = Dir$(Application.StartupPath & "\Update\Software Update\*.msi")
             If m_strInstallFile <> "" Then
                 If FormMessage.ShowMessageBox(LangDef.LoadString("SwUpdateConfirmationTxt"), LangDef.LoadString("InstallUpdateTxt"), LangDef.LoadString("YesTxt"), LangDef.LoadString("NoTxt"), True, "") = DialogResult.OK Then
                     ' The updater starts only on an OK answer and runs on its own, while this form
