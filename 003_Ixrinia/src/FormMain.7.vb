@@ -73,6 +73,7 @@ Partial Public Class FormMain
             ' culture is logged above for number and date handling elsewhere in the exchange.
             Dim strCommand As String = "2000/01/01_00:00:00"
             'Set End Time to  "sampe as startup time"
+            m_nCurrTestNumber = TestNumber 'The EndTime reply is filed under this test
             SendNormalCommandToSetData(Me.Common.TransducerList(TransducerID).TransducerAddress, CommandSet.DisableTest, "", "")
             SendNormalCommandToSetData(Me.Common.TransducerList(TransducerID).TransducerAddress, CommandSet.EndTime, TestNumber.ToString(), strCommand)
 

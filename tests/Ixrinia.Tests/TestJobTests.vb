@@ -234,6 +234,13 @@ Public Class TestJobTests
         Assert.StartsWith("T3,", m_strAsked)
         Assert.DoesNotContain("T2", m_strAsked.Split(","c))
         Assert.Equal({"T3"}, P.OnUI(Function() wizard.ComboBoxTestCode.Items.Cast(Of String)().ToArray()))
+
+        ' End Test on the Test screen after the edit of T2: the gage's end time is filed under T1.
+        Arrange(1, 1, "Well A", Nothing, "")
+        ClickMeter(1, Function(m) m.Log)
+        test = SelectTest(1)
+        Ask(Sub() test.ButtonEndTest.PerformClick(), "OK")
+        Assert.True(P.WaitUntilOnUI(Function() Main.Common.TransducerList(1)(0).EndTime = "2000/01/01_00:00:00", 30), Gage(1)(0).EndTime)
     End Sub
 
     <Fact>
