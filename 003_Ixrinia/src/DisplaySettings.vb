@@ -136,6 +136,7 @@ Private Structure DEVMODE
     Public Function SetResolution(ByVal Width As Integer, ByVal Height As Integer, ByVal BitsPerPixel As Short) As Boolean
 
         Dim stcDevMode As New DEVMODE
+        stcDevMode.dmSize = CShort(Marshal.SizeOf(stcDevMode))
         If Not EnumDisplaySettings(Nothing, 0, stcDevMode) Then
             Return False
         End If
@@ -183,6 +184,7 @@ Private Structure DEVMODE
         Try
             ' Mode -1 returns the current settings. Only modes with the same bit depth, frequency
             ' and dmScale are considered below.
+            stcCurrentMode.dmSize = CShort(Marshal.SizeOf(stcCurrentMode))
             EnumDisplaySettings(Nothing, -1, stcCurrentMode)
 
             nBpp = stcCurrentMode.dmBitsPerPel
@@ -265,12 +267,13 @@ Private Structure DEVMODE
                 Dim dwResTemp As Integer = 0
                 Dim dwResHTemp As Integer = 0
                 dwResTemp = dwResolution(0, 0)
-                dwResHTemp = dwResolution(0, 1)
-                ' Scans only the rows sharing the smallest width and keeps the smallest height of
-                ' at least 768. Example: rows (1280,1024), (1280,800), (1360,768) yield 1280 x
-                ' 800. If no mode was stored, every row holds 9999 and that becomes the result.
+                dwResHTemp = 9999
+                ' Scans only the rows sharing the smallest width that has a height of at least 768,
+                ' and keeps the smallest such height. Example: rows (1280,1024), (1280,800),
+                ' (1360,768) yield 1280 x 800. If no mode was stored, every row holds 9999 and
+                ' that becomes the result.
                 For i = 0 To 50
-                    If dwResolution(i, 0) > dwResTemp Then
+                    If dwResolution(i, 0) > dwResTemp AndAlso dwResHTemp < 9999 Then
                         Exit For
                     End If
                     If dwResolution(i, 1) >= MIN_SCREEN_HEIGHT AndAlso (dwResolution(i, 1) < dwResHTemp) Then
