@@ -251,6 +251,7 @@ Public Class FormConfigure
                 Else
                     DataGridViewConfigParam.Columns(11).ReadOnly = False
                     DataGridViewConfigParam.Columns(12).ReadOnly = False
+                    RelockUserUnitCells()
                 End If
                 If e.ColumnIndex = 6 Then
                     ' Column 6 is toggled by code, and only when the row's level unit allows TOC.
@@ -295,6 +296,17 @@ Public Class FormConfigure
             FormMain.LogExceptionInfo(ex)
         End Try
     End Sub
+    Private Sub RelockUserUnitCells()
+        Dim sModel As String
+        For Each row As DataGridViewRow In DataGridViewConfigParam.Rows
+            sModel = FormMain.Common.TransducerList(Convert.ToInt32(row.Cells(13).Value)).TransducerModelNumber
+            If sModel = "285" Or sModel = "288" Then
+                row.Cells(11).ReadOnly = True
+                row.Cells(12).ReadOnly = True
+            End If
+        Next
+    End Sub
+
     Private Sub DataGridViewConfigParam_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridViewConfigParam.EditingControlShowing
         Try
             If TypeOf (e.Control) Is ComboBox Then
@@ -302,6 +314,7 @@ Public Class FormConfigure
                 If comboBox IsNot Nothing Then
                     ' The combo box commits as soon as a selection is made, so the dependent cells
                     ' update without leaving the cell.
+                    RemoveHandler comboBox.SelectionChangeCommitted, AddressOf ComboBox_SelectedIndexChanged
                     AddHandler comboBox.SelectionChangeCommitted, AddressOf ComboBox_SelectedIndexChanged
                 End If
 
@@ -310,8 +323,10 @@ Public Class FormConfigure
                 Dim TextBox As TextBox = CType(e.Control, TextBox)
                 If TextBox IsNot Nothing Then
                     ' Any typing in a text cell marks its row as edited.
+                    RemoveHandler TextBox.TextChanged, AddressOf TextBox_TextChanged
                     AddHandler TextBox.TextChanged, AddressOf TextBox_TextChanged
 
+                    RemoveHandler TextBox.KeyPress, AddressOf CheckInputValue
                     AddHandler TextBox.KeyPress, AddressOf CheckInputValue
                 End If
             End If
@@ -437,7 +452,7 @@ Public Class FormConfigure
             For nRow = 0 To DataGridViewConfigParam.Rows.Count - 1
                 ConfigParamRow = DataGridViewConfigParam.Rows(nRow)
                 ' The Parse calls throw on a blank or non-numeric cell. The Catch below then logs
-                ' it, and rows after the failing one are not stored.
+                ' it and passes it on, so Save stops before anything is sent.
                 nTransiceIndex = System.Int32.Parse(ConfigParamRow.Cells(13).Value)
                 ' The comparison binds tighter than Not, so a row is stored whenever its apply
                 ' checkbox is not False.
@@ -496,6 +511,7 @@ Public Class FormConfigure
         Catch ex As Exception
 
             FormMain.LogExceptionInfo(ex)
+            Throw
         End Try
     End Sub
     Private Sub ApplyToAllTransducers(nRowIndex As Integer)
@@ -588,13 +604,13 @@ Public Class FormConfigure
 
     Private Sub ButtonSave_Click(sender As Object, e As EventArgs) Handles ButtonSave.Click
         Try
-            FormMain.SetStatusBarText(LangDef.LoadString("CofigEnggUnitTxt"), FormMain.StatusBarAlarmLevel.AlarmLevel_Information)
-            FormWait.ShowWaitDialog()
             ' The pending edit must be committed before the grid is read into
             ' m_ConfigTransducerList. That list must be filled before FormMain.UpdateConfigParams
             ' uses it.
             DataGridViewConfigParam.CommitEdit(DataGridViewDataErrorContexts.CurrentCellChange)
             PopulateTempTransducerList()
+            FormMain.SetStatusBarText(LangDef.LoadString("CofigEnggUnitTxt"), FormMain.StatusBarAlarmLevel.AlarmLevel_Information)
+            FormWait.ShowWaitDialog()
             FormMain.UpdateConfigParams()
             SetConfigParamColumWidth()
             FormMainContainer.ClearContainer()
