@@ -70,12 +70,14 @@ Partial Public Class FormFwSwUpgrade
                     FormMain.ProgressBarUploaded.Maximum = 100
                     FormMain.ProgressBarUploaded.Minimum = 0
                     FormMain.ProgressBarUploaded.Show()
-                    FormMain.UpgradeFirmware(0, TextBoxFWFile.Text, True, ComboBoxComPort.Text)
-                    ' The bar is hidden and reset only after UpgradeFirmware returns. If the call
-                    ' throws, the bar stays visible and the catch below reports the hex-file
-                    ' message.
-                    FormMain.ProgressBarUploaded.Hide()
-                    FormMain.ProgressBarUploaded.Value = 0
+                    Try
+                        FormMain.UpgradeFirmware(0, TextBoxFWFile.Text, True, ComboBoxComPort.Text)
+                    Finally
+                        ' The bar is hidden and reset whether or not UpgradeFirmware throws. If the
+                        ' call throws, the catch below reports the hex-file message.
+                        FormMain.ProgressBarUploaded.Hide()
+                        FormMain.ProgressBarUploaded.Value = 0
+                    End Try
                 Else
                     FormMain.SetStatusBarText(LangDef.LoadString("SelectComPortTxt"), FormMain.StatusBarAlarmLevel.AlarmLevel_Fatal)
                 End If
