@@ -139,6 +139,8 @@ Partial Public Class FormMain
 
     Private Sub AskForFirstTimeCheckUpdate()
 
+        Dim k2 As RegistryKey = Nothing
+
         Try
 
             Dim key As RegistryKey
@@ -147,7 +149,7 @@ Partial Public Class FormMain
             ' Writing under HKEY_LOCAL_MACHINE needs write access to that hive. Any failure lands
             ' in the Catch, which closes the wait dialog.
             key = Registry.LocalMachine
-            Dim k2 As RegistryKey = key.OpenSubKey("SOFTWARE\PSI\TruWare", True)
+            k2 = key.OpenSubKey("SOFTWARE\PSI\TruWare", True)
 
             If k2 Is Nothing Then
                 k2 = key.CreateSubKey("SOFTWARE\PSI\TruWare")
@@ -210,6 +212,12 @@ Partial Public Class FormMain
             FormWait.CloseWaitDialog()
 
             SetStatusBarText("", StatusBarAlarmLevel.AlarmLevel_Information)
+
+        Finally
+
+            If k2 IsNot Nothing Then
+                k2.Close()
+            End If
 
         End Try
 
@@ -512,6 +520,7 @@ Partial Public Class FormMain
             tempValue &= ConfigPar.Temperature.Unit.ToString()
 
             bReturn = SendNormalCommandToSetData(ConfigPar.TransducerAddress, CommandSet.TempUnit, "", tempValue)
+            bRetVal = bReturn
 
             Dim ResParam As Transducer = Common.TransducerList(nTransducerId)
             Dim ResTempStruct As Temperature = ResParam.Temperature
@@ -737,6 +746,8 @@ Partial Public Class FormMain
 
         Catch ex As Exception
 
+            LogExceptionInfo(ex)
+
         End Try
 
     End Sub
@@ -837,6 +848,8 @@ Partial Public Class FormMain
 
 
         Catch ex As Exception
+
+            LogExceptionInfo(ex)
 
         End Try
 
