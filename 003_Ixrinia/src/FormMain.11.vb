@@ -151,7 +151,7 @@ Partial Public Class FormMain
         Dim strCellConstData As String
         Dim i As Integer
         Try
-            ' A disconnected transducer gets nothing. Any exception ends the loop silently, so
+            ' A disconnected transducer gets nothing. Any exception ends the loop and is logged, so
             ' later points may not be sent.
             If Common.TransducerList(TransID).Connected = False Then
                 Exit Sub
@@ -206,7 +206,8 @@ Partial Public Class FormMain
 
 
         Catch ex As Exception
-
+            AddToLog("DownloadCellConstAndOffsetDatatoXducer stopped at point " + i.ToString() + " of " + m_nCalibrationPoints.ToString())
+            LogExceptionInfo(ex)
         End Try
 
     End Sub
@@ -524,10 +525,10 @@ Partial Public Class FormMain
     ''' <remarks></remarks>
     Private Sub DormeRex1_ShowUploadProgress(ByVal Progress As Integer) Handles DormeRex1.ShowUploadProgress
         ' Show message and update the progress
-        Me.ProgressBarUploaded.Value = Progress
         If Progress > 100 Then
             Progress = 100
         End If
+        Me.ProgressBarUploaded.Value = Progress
         Me.SetStatusBarText(Progress.ToString + "% Extraction Completed", StatusBarAlarmLevel.AlarmLevel_Information)
     End Sub
 
