@@ -254,6 +254,7 @@ Partial Public Class FormMain
 
             Dim strDiscover As String
             Dim strDiscoveredInfo As String
+            Dim bListRefreshed As Boolean = False
 
             m_AbortAutoDiscovery = False
             ' Following variable is used to get whether reading is acquired from transducer
@@ -319,7 +320,7 @@ Partial Public Class FormMain
                 ' Fields 0, 1 and 2 are passed as the three leading arguments of
                 ' DiscoverTransducers, and field 2 also sets AutoDiscTimeOut. For example
                 ' "COM3,9600,2000" gives "COM3", 9600 and 2000. Fewer than three fields or a
-                ' non-numeric field throws, and the outer Catch skips the whole discovery.
+                ' non-numeric field throws, and the inner Catch ends the discovery there.
                 strArray = strSiteComm.Split(",")
                 DormeRex1.AutoDiscTimeOut = Convert.ToInt32(strArray(2))
                 'Get available port from machine if in case com already scan and
@@ -336,6 +337,7 @@ Partial Public Class FormMain
                 System.Windows.Forms.Application.DoEvents()
 
                 InitTransducerList(alPort)
+                bListRefreshed = True
                 ' Rebuilt after InitTransducerList so there is exactly one array per discovered
                 ' transducer, at the same index as in TransducerList.
                 Me.m_GUIUpdateParamList.Clear()
@@ -415,6 +417,14 @@ Partial Public Class FormMain
                 End If
             Catch ex As Exception
                 LogExceptionInfo(ex)
+                If bListRefreshed = False Then
+                    IsAutoDiscoverInProgress = False
+                    FormWait.CloseWaitDialog()
+                    ButtonAutoDiscover.Enabled = True
+                    HomeScreen.SetBackgroundImage(ButtonAutoDiscover, My.Resources.Resources.AutoDiscover, False)
+                    PanelTabView.Enabled = True
+                    Exit Sub
+                End If
             End Try
             ResetTransducerParamValue()
             ' FetchDataSnap turns this timer off as its first step, so the snapshot runs once per
@@ -536,6 +546,7 @@ Partial Public Class FormMain
             SetStatusBarText(strRunStatus, StatusBarAlarmLevel.AlarmLevel_Information)
         Catch ex As Exception
             LogExceptionInfo(ex)
+            IsAutoDiscoverInProgress = False
             FormWait.CloseWaitDialog()
 
         Finally
@@ -626,6 +637,7 @@ Partial Public Class FormMain
 
         Catch ex As Exception
             LogExceptionInfo(ex)
+            m_bCommandInProgress = False
         End Try
     End Sub
 
