@@ -699,6 +699,7 @@ Partial Public Class FormMain
             SetStatusBarText(LangDef.LoadString("BatteryInstalledTxt"), StatusBarAlarmLevel.AlarmLevel_Information)
         Catch ex As Exception
             LogExceptionInfo(ex)
+            FormWait.CloseWaitDialog()
         End Try
     End Sub
 
