@@ -466,12 +466,12 @@ Partial Public Class FormMain
             Else
                 retStr = strPartNo.Substring(CharPos + 6, 7)
             End If
-            If retStr = "BARO" Then
+            If retStr.Contains("BARO") Then
                 retStr = Convert.ToDouble("16").ToString("##0.###")
             Else
-                ' Parsing and formatting use the current culture. With a "." decimal separator,
+                ' Parsing uses the invariant culture and formatting the current culture. With a "." decimal separator,
                 ' "010.500" becomes "10.5" and "000.000" becomes "0".
-                retStr = Convert.ToDouble(retStr).ToString("##0.###")
+                retStr = Convert.ToDouble(retStr, CultureInfo.InvariantCulture).ToString("##0.###")
             End If
         Catch ex As Exception
             Me.LogExceptionInfo(ex)
@@ -491,7 +491,7 @@ Partial Public Class FormMain
                 ' such as "010.000", which becomes "10".
                 index = strPartNo.IndexOf(".", index + 1)
                 retStr = strPartNo.Substring(index - 3, 7)
-                retStr = Convert.ToDouble(retStr).ToString("##0.###")
+                retStr = Convert.ToDouble(retStr, CultureInfo.InvariantCulture).ToString("##0.###")
             End If
         Catch ex As Exception
             Me.LogExceptionInfo(ex)
