@@ -330,6 +330,9 @@ Partial Public Class FormMain
                     ' only "." as the decimal point. The comma is therefore turned back before
                     ' parsing.
                     Dim current_temp As Double = Val(strResponseLine.Replace(",", "."))
+                    If strData.Chars(1) = "-" Then
+                        current_temp = -1 * current_temp
+                    End If
                     Dim formattedConductTemp As String = current_temp.ToString("#,###0.00")
                     current_temp = Convert.ToDouble(formattedConductTemp)
                     Dim objTemperature As Temperature = objTransducer.Temperature
@@ -365,8 +368,10 @@ Partial Public Class FormMain
                     m_bCmdIssued = False
                     m_bGuiUpdate = True
                     m_GUIUpdateParamList(Common.CurrentTransID)(1) = GUIUpdateParam.Level_Temp
-                    m_bInstResponseFailed = True
-                    AddToLog(TransAddress & ":" & strData)
+                    If Not (strData.Contains("+") OrElse strData.Contains("-")) Then
+                        m_bInstResponseFailed = True
+                        AddToLog(TransAddress & ":" & strData)
+                    End If
 
                 Case "PCBTemp"
 
