@@ -153,7 +153,7 @@ Partial Public Class FormMain
                 If chkSender.Checked = True And Graph.SupportConductivity(transducerNo) = True Then
 
 
-                    If AxiPlotConductivity.Visible = True Then
+                    If AxiPlotConductivity.Visible = False Then
                         Me.ButtonConductivity.Enabled = True
                         HomeScreen.SetBackgroundImage(Me.ButtonConductivity, My.Resources.Cpressed, True)
                         AxiPlotConductivity.Visible = True
@@ -366,10 +366,10 @@ Partial Public Class FormMain
                 DormeRex1.CurrentBaudRate = Convert.ToInt32(strCurrBaudRate)
             End If
 
-            FormWait.CloseWaitDialog()
-
         Catch ex As Exception
             LogExceptionInfo(ex)
+        Finally
+            FormWait.CloseWaitDialog()
         End Try
 
         Return bRc
