@@ -34,7 +34,9 @@ Partial Public Class FormMainContainer
     Public Sub ClearContainer()
         Try
             Dim ctrl As Control
-            For Each ctrl In Me.Controls
+            Dim ctrlArray(Me.Controls.Count - 1) As Control
+            Me.Controls.CopyTo(ctrlArray, 0)
+            For Each ctrl In ctrlArray
                 If TypeOf ctrl Is Form Then
                     Dim frm As Form = CType(ctrl, Form)
                     frm.Close()
@@ -181,7 +183,7 @@ Partial Public Class FormMainContainer
             ' With no background image the base fill is skipped. Drawing with a transparent pen
             ' paints nothing, leaving the area see-through.
             If (Me.BackgroundImage Is Nothing) Then
-                pevent.Graphics.DrawRectangle(New Pen(Color.Transparent, 1), pevent.ClipRectangle)
+                pevent.Graphics.DrawRectangle(Pens.Transparent, pevent.ClipRectangle)
             Else
                 MyBase.OnPaintBackground(pevent)
             End If

@@ -490,7 +490,7 @@ Partial Public Class HomeScreen
             ' nothing. The base background fill is skipped, so with WS_EX_TRANSPARENT whatever
             ' lies beneath shows through.
             If BackgroundImage Is Nothing Then
-                pevent.Graphics.DrawRectangle(New Pen(Color.Transparent, 1), pevent.ClipRectangle)
+                pevent.Graphics.DrawRectangle(Pens.Transparent, pevent.ClipRectangle)
             Else
                 MyBase.OnPaintBackground(pevent)
             End If
