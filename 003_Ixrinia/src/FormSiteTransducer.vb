@@ -35,7 +35,7 @@ Public Class FormSiteTransducer
         If IO.File.Exists(strFileName) = False Then Exit Sub
         Dim bColorChange As Boolean = True
         Try
-            Dim xmlSiteReader As New Xml.XmlTextReader(strFileName)
+            Using xmlSiteReader As New Xml.XmlTextReader(strFileName)
             ' Stops the reader from fetching external resources that the file refers to.
             xmlSiteReader.XmlResolver = Nothing
             While xmlSiteReader.Read()
@@ -84,6 +84,7 @@ Public Class FormSiteTransducer
                 End If
             End While
             xmlSiteReader.Close()
+            End Using
         Catch ex As Exception
             Trace.WriteLine("Exception " & ex.StackTrace & ex.Message)
             FormMain.LogExceptionInfo(ex)
@@ -167,7 +168,7 @@ Public Class FormSiteTransducer
             DataGridViewTransducers.Width = iTotalcolmWidth + 4
             ' This is true only when at least one row exists, which Rows(0) requires.
             If DataGridViewTransducers.Rows.Count * DataGridViewTransducers.Rows.Count > 0 Then
-                DataGridViewTransducers.Height = (DataGridViewTransducers.ColumnHeadersHeight + (DataGridViewTransducers.Rows.Count * DataGridViewTransducers.Rows(0).Height)) + 4
+                DataGridViewTransducers.Height = (DataGridViewTransducers.ColumnHeadersHeight + (Math.Min(DataGridViewTransducers.Rows.Count, 13) * DataGridViewTransducers.Rows(0).Height)) + 4
             Else
                 DataGridViewTransducers.Height = DataGridViewTransducers.ColumnHeadersHeight
             End If
