@@ -9,6 +9,12 @@ Public Class FormTableView
     Private m_strFilePath As String
 
     ''' <summary>
+    ''' Exception raised while the CSV file was read, if any
+    ''' </summary>
+    ''' <remarks></remarks>
+    Private m_LoadException As Exception
+
+    ''' <summary>
     ''' Public method to be called by outside to assign the file path 
     ''' </summary>
     ''' <param name="strFilePath"></param>
@@ -38,8 +44,12 @@ Public Class FormTableView
             Dim _ThreadLoadCSV As New System.Threading.Thread(AddressOf LoadCSVFileAsync)
 
             ' Start the thread and join
+            m_LoadException = Nothing
             _ThreadLoadCSV.Start()
             _ThreadLoadCSV.Join()
+            If (m_LoadException IsNot Nothing) Then
+                Throw m_LoadException
+            End If
 
             ' Bound only after the join, so the grid always receives the fully built table.
             dgvCSVData.DataSource = ApplicationConstant.csvDataTable
@@ -169,7 +179,6 @@ Public Class FormTableView
             Dim ColumnData() As String
             Dim column As Int16
             Dim strSplit As String
-            Dim bColSetFlag As Boolean
             Dim i As Integer
 
             ' Separator follows the UI language: English uses ",", any other language uses ";".
@@ -179,8 +188,6 @@ Public Class FormTableView
             Else
                 strSplit = ";"
             End If
-
-            bColSetFlag = True
 
             'Create new data table
             ApplicationConstant.csvDataTable = New Data.DataTable("CSV Data Table", strSplit)
@@ -202,9 +209,9 @@ Public Class FormTableView
 
                     'Column count from 0 to Last column
                     For column = 0 To ColumnData.Length() - 1
-                        ' Columns are added only while the first multi-field line is processed, so
-                        ' that line's field count sets the table width for every later row.
-                        If ((bColSetFlag = True) And (column > 0) And (column < ColumnData.Length())) Then
+                        ' Columns are added whenever a line has more fields than the table has
+                        ' columns, so the widest line sets the table width.
+                        If (column >= ApplicationConstant.csvDataTable.Columns.Count) Then
 
                             ApplicationConstant.csvDataTable.Columns.Add()
 
@@ -212,9 +219,6 @@ Public Class FormTableView
                         'Assign column for each row
                         datarow.Item(column) = ColumnData.GetValue(column).ToString.Trim()
                     Next
-
-                    'Set the Column Flag so that the columns will be added only once
-                    bColSetFlag = False
                 Else
 
                     datarow = ApplicationConstant.csvDataTable.NewRow()
@@ -233,6 +237,7 @@ Public Class FormTableView
                 ApplicationConstant.csvDataTable.Rows.Add(datarow)
             Next
         Catch ex As Exception
+            m_LoadException = ex
             System.Threading.Thread.CurrentThread.Abort()
         Finally
         End Try

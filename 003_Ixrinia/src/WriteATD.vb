@@ -428,8 +428,8 @@ Public Class WriteATD
     End Sub
 
     ''' <summary>
-    ''' Writes Temp1.csv in the shape FormTableView needs: the first line is the file name alone,
-    ''' and no row is wider than the column row ("ID" in field 0; without one, the first line with
+    ''' Writes Temp1.csv in the shape FormTableView shows: the first line is the file name alone,
+    ''' then the lines from the column row on ("ID" in field 0; without one, the first line with
     ''' several fields). The source is opened shared, so the open live file can be viewed too.
     ''' Sets m_TempFileName and FormMain.m_strTempFilePath, which are deleted after viewing.
     ''' </summary>
@@ -443,14 +443,12 @@ Public Class WriteATD
                 End While
             End Using
 
-            ' The column row sets the width of the table and where Scan No is.
+            ' The column row sets where Scan No is.
             Dim nColumnRow As Integer = lstLines.FindIndex(Function(s) s.Split(chSeparator)(0).Trim().ToUpperInvariant() = "ID")
             If nColumnRow < 0 Then nColumnRow = lstLines.FindIndex(Function(s) s.Contains(chSeparator))
-            Dim nColumns As Integer = Integer.MaxValue
             Dim nScanNoColumn As Integer = -1
             If nColumnRow >= 0 Then
                 Dim astrColumns() As String = lstLines(nColumnRow).Split(chSeparator)
-                nColumns = astrColumns.Length
                 If Not bWithScanNo Then nScanNoColumn = Array.FindIndex(astrColumns, Function(s) s.Trim().ToUpperInvariant() = "SCAN NO")
             End If
 
@@ -465,11 +463,7 @@ Public Class WriteATD
                         Continue For
                     End If
                     Dim lstFields As New List(Of String)(lstLines(nLine).Split(chSeparator))
-                    If lstFields.Count > 1 Then
-                        If nScanNoColumn >= 0 AndAlso nScanNoColumn < lstFields.Count Then lstFields.RemoveAt(nScanNoColumn)
-                        Dim nWidth As Integer = nColumns - If(nScanNoColumn >= 0, 1, 0)
-                        If lstFields.Count > nWidth Then lstFields.RemoveRange(nWidth, lstFields.Count - nWidth)
-                    End If
+                    If lstFields.Count > 1 AndAlso nScanNoColumn >= 0 AndAlso nScanNoColumn < lstFields.Count Then lstFields.RemoveAt(nScanNoColumn)
                     swTemp.WriteLine(String.Join(chSeparator, lstFields.ToArray()))
                 Next
             End Using
