@@ -1039,9 +1039,8 @@ Public Class GraphPlot
     Public Sub RemovedItemFromUsedChannel(ByVal ChannelNo As Integer)
 
         Try
-
-        Catch
             UsedChannel.Remove(ChannelNo)
+        Catch
 
         End Try
 
@@ -1398,8 +1397,15 @@ Public Class GraphPlot
 
         If FormMain.nNoOfConductivitySupportTrans = 1 Then
             Try
-                pChannelNO = FormMain.Common.TransducerList(0).GraphChannel
-                Dim pUnit As Integer = FormMain.Common.TransducerList(0).Conductivity.Unit
+                Dim nCondIndex As Integer = 0
+                For k As Integer = 0 To FormMain.Common.TransducerList.Count - 1
+                    If FormMain.Common.TransducerList(k).SupportConductivity Then
+                        nCondIndex = k
+                        Exit For
+                    End If
+                Next
+                pChannelNO = FormMain.Common.TransducerList(nCondIndex).GraphChannel
+                Dim pUnit As Integer = FormMain.Common.TransducerList(nCondIndex).Conductivity.Unit
 
                 Dim j As Integer
 
