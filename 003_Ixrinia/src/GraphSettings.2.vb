@@ -122,11 +122,13 @@ Partial Public Class GraphSettings
 
             FormMain.Graph.Xaxis.Title = XAxisTitle.Text
 
-            ' The date and time text is joined and parsed in the current culture, so the picker
-            ' formats set on load must stay parseable by it. ToOADate counts days, with the time
+            ' The date and time text is joined and parsed with the picker formats set on load.
+            ' ToOADate counts days, with the time
             ' of day as a fraction: noon adds 0.5 to the day's whole number.
             FormMain.Graph.Xaxis.MinScale = _
-                        Convert.ToDateTime(DateTimePickMinScaleDate.Text + " " + DateTimePickMinScaleTime.Text).ToOADate()
+                        DateTime.ParseExact(DateTimePickMinScaleDate.Text + " " + DateTimePickMinScaleTime.Text, _
+                            DateTimePickMinScaleDate.CustomFormat + " " + DateTimePickMinScaleTime.CustomFormat, _
+                            CultureInfo.CurrentCulture).ToOADate()
 
             FormMain.Graph.Xaxis.Span = XAxisSpan.Text
 
