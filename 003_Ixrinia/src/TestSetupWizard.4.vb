@@ -38,12 +38,12 @@ Partial Public Class TestSetupWizard
             ' EndTime uses the same "_" format. An empty or malformed value hides both pickers
             ' behind panels and marks the end time blank.
             If strEnd.Length > 1 Then
+                m_bIsEndTimeBlank = False
                 Try
                     Me.DateTimePickEndDate.Text = strEnd(0)
                     Me.DateTimePickEndTime.Text = strEnd(1)
                     Me.PanelHideEndDate.Visible = False
                     Me.PanelHideEndTime.Visible = False
-                    m_bIsEndTimeBlank = False
                 Catch Ex As Exception
                     'Setting end time from log into the date and time pickers generates exception 
                     'when there is a illegal characters present in test end field, set the end time 

@@ -141,6 +141,7 @@ Partial Public Class TestSetupWizard
             End If
             split = FormMain.Common.AutoLogParam.EndTime.Split("_"c)
             If split.Length > 1 Then
+                m_bIsEndTimeBlank = False
                 Try
                     DateTimePickEndDate.Text = split(0)
                     DateTimePickEndTime.Text = split(1)
@@ -324,9 +325,9 @@ Partial Public Class TestSetupWizard
                 ' at least 11 characters, or Substring throws and the remaining controls are not
                 ' set.
                 MaskTextBoxAlarmPeriod.Text = FormMain.Common.AutoLogParam.AlarmScanPeriod.Substring(0, 11)
-                ' "#.00" drops the leading zero below 1, so 0.5 shows as ".50" where the other
-                ' three show "0.50".
-                TextLevelHighAlarm.Text = DisplyValueAlarmOrWarningInCurrentUnit(FormMain.Common.AutoLogParam.LevelAlarmHi).ToString(("#.00"))
+                ' "#0.00" keeps the leading zero below 1, so 0.5 shows as "0.50" in all four
+                ' fields.
+                TextLevelHighAlarm.Text = DisplyValueAlarmOrWarningInCurrentUnit(FormMain.Common.AutoLogParam.LevelAlarmHi).ToString(("#0.00"))
                 TextLevelLowAlarm.Text = DisplyValueAlarmOrWarningInCurrentUnit(FormMain.Common.AutoLogParam.LevelAlarmLo).ToString(("#0.00"))
 
                 TextLevelHighWarning.Text = DisplyValueAlarmOrWarningInCurrentUnit(FormMain.Common.AutoLogParam.LevelWarnHi).ToString(("#0.00"))
