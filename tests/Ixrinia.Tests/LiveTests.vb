@@ -336,6 +336,15 @@ Public Class LiveTests
         Assert.False(Field(Of Boolean)("m_bCmdIssued"))
         Assert.Equal(-1.25, Transducer(0).Pressure.Value)
         Assert.Equal(20.5, Transducer(0).Temperature.Value)
+
+        ' A conductivity gage's temperature below zero, read for a calibration point, keeps its sign and passes.
+        GetType(Ixrinia.FormMain).GetField("m_bInstResponseFailed", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Main, False)
+        Dim nPoint As Integer = Main.m_nSelectedCalibPoint
+        Main.m_nSelectedCalibPoint = 1
+        raise.DynamicInvoke(strAddress, "ConductTemp: ", strAddress & "-2.50+0")
+        Main.m_nSelectedCalibPoint = nPoint
+        Assert.Equal(-2.5, Transducer(0).Temperature.Value)
+        Assert.False(Field(Of Boolean)("m_bInstResponseFailed"))
     End Sub
 
     <Fact>

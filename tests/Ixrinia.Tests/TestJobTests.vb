@@ -206,12 +206,20 @@ Public Class TestJobTests
         Assert.Equal("Well A", Gage(0)(nTest - 1).TestName)
 
         Dim strFolder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "TruBlue", "TruBlueData", "Configure Test")
+        ' Saved with an end: the first change of the end time only shows the end pickers.
+        Dim dtEnd As Date = Today.AddDays(2).AddHours(23).AddMinutes(45)
+        Run(Sub()
+                wizard.DateTimePickEndTime.Value = dtEnd
+                wizard.DateTimePickEndDate.Value = dtEnd
+                wizard.DateTimePickEndTime.Value = dtEnd
+            End Sub)
         Ask(Sub() wizard.btnSummarySaveTest.PerformClick(), Path.Combine(strFolder, "wellA.xml"))
         ' Copied into a new test: the running one is offered first, and it cannot be changed.
         wizard = OpenWizard()
         Run(Sub() wizard.ComboBoxTestCode.SelectedIndex = 1)
         Ask(Sub() wizard.Button1.PerformClick(), Path.Combine(strFolder, "TestSetup_wellA.xml"))
-        Assert.Equal({"Well A", "00_00:00:01.00"}, P.OnUI(Function() {wizard.TextBoxTestName.Text, wizard.MaskedTextBoxPeriod.Text}))
+        Assert.Equal({"Well A", "00_00:00:01.00", dtEnd.ToString("yyyy/MM/dd HH:mm")}, P.OnUI(Function() {wizard.TextBoxTestName.Text, wizard.MaskedTextBoxPeriod.Text,
+                     wizard.DateTimePickEndDate.Value.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & " " & wizard.DateTimePickEndTime.Value.ToString("HH:mm")}))
     End Sub
 
     <Fact>
@@ -312,6 +320,14 @@ Public Class TestJobTests
         ' On a fresh program the panel's window lies in the centre panel's, where the screen shows it.
         Assert.True(P.OnUI(Function() Main.PanelGraphControl.Visible AndAlso Main.PanelGraphControl.Parent Is Main.PanelCenter))
         Assert.Equal(P.OnUI(Function() Main.PanelCenter.PointToScreen(Main.PanelGraphControl.Location)), P.OnUI(Function() Main.PanelGraphControl.PointToScreen(Drawing.Point.Empty)))
+        File.Delete(strFile)
+
+        ' A line wider than the column row above it is shown whole, and so is every line after it.
+        strFile = Path.Combine(Path.GetTempPath(), "testjob_" & Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllLines(strFile, {"Logged Data", "ID,Scan No,Level(PSI)", "Well,1,10.25,16.5", "Well,2,10.5"})
+        Ask(Sub() Main.TableToolStripMenuItem.PerformClick(), strFile)
+        Dim astrRows() As String = P.OnUI(Function() Ixrinia.My.MyProject.Forms.FormTableView.dgvCSVData.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(",", r.Cells.Cast(Of DataGridViewCell)().Select(Function(c) If(IsDBNull(c.Value), "", CStr(c.Value))))).ToArray())
+        Assert.Equal({"Well,1,10.25,16.5", "Well,2,10.5,"}, astrRows.Skip(astrRows.Length - 2))
         File.Delete(strFile)
     End Sub
 
