@@ -4,8 +4,8 @@
 # Ixrinia.exe under Mono through the stand-in's cable, on $DISPLAY or else on a virtual display.
 # The stand-in stops when the program ends.
 cd "$(dirname "$0")/.."
-exe=003_Ixrinia/src/bin/Debug/net48/Ixrinia.exe
-if [ ! -f "$exe" ] || [ -n "$(find 00*/src stubs/OutsideControls stubs/AutoUpdate -name '*.vb*' -newer "$exe" | head -1)" ]; then
+exe=Ixrinia/bin/Debug/net48/Ixrinia.exe
+if [ ! -f "$exe" ] || [ -n "$(find DormeRex TransducerDisplayControl Ixrinia stubs/OutsideControls stubs/AutoUpdate -name '*.vb*' -newer "$exe" | head -1)" ]; then
     dotnet build Ixrinia.slnx -v q -nologo -clp:NoSummary || exit 1
 fi
 env=$(bash stubs/gage.sh start "$@") || exit 1

@@ -1,5 +1,5 @@
 /*
- * Stands in for the FTDI D2XX USB driver (ftd2xx.dll) that 001_DormeRex/src/modUSBCOMM.vb calls for
+ * Stands in for the FTDI D2XX USB driver (ftd2xx.dll) that DormeRex/modUSBCOMM.vb calls for
  * the high-speed log read. It exports the FT_* functions modUSBCOMM declares and carries the same
  * bytes over the same pty as the serial port: device 0 is the file named by GAGE_LINK (default
  * /dev/ttyUSB7, the link stubs/gage.sh makes). Mono finds it as libftd2xx.so on LD_LIBRARY_PATH.
