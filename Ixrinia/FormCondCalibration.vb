@@ -245,7 +245,7 @@ Public Class FormCondCalibration
 
     ''' <summary>
     ''' Points 1 to 5 in m_nSelectedCalibPoint turn conductivity replies into calibration
-    ''' readings (FormMain.8.vb), so it goes back to 6 for live readings. The units in use before
+    ''' readings (FormMain.ReplyParsing.vb), so it goes back to 6 for live readings. The units in use before
     ''' the calibration are restored, and an acquisition that was stopped for it starts again.
     ''' </summary>
     Private Sub FormCondCalibration_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
