@@ -1,5 +1,5 @@
 Imports Ixrinia.Common
-Imports Cylafen.Utilities.XMLProcessor
+Imports Mindteck.Utilities.XMLProcessor
 
 Imports System
 Imports System.IO

@@ -11,7 +11,7 @@ Partial Public Class GraphSettings
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents CylafenTabControl1 As Mindteck.Utilities.UI.Controls.MindteckTabControl
+    Friend WithEvents MindteckTabControl2 As Mindteck.Utilities.UI.Controls.MindteckTabControl
     Friend WithEvents CheckBoxLevelApplyToAllGraph As System.Windows.Forms.CheckBox
     Friend WithEvents PictureBoxClose As System.Windows.Forms.PictureBox
     Friend WithEvents DateTimePickMinScaleTime As System.Windows.Forms.DateTimePicker

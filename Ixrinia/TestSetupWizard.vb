@@ -1,5 +1,5 @@
 Imports Ixrinia_CustomGroupBox.Controls
-Imports Cylafen.Utilities
+Imports Mindteck.Utilities
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class TestSetupWizard
