@@ -679,7 +679,7 @@ Partial Public Class TestSetupWizard
         End If
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSummaryPrevious.Click
+    Private Sub ButtonSummaryPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSummaryPrevious.Click
 
         Try
             FormMain.SetStatusBarText("", FormMain.StatusBarAlarmLevel.AlarmLevel_Fatal)
@@ -710,7 +710,7 @@ Partial Public Class TestSetupWizard
         Label1.Enabled = True
         Try
             If Not bEnableAll Then
-                Button1.Enabled = False
+                ButtonBrowseCopyTest.Enabled = False
                 ButtonCancel.Enabled = False
                 ButtonAdvanceSettings.Enabled = False
                 If Not bEnableAdd Then
@@ -738,7 +738,7 @@ Partial Public Class TestSetupWizard
                 TextBoxTestName.Enabled = False
 
             Else
-                Button1.Enabled = True
+                ButtonBrowseCopyTest.Enabled = True
                 ButtonCancel.Enabled = True
                 ButtonAdvanceSettings.Enabled = True
                 ButtonAddTest.Enabled = True

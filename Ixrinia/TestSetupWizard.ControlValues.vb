@@ -57,7 +57,7 @@ Partial Public Class TestSetupWizard
 
             Dim split() As String
             Dim IsLastTestActive As Boolean = False
-            Dim bFlag As Boolean = True
+            Dim bEnableAdd As Boolean = True
             ComboBoxTransducer.Items.Clear()
             For nPosition As Integer = 0 To FormMain.Common.TransducerList.Count - 1
                 ComboBoxTransducer.Items.Add(FormMain.Common.TransducerList.Item(nPosition).TransducerName)
@@ -92,7 +92,7 @@ Partial Public Class TestSetupWizard
 
             ' These defaults reach EnableSetupWizard when no test is active or no code is
             ' selected: the last test counts as active and the flag is off.
-            bFlag = False
+            bEnableAdd = False
             IsLastTestActive = True
             ' The "Test Limit Reached" text bypasses the active-test check entirely.
             If (ComboBoxTestCode.Text <> "Test Limit Reached") Then
@@ -116,16 +116,16 @@ Partial Public Class TestSetupWizard
                     End If
 
 
-                    ' bFlag is raised only when the active test is also the only code on offer.
+                    ' bEnableAdd is raised only when the active test is also the only code on offer.
                     If ((ComboBoxTestCode.Items.Count = 1) And (Not IsLastTestActive)) Then
-                        bFlag = True
+                        bEnableAdd = True
                     End If
 
                 End If
             Else
                 IsLastTestActive = False
             End If
-            EnableSetupWizard(IsLastTestActive, bFlag)
+            EnableSetupWizard(IsLastTestActive, bEnableAdd)
 
 
             ComboBoxScanType.SelectedIndex = 0

@@ -139,7 +139,7 @@ Partial Class TestSetupWizard
         Me.Label13 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.ButtonBrowseCopyTest = New System.Windows.Forms.Button()
         Me.TextBoxTestName = New System.Windows.Forms.TextBox()
         Me.TextBoxCopyFilePath = New System.Windows.Forms.TextBox()
         Me.IxriniaGroupBoxSummary = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
@@ -755,7 +755,7 @@ Partial Class TestSetupWizard
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.Label13)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.Label1)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.Label2)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.Button1)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.ButtonBrowseCopyTest)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.TextBoxTestName)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.TextBoxCopyFilePath)
         Me.IxriniaGroupBoxSettings.CustomGroupBoxColor = System.Drawing.Color.White
@@ -1766,16 +1766,16 @@ Partial Class TestSetupWizard
         Me.Label2.TabIndex = 3
         Me.Label2.Text = "Copy Test From"
         '
-        'Button1
+        'ButtonBrowseCopyTest
         '
-        Me.Button1.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button1.ForeColor = System.Drawing.Color.Black
-        Me.Button1.Location = New System.Drawing.Point(406, 95)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(37, 23)
-        Me.Button1.TabIndex = 25
-        Me.Button1.Text = "..."
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.ButtonBrowseCopyTest.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ButtonBrowseCopyTest.ForeColor = System.Drawing.Color.Black
+        Me.ButtonBrowseCopyTest.Location = New System.Drawing.Point(406, 95)
+        Me.ButtonBrowseCopyTest.Name = "ButtonBrowseCopyTest"
+        Me.ButtonBrowseCopyTest.Size = New System.Drawing.Size(37, 23)
+        Me.ButtonBrowseCopyTest.TabIndex = 25
+        Me.ButtonBrowseCopyTest.Text = "..."
+        Me.ButtonBrowseCopyTest.UseVisualStyleBackColor = True
         '
         'TextBoxTestName
         '

@@ -96,7 +96,7 @@ Partial Public Class TestSetupWizard
             Label13.Text = LangDef.LoadString("TestNameTxt")
             Label1.Text = LangDef.LoadString("TestCodeTxt")
             Label2.Text = LangDef.LoadString("CopyTestFromTxt")
-            Button1.Text = LangDef.LoadString("...Txt")
+            ButtonBrowseCopyTest.Text = LangDef.LoadString("...Txt")
             GroupBoxCondictivityAlarm.Text = LangDef.LoadString("ConductivityTxt")
             lblConductivityHighAlarm.Text = LangDef.LoadString("HighAlarmTxt")
 

@@ -27,7 +27,7 @@ Partial Class TestSetupWizard
     Friend WithEvents Label13 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ButtonBrowseCopyTest As System.Windows.Forms.Button
     Friend WithEvents TextBoxTestName As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxCopyFilePath As System.Windows.Forms.TextBox
     Friend WithEvents IxriniaGroupBoxAdvanceSettings As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox

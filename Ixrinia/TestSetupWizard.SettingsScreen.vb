@@ -75,12 +75,12 @@ Partial Public Class TestSetupWizard
 
                 Exit Sub
             End Try
-            Dim TxducerSelectedCheckListBox As Integer = 0
+            Dim nConnectedIndex As Integer = 0
 
             For i = 0 To FormMain.Common.TransducerList.Count - 1
                 If FormMain.Common.TransducerList(i).Connected Then
 
-                    If Me.CheckBoxList(TxducerSelectedCheckListBox).Checked = True Then
+                    If Me.CheckBoxList(nConnectedIndex).Checked = True Then
 
                         ' The check stops at the first selected transducer whose test overlaps,
                         ' and that transducer is named in the status bar.
@@ -101,7 +101,7 @@ Partial Public Class TestSetupWizard
                         End If
 
                     End If
-                    TxducerSelectedCheckListBox = TxducerSelectedCheckListBox + 1
+                    nConnectedIndex = nConnectedIndex + 1
 
                 End If
             Next
@@ -126,13 +126,13 @@ Partial Public Class TestSetupWizard
             Dim IFC_TimeFormat As UInteger = &H3E7  '999
 
 
-            TxducerSelectedCheckListBox = 0
+            nConnectedIndex = 0
 
             For i = 0 To FormMain.Common.TransducerList.Count - 1
 
                 If FormMain.Common.TransducerList(i).Connected Then
 
-                    If Me.CheckBoxList(TxducerSelectedCheckListBox).Checked = True Then
+                    If Me.CheckBoxList(nConnectedIndex).Checked = True Then
 
                         If FormMain.Common.TransducerList(i).IsSynchronized = False Then
                             ' Only a Cancel result leaves the clock unsynchronized; every other
@@ -149,7 +149,7 @@ Partial Public Class TestSetupWizard
                         End If
 
                     End If
-                    TxducerSelectedCheckListBox = TxducerSelectedCheckListBox + 1
+                    nConnectedIndex = nConnectedIndex + 1
                 End If
             Next
 
@@ -631,7 +631,7 @@ Partial Public Class TestSetupWizard
 #End Region
 
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub ButtonBrowseCopyTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBrowseCopyTest.Click
 
         Try
             Dim openfiledialog1 As New OpenFileDialog()

@@ -211,11 +211,11 @@ Partial Public Class TestSetupWizard
     Public Sub DiasableOrEnbleControlForActiveTest()
         Try
             Dim testStatus As Common.LogStatus
-            Dim bdisableFlag As Boolean = False
+            Dim bEnableAdd As Boolean = False
             Dim benableFlag As Boolean = True
             Dim i As Integer
-            Dim at As String
-            Dim abc As Integer
+            Dim strTestCode As String
+            Dim nTestNo As Integer
 
             If (ComboBoxTestCode.Text <> "Test Limit Reached") Then
                 m_nActiveTestNo(ComboBoxTransducer.SelectedIndex) = 0
@@ -229,29 +229,29 @@ Partial Public Class TestSetupWizard
                     End If
                 Next
 
-                bdisableFlag = False
+                bEnableAdd = False
                 benableFlag = True
 
                 ' With no active test or no selected slot, both flags keep their starting values
                 ' and the wizard stays enabled.
                 If (Not m_nActiveTestNo(ComboBoxTransducer.SelectedIndex) = 0) And Not (ComboBoxTestCode.SelectedIndex = -1) Then
-                    at = ComboBoxTestCode.Items(ComboBoxTestCode.SelectedIndex)
-                    abc = -1
+                    strTestCode = ComboBoxTestCode.Items(ComboBoxTestCode.SelectedIndex)
+                    nTestNo = -1
                     Try
                         ' Strips the T prefix, so "T3" gives 3. An entry that is not a number
                         ' leaves -1, which never matches an active test number.
-                        abc = Convert.ToInt32(at.Trim("T"c))
+                        nTestNo = Convert.ToInt32(strTestCode.Trim("T"c))
                     Catch ex As Exception
                     End Try
                     ' Editing is turned off when the chosen slot is the test that is running.
-                    If m_nActiveTestNo(ComboBoxTransducer.SelectedIndex) = abc Then
+                    If m_nActiveTestNo(ComboBoxTransducer.SelectedIndex) = nTestNo Then
                         benableFlag = False
                     End If
 
                     ' When the running test is the only slot offered, the second flag is also
                     ' passed to EnableSetupWizard.
                     If (ComboBoxTestCode.Items.Count = 1) And (benableFlag = False) Then
-                        bdisableFlag = True
+                        bEnableAdd = True
                     End If
                 End If
             End If
@@ -260,7 +260,7 @@ Partial Public Class TestSetupWizard
             If ComboBoxTestCode.Text = "Test Limit Reached" Then
                 benableFlag = False
             End If
-            EnableSetupWizard(benableFlag, bdisableFlag)
+            EnableSetupWizard(benableFlag, bEnableAdd)
         Catch ex As Exception
         End Try
     End Sub
@@ -273,21 +273,21 @@ Partial Public Class TestSetupWizard
     ''' <remarks></remarks>
     Private Sub MaskedTextBoxPeriod_LostFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaskedTextBoxPeriod.LostFocus
         Dim strTime As String = MaskedTextBoxPeriod.Text
-        Dim tim() As String = New String(5) {}
-        Dim cc() As Char = New Char(3) {}
+        Dim astrPeriodFields() As String = New String(5) {}
+        Dim achSeparators() As Char = New Char(3) {}
         m_bMaskedTextPeriodOK = False
-        cc(0) = "_"c
-        cc(1) = ":"c
-        cc(2) = "."c
+        achSeparators(0) = "_"c
+        achSeparators(1) = ":"c
+        achSeparators(2) = "."c
         ' The underscore is a separator too, so an unfilled position splits a field into shorter
         ' or empty parts. Example: "01:30:00" gives "01", "30" and "00".
-        tim = strTime.Split(cc)
+        astrPeriodFields = strTime.Split(achSeparators)
         Dim i As Integer
         ' Every part except the last must be exactly two characters; the last part is not checked.
         ' A text with no separator gives one part, so the loop does not run and the flag stays
         ' False.
-        For i = 0 To tim.Length - 2
-            If (tim(i) = "") Or tim(i).Length <> 2 Then
+        For i = 0 To astrPeriodFields.Length - 2
+            If (astrPeriodFields(i) = "") Or astrPeriodFields(i).Length <> 2 Then
                 m_bMaskedTextPeriodOK = False
                 Exit For
             Else
@@ -309,37 +309,37 @@ Partial Public Class TestSetupWizard
     ''' <remarks></remarks>
     Private Sub MaskedTextBoxPeriod_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MaskedTextBoxPeriod.TextChanged
         Dim i As Integer
-        Dim x As Integer
-        Dim z As UInteger
+        Dim nTransducer As Integer
+        Dim nModelNumber As UInteger
         Try
             i = 0
-            x = 0
-            For x = 0 To FormMain.Common.TransducerList.Count - 1
-                If (FormMain.Common.TransducerList.Item(x).Connected = True) Then
+            nTransducer = 0
+            For nTransducer = 0 To FormMain.Common.TransducerList.Count - 1
+                If (FormMain.Common.TransducerList.Item(nTransducer).Connected = True) Then
                     If (CheckBoxList.Count > 0) Then
                         ' i counts connected transducers only, which matches the CheckBoxList
                         ' order.
                         If CheckBoxList.Item(i).Checked = True Then
-                            z = FormMain.Common.TransducerList.Item(x).ModelNumber
+                            nModelNumber = FormMain.Common.TransducerList.Item(nTransducer).ModelNumber
                             ' Only these model numbers get the short-period warning.
-                            If (z = 585) OrElse (z = 575) OrElse (z = 555) OrElse (z = 255) OrElse (z = 275) Then
+                            If (nModelNumber = 585) OrElse (nModelNumber = 575) OrElse (nModelNumber = 555) OrElse (nModelNumber = 255) OrElse (nModelNumber = 275) Then
                                 Dim strPeriod As String = MaskedTextBoxPeriod.Text
-                                Dim ab() As String = New String(4) {}
+                                Dim astrPeriodFields() As String = New String(4) {}
                                 Dim c() As Char = New Char(2) {}
                                 c(0) = "_"c
                                 c(1) = ":"c
-                                ab = strPeriod.Split(c)
+                                astrPeriodFields = strPeriod.Split(c)
                                 ' The third field must parse as Int16. An empty or partial field
                                 ' throws, and the catch shows the message box. This runs on every
                                 ' text change.
-                                Dim temp As Short = Convert.ToInt16(ab(2))
+                                Dim nSeconds As Short = Convert.ToInt16(astrPeriodFields(2))
                                 ' Example: "00:00:10" sets the warning, "00:00:20" clears the
                                 ' status bar, and "00:01:05" leaves the status bar as it was.
-                                If ab(0) = "00" AndAlso ab(1) = "00" AndAlso temp < 15 Then
+                                If astrPeriodFields(0) = "00" AndAlso astrPeriodFields(1) = "00" AndAlso nSeconds < 15 Then
                                     Dim msg As String = LangDef.LoadString("ExternalPowerTxt")
                                     FormMain.SetStatusBarText(msg, FormMain.StatusBarAlarmLevel.AlarmLevel_Fatal)
                                 End If
-                                If ab(0) = "00" AndAlso ab(1) = "00" AndAlso temp >= 15 Then
+                                If astrPeriodFields(0) = "00" AndAlso astrPeriodFields(1) = "00" AndAlso nSeconds >= 15 Then
                                     Dim msg As String = ""
                                     FormMain.SetStatusBarText(msg, FormMain.StatusBarAlarmLevel.AlarmLevel_Fatal)
                                 End If

@@ -217,7 +217,7 @@ Public Class TestJobTests
         ' Copied into a new test: the running one is offered first, and it cannot be changed.
         wizard = OpenWizard()
         Run(Sub() wizard.ComboBoxTestCode.SelectedIndex = 1)
-        Ask(Sub() wizard.Button1.PerformClick(), Path.Combine(strFolder, "TestSetup_wellA.xml"))
+        Ask(Sub() wizard.ButtonBrowseCopyTest.PerformClick(), Path.Combine(strFolder, "TestSetup_wellA.xml"))
         Assert.Equal({"Well A", "00_00:00:01.00", dtEnd.ToString("yyyy/MM/dd HH:mm")}, P.OnUI(Function() {wizard.TextBoxTestName.Text, wizard.MaskedTextBoxPeriod.Text,
                      wizard.DateTimePickEndDate.Value.ToString("yyyy/MM/dd", Globalization.CultureInfo.InvariantCulture) & " " & wizard.DateTimePickEndTime.Value.ToString("HH:mm")}))
     End Sub
