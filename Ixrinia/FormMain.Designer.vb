@@ -33,7 +33,7 @@ Partial Class FormMain
         Me.ConfigGraphToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ConfigureUnitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.AdvanceSystemSettingsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripSeparatorBaro = New System.Windows.Forms.ToolStripSeparator
         Me.BaroCompensationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ContextMenuStripData = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ViewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -213,7 +213,7 @@ Partial Class FormMain
         '
         'ContextMenuStripConfigure
         '
-        Me.ContextMenuStripConfigure.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SystemToolStripMenuItem, Me.ConfigTestToolStripMenuItem, Me.ConfigGraphToolStripMenuItem, Me.ConfigureUnitToolStripMenuItem, Me.AdvanceSystemSettingsToolStripMenuItem, Me.ToolStripMenuItem1, Me.BaroCompensationToolStripMenuItem})
+        Me.ContextMenuStripConfigure.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SystemToolStripMenuItem, Me.ConfigTestToolStripMenuItem, Me.ConfigGraphToolStripMenuItem, Me.ConfigureUnitToolStripMenuItem, Me.AdvanceSystemSettingsToolStripMenuItem, Me.ToolStripSeparatorBaro, Me.BaroCompensationToolStripMenuItem})
         Me.ContextMenuStripConfigure.Name = "ContextMenuStripGraphSettings"
         Me.ContextMenuStripConfigure.Size = New System.Drawing.Size(214, 142)
         '
@@ -247,10 +247,10 @@ Partial Class FormMain
         Me.AdvanceSystemSettingsToolStripMenuItem.Size = New System.Drawing.Size(213, 22)
         Me.AdvanceSystemSettingsToolStripMenuItem.Text = "Advance System Settings"
         '
-        'ToolStripMenuItem1
+        'ToolStripSeparatorBaro
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(210, 6)
+        Me.ToolStripSeparatorBaro.Name = "ToolStripSeparatorBaro"
+        Me.ToolStripSeparatorBaro.Size = New System.Drawing.Size(210, 6)
         '
         'BaroCompensationToolStripMenuItem
         '

@@ -195,7 +195,7 @@ Partial Public Class FormMain
     End Sub
 
     ''' <summary>
-    ''' Moves the progress bar to nValue (the firmware upgrade's percentage, m_FwUpdate). Values
+    ''' Moves the progress bar to nValue (the firmware upgrade's percentage, m_nFwUpgradeProgress). Values
     ''' outside the bar's range are held at its ends.
     ''' </summary>
     Private Sub ForceUpdateProgress(ByVal nValue As Integer)
@@ -419,7 +419,7 @@ Partial Public Class FormMain
                             End If
                             SetStatusBarText(m_strHotSwapDetected & " " & objTransducer.TransducerName, StatusBarAlarmLevel.AlarmLevel_Warning)
                         Case GUIUpdateParam.FwUpdate
-                            ForceUpdateProgress(m_FwUpdate)
+                            ForceUpdateProgress(m_nFwUpgradeProgress)
                     End Select
                 Next
             Next
@@ -699,7 +699,7 @@ Partial Public Class FormMain
             ' A plot is shown when the file has values for it.
             PanelGraphControl.Visible = True
             Graph.PlaceGraphPanel()
-            Graph.VisibleTransducerNo = 0
+            Graph.VisibleGraphCount = 0
             For nPlot As Integer = 0 To 2
                 Dim bData As Boolean = False
                 For Each nChannel As Integer In Graph.FileLogChannelList
@@ -709,7 +709,7 @@ Partial Public Class FormMain
                 Next
                 Graph.GraphControlList(nPlot).Visible = bData
                 If bData Then
-                    Graph.VisibleTransducerNo += 1
+                    Graph.VisibleGraphCount += 1
                     Graph.GraphControlList(nPlot).XAxis(0).ZoomToFit()
                     Graph.GraphControlList(nPlot).YAxis(0).ZoomToFit()
                 End If
@@ -717,7 +717,7 @@ Partial Public Class FormMain
             ButtonPressure.Visible = True
             ButtonTemperature.Visible = True
             ButtonConductivity.Visible = True
-            Graph.SetGraphControlLocationAndSize(Graph.VisibleTransducerNo)
+            Graph.SetGraphControlLocationAndSize(Graph.VisibleGraphCount)
             Graph.UpdateCheckBoxList()
             SetStatusBarText(LangDef.LoadString("GraphViewTxt") & " " & IO.Path.GetFileName(strFilePath), StatusBarAlarmLevel.AlarmLevel_Information)
         Catch ex As Exception

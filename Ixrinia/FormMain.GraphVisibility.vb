@@ -111,13 +111,13 @@ Partial Public Class FormMain
 
 
                     ' The conductivity chart counts as one more visible plot. Showing it raises
-                    ' VisibleTransducerNo and re-lays out all graph controls to make room.
+                    ' VisibleGraphCount and re-lays out all graph controls to make room.
                     If AxiPlotConductivity.Visible = False Then
                         Me.ButtonConductivity.Enabled = True
                         HomeScreen.SetBackgroundImage(Me.ButtonConductivity, My.Resources.Cpressed, True)
                         AxiPlotConductivity.Visible = True
-                        Graph.VisibleTransducerNo += 1
-                        Graph.SetGraphControlLocationAndSize(Graph.VisibleTransducerNo)
+                        Graph.VisibleGraphCount += 1
+                        Graph.SetGraphControlLocationAndSize(Graph.VisibleGraphCount)
                     Else
                         Me.ButtonConductivity.Enabled = True
                         HomeScreen.SetBackgroundImage(Me.ButtonConductivity, My.Resources.C, True)
@@ -137,12 +137,12 @@ Partial Public Class FormMain
                     Next
                     Me.ButtonConductivity.Enabled = False
                     HomeScreen.SetBackgroundImage(Me.ButtonConductivity, My.Resources.Grey_C2, True)
-                    ' VisibleTransducerNo is changed only together with the chart's Visible flag.
+                    ' VisibleGraphCount is changed only together with the chart's Visible flag.
                     ' This keeps the plot count used for the layout in step with what is shown.
                     If AxiPlotConductivity.Visible = True Then
                         AxiPlotConductivity.Visible = False
-                        Graph.VisibleTransducerNo -= 1
-                        Graph.SetGraphControlLocationAndSize(Graph.VisibleTransducerNo)
+                        Graph.VisibleGraphCount -= 1
+                        Graph.SetGraphControlLocationAndSize(Graph.VisibleGraphCount)
                     End If
 
 
@@ -157,8 +157,8 @@ Partial Public Class FormMain
                         Me.ButtonConductivity.Enabled = True
                         HomeScreen.SetBackgroundImage(Me.ButtonConductivity, My.Resources.Cpressed, True)
                         AxiPlotConductivity.Visible = True
-                        Graph.VisibleTransducerNo += 1
-                        Graph.SetGraphControlLocationAndSize(Graph.VisibleTransducerNo)
+                        Graph.VisibleGraphCount += 1
+                        Graph.SetGraphControlLocationAndSize(Graph.VisibleGraphCount)
                     Else
                         Me.ButtonConductivity.Enabled = True
                         HomeScreen.SetBackgroundImage(Me.ButtonConductivity, My.Resources.C, True)
@@ -176,8 +176,8 @@ Partial Public Class FormMain
                     HomeScreen.SetBackgroundImage(Me.ButtonConductivity, My.Resources.Grey_C2, True)
                     If AxiPlotConductivity.Visible = True Then
                         AxiPlotConductivity.Visible = False
-                        Graph.VisibleTransducerNo -= 1
-                        Graph.SetGraphControlLocationAndSize(Graph.VisibleTransducerNo)
+                        Graph.VisibleGraphCount -= 1
+                        Graph.SetGraphControlLocationAndSize(Graph.VisibleGraphCount)
                     End If
 
 
@@ -501,7 +501,7 @@ Partial Public Class FormMain
                     HomeScreen.DataGridViewTransducer.Visible = False
                 End If
                 If eViewType = ViewType.Graph_View Then
-                    Graph.SetGraphControlLocationAndSize(Graph.VisibleTransducerNo)
+                    Graph.SetGraphControlLocationAndSize(Graph.VisibleGraphCount)
                 End If
 
                 Common.SetControlInCenter(PanelCenter, FormMainContainer)

@@ -157,7 +157,7 @@ Partial Public Class FormMain
                     ' the outer Catch. m_bCmdIssued stays set while progress replies keep
                     ' arriving.
                     Dim iCounter As Integer = Integer.Parse(strData)
-                    m_FwUpdate = iCounter
+                    m_nFwUpgradeProgress = iCounter
 
                     m_bGuiUpdate = True
                     m_FwwareUpdate = True
@@ -1382,10 +1382,10 @@ Partial Public Class FormMain
                             End If
                             ' The characters after the model carry the pressure range. A "-" at
                             ' index 4 or 5 sets indicitior. When neither holds, indicitior is 4
-                            ' and isneg is True.
+                            ' and bNewPartNumber is True.
                             If PartNo(1).Length > 3 Then   'PartNO has pressure info
                                 Dim indicitior As Integer
-                                Dim isneg As Boolean = False
+                                Dim bNewPartNumber As Boolean = False
                                 indicitior = 5
                                 If PartNo(1).Substring(4, 1) = "-" Then
                                     indicitior = 4
@@ -1393,11 +1393,11 @@ Partial Public Class FormMain
                                     indicitior = 5
                                 Else
                                     indicitior = 4
-                                    isneg = True
+                                    bNewPartNumber = True
                                 End If
 
-                                strHigherVal = SetLevelHigherRange(PartNo(1), indicitior, isneg)
-                                strLowerVal = SetLevelLowerRange(PartNo(1), indicitior, isneg)
+                                strHigherVal = SetLevelHigherRange(PartNo(1), indicitior, bNewPartNumber)
+                                strLowerVal = SetLevelLowerRange(PartNo(1), indicitior, bNewPartNumber)
 
                                 If IsReferenceAbsolute(PartNo(1), indicitior) Then
                                     objTransducer.HasAbsoluteSensor = True

@@ -507,7 +507,6 @@ Partial Public Class FormMain
     End Sub
 
     Private Sub BaroCompensationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles BaroCompensationToolStripMenuItem.Click
-        Dim frmtool As New FormBaroCompensation()
         FormMainContainer.ClearContainer()
         ' Index 2 is recorded as the last pressed button for the tools screen.
         Me.eScreenType = ScreenType.Tools_Screen

@@ -99,7 +99,7 @@ Partial Public Class FormMain
     Friend WithEvents ProgressBarUploaded As SmoothProgressBar.SmoothProgressBar
     Friend WithEvents TimerPCTimeUpdate As System.Windows.Forms.Timer
     Friend WithEvents LabelStatusBar2 As System.Windows.Forms.Label
-    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparatorBaro As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BaroCompensationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
     ''' <summary>
@@ -279,7 +279,7 @@ Partial Public Class FormMain
     Public nNoOfConductivitySupportTrans As Integer
     Public m_CondCalLogNumber As Integer
     Public m_strMeasureParam As String
-    Public m_FwUpdate As Integer
+    Public m_nFwUpgradeProgress As Integer
     Public CmdTimeOut As Integer
     Public strDisplayTempUnitForUploadData As String
     Public strDisplayCondUnitForUploadData As String

@@ -15,7 +15,7 @@ Public Class GraphPlot
     ''' <summary>
     ''' Number of visible graph controls, at most 3, recounted by SetGraphControlLocationAndSize.
     ''' </summary>
-    Public VisibleTransducerNo As Integer
+    Public VisibleGraphCount As Integer
 
     Private FirstGraphLocation, SecondGraphLocation, ThirdGraphlocation, fourthGraphlocation As Point
     Private GraphSizeType1, GraphSizeType2, GraphSizeType3 As Size
@@ -94,7 +94,7 @@ Public Class GraphPlot
             CustomSetGraphProperty()
 
             ' The count passed in is replaced inside by the number of visible graph controls.
-            SetGraphControlLocationAndSize(VisibleTransducerNo)
+            SetGraphControlLocationAndSize(VisibleGraphCount)
 
 
             ' Add & Delete Channel
@@ -213,7 +213,7 @@ Public Class GraphPlot
             FormMain.PanelMainGraph.Visible = False
             FormMain.PanelName.Visible = False
             ' Reset because VsibleApporipateGraphControl adds to the current value.
-            VisibleTransducerNo = 0
+            VisibleGraphCount = 0
             FormMain.PanelGraphControl.Visible = False
         Catch ex As System.Exception
         End Try
@@ -227,13 +227,13 @@ Public Class GraphPlot
                 ' PTCStatus records the user's choice, so VsibleApporipateGraphControl leaves this
                 ' graph hidden later.
                 PTCStatus(0) = False
-                VisibleTransducerNo -= 1
-                SetGraphControlLocationAndSize(VisibleTransducerNo)
+                VisibleGraphCount -= 1
+                SetGraphControlLocationAndSize(VisibleGraphCount)
             Else
                 FormMain.AxiPlotPressure.Visible = True
                 PTCStatus(0) = True
-                VisibleTransducerNo += 1
-                SetGraphControlLocationAndSize(VisibleTransducerNo)
+                VisibleGraphCount += 1
+                SetGraphControlLocationAndSize(VisibleGraphCount)
             End If
 
         Catch ex As System.Exception
@@ -246,13 +246,13 @@ Public Class GraphPlot
             If FormMain.AxiPlotTemperature.Visible = True Then
                 FormMain.AxiPlotTemperature.Visible = False
                 PTCStatus(1) = False
-                VisibleTransducerNo -= 1
-                SetGraphControlLocationAndSize(VisibleTransducerNo)
+                VisibleGraphCount -= 1
+                SetGraphControlLocationAndSize(VisibleGraphCount)
             Else
                 FormMain.AxiPlotTemperature.Visible = True
                 PTCStatus(1) = True
-                VisibleTransducerNo += 1
-                SetGraphControlLocationAndSize(VisibleTransducerNo)
+                VisibleGraphCount += 1
+                SetGraphControlLocationAndSize(VisibleGraphCount)
             End If
 
         Catch ex As System.Exception
@@ -265,13 +265,13 @@ Public Class GraphPlot
             If FormMain.AxiPlotConductivity.Visible = True Then
                 FormMain.AxiPlotConductivity.Visible = False
                 PTCStatus(2) = False
-                VisibleTransducerNo -= 1
-                SetGraphControlLocationAndSize(VisibleTransducerNo)
+                VisibleGraphCount -= 1
+                SetGraphControlLocationAndSize(VisibleGraphCount)
             Else
                 FormMain.AxiPlotConductivity.Visible = True
                 PTCStatus(2) = True
-                VisibleTransducerNo += 1
-                SetGraphControlLocationAndSize(VisibleTransducerNo)
+                VisibleGraphCount += 1
+                SetGraphControlLocationAndSize(VisibleGraphCount)
             End If
         Catch ex As System.Exception
         End Try
@@ -279,7 +279,7 @@ Public Class GraphPlot
 
 #End Region
     ' setting the graph control size and location
-    Public Sub SetGraphControlLocationAndSize(ByVal VisibleTransducerNo As Integer)
+    Public Sub SetGraphControlLocationAndSize(ByVal VisibleGraphCount As Integer)
         Dim FactorX As Double
         Dim FactorY As Double
         Dim ChannelCount As Integer
@@ -299,12 +299,12 @@ Public Class GraphPlot
 
         ' The argument is ignored, and the count is rebuilt from the Visible flags of the graph
         ' controls.
-        VisibleTransducerNo = 0
+        VisibleGraphCount = 0
 
         For ChannelCount = 0 To GraphControlList.Count - 1
 
             If GraphControlList(ChannelCount).Visible = True Then
-                VisibleTransducerNo = VisibleTransducerNo + 1
+                VisibleGraphCount = VisibleGraphCount + 1
             End If
 
         Next
@@ -314,21 +314,21 @@ Public Class GraphPlot
             ' always sits at the first location.
             If FormMain.AxiPlotPressure.Visible = True Then
                 FormMain.AxiPlotPressure.Location = New Point(FirstGraphLocation.X * FactorX, FirstGraphLocation.Y * FactorY)
-                If VisibleTransducerNo = 1 Then
+                If VisibleGraphCount = 1 Then
                     FormMain.AxiPlotPressure.Size = New Size(GraphSizeType3.Width * FactorX, GraphSizeType3.Height * FactorY)
-                ElseIf VisibleTransducerNo = 2 Then
+                ElseIf VisibleGraphCount = 2 Then
                     FormMain.AxiPlotPressure.Size = New Size(GraphSizeType2.Width * FactorX, GraphSizeType2.Height * FactorY)
-                ElseIf VisibleTransducerNo = 3 Then
+                ElseIf VisibleGraphCount = 3 Then
 
                     FormMain.AxiPlotPressure.Size = New Size(GraphSizeType1.Width * FactorX, GraphSizeType1.Height * FactorY)
                 End If
             End If
 
             If FormMain.AxiPlotTemperature.Visible = True Then
-                If VisibleTransducerNo = 1 Then
+                If VisibleGraphCount = 1 Then
                     FormMain.AxiPlotTemperature.Location = New Point(FirstGraphLocation.X * FactorX, FirstGraphLocation.Y * FactorY)
                     FormMain.AxiPlotTemperature.Size = New Size(GraphSizeType3.Width * FactorX, GraphSizeType3.Height * FactorY)
-                ElseIf VisibleTransducerNo = 2 Then
+                ElseIf VisibleGraphCount = 2 Then
                     ' With two graphs, temperature takes the fourth location only when pressure
                     ' holds the first.
                     If FormMain.AxiPlotPressure.Visible = True Then
@@ -337,7 +337,7 @@ Public Class GraphPlot
                         FormMain.AxiPlotTemperature.Location = New Point(FirstGraphLocation.X * FactorX, FirstGraphLocation.Y * FactorY)
                     End If
                     FormMain.AxiPlotTemperature.Size = New Size(GraphSizeType2.Width * FactorX, GraphSizeType2.Height * FactorY)
-                ElseIf VisibleTransducerNo = 3 Then
+                ElseIf VisibleGraphCount = 3 Then
                     FormMain.AxiPlotTemperature.Location = New Point(SecondGraphLocation.X * FactorX, SecondGraphLocation.Y * FactorY)
                     FormMain.AxiPlotTemperature.Size = New Size(GraphSizeType1.Width * FactorX, GraphSizeType1.Height * FactorY)
                 End If
@@ -345,15 +345,15 @@ Public Class GraphPlot
             End If
 
             If FormMain.AxiPlotConductivity.Visible = True Then
-                If VisibleTransducerNo = 1 Then
+                If VisibleGraphCount = 1 Then
                     FormMain.AxiPlotConductivity.Location = New Point(FirstGraphLocation.X * FactorX, FirstGraphLocation.Y * FactorY)
                     FormMain.AxiPlotConductivity.Size = New Size(GraphSizeType3.Width * FactorX, GraphSizeType3.Height * FactorY)
-                ElseIf VisibleTransducerNo = 2 Then
+                ElseIf VisibleGraphCount = 2 Then
                     ' With two graphs, conductivity always takes the fourth location, because
                     ' pressure or temperature then holds the first.
                     FormMain.AxiPlotConductivity.Location = New Point(fourthGraphlocation.X * FactorX, fourthGraphlocation.Y * FactorY)
                     FormMain.AxiPlotConductivity.Size = New Size(GraphSizeType2.Width * FactorX, GraphSizeType2.Height * FactorY)
-                ElseIf VisibleTransducerNo = 3 Then
+                ElseIf VisibleGraphCount = 3 Then
                     FormMain.AxiPlotConductivity.Location = New Point(ThirdGraphlocation.X * FactorX, ThirdGraphlocation.Y * FactorY)
                     FormMain.AxiPlotConductivity.Size = New Size(GraphSizeType1.Width * FactorX, GraphSizeType1.Height * FactorY)
                 End If
@@ -361,7 +361,7 @@ Public Class GraphPlot
 
             End If
             ' set the visibility false for pictureboxchooseparameter
-            If VisibleTransducerNo = 0 Then
+            If VisibleGraphCount = 0 Then
                 FormMain.PictureBoxChooseParameter.Visible = True
             Else
                 FormMain.PictureBoxChooseParameter.Visible = False
@@ -592,7 +592,7 @@ Public Class GraphPlot
             ' Initializing Graph Control Array and Graph Control List
 
             PTCStatus = New Boolean(2) {True, True, True}
-            VisibleTransducerNo = 0
+            VisibleGraphCount = 0
 
             ' Places of the plots in the 771 x 415 layout, right of the legend (PanelName and
             ' PanelMainGraph): one plot takes the whole height (type 3), two share it (first and
@@ -1577,7 +1577,7 @@ Public Class GraphPlot
                 (GraphControlIndex = 2) And (bConductivitySupport = True) Then
                     GraphControlList(GraphControlIndex).Visible = True
                     ' Counts up from the current value, so it must start at 0.
-                    VisibleTransducerNo += 1
+                    VisibleGraphCount += 1
                     Select Case GraphControlIndex
                         Case 0
                             FormMain.ButtonPressure.Enabled = True
