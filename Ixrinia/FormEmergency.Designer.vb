@@ -22,7 +22,7 @@ Partial Class FormEmergency
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.IxriniaGroupBox1 = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+        Me.IxriniaGroupBoxEmergencyUpgrade = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
         Me.TextBoxFWFile = New System.Windows.Forms.TextBox
         Me.ButtonBrowse = New System.Windows.Forms.Button
         Me.ComboBoxComPort = New System.Windows.Forms.ComboBox
@@ -31,37 +31,37 @@ Partial Class FormEmergency
         Me.LabelAvailableFirmwareVersions = New System.Windows.Forms.Label
         Me.ButtonCancel = New System.Windows.Forms.Button
         Me.LabelCaption = New System.Windows.Forms.Label
-        Me.IxriniaGroupBox1.SuspendLayout()
+        Me.IxriniaGroupBoxEmergencyUpgrade.SuspendLayout()
         Me.SuspendLayout()
         '
-        'IxriniaGroupBox1
+        'IxriniaGroupBoxEmergencyUpgrade
         '
-        Me.IxriniaGroupBox1.BackgroundColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox1.BackgroundGradientColor = System.Drawing.Color.White
-        Me.IxriniaGroupBox1.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical
-        Me.IxriniaGroupBox1.BorderColor = System.Drawing.Color.Black
-        Me.IxriniaGroupBox1.BorderThickness = 1.0!
-        Me.IxriniaGroupBox1.Controls.Add(Me.TextBoxFWFile)
-        Me.IxriniaGroupBox1.Controls.Add(Me.ButtonBrowse)
-        Me.IxriniaGroupBox1.Controls.Add(Me.ComboBoxComPort)
-        Me.IxriniaGroupBox1.Controls.Add(Me.LabelComPort)
-        Me.IxriniaGroupBox1.Controls.Add(Me.ButtonUpgrade)
-        Me.IxriniaGroupBox1.Controls.Add(Me.LabelAvailableFirmwareVersions)
-        Me.IxriniaGroupBox1.Controls.Add(Me.ButtonCancel)
-        Me.IxriniaGroupBox1.CustomGroupBoxColor = System.Drawing.Color.White
-        Me.IxriniaGroupBox1.GroupImage = Nothing
-        Me.IxriniaGroupBox1.GroupTitle = ""
-        Me.IxriniaGroupBox1.Location = New System.Drawing.Point(5, 19)
-        Me.IxriniaGroupBox1.Name = "IxriniaGroupBox1"
-        Me.IxriniaGroupBox1.OpacityControl = CType(100, Byte)
-        Me.IxriniaGroupBox1.Padding = New System.Windows.Forms.Padding(20)
-        Me.IxriniaGroupBox1.PaintGroupBox = False
-        Me.IxriniaGroupBox1.RoundCorners = 10
-        Me.IxriniaGroupBox1.ShadowColor = System.Drawing.Color.DarkGray
-        Me.IxriniaGroupBox1.ShadowControl = False
-        Me.IxriniaGroupBox1.ShadowThickness = 3
-        Me.IxriniaGroupBox1.Size = New System.Drawing.Size(236, 208)
-        Me.IxriniaGroupBox1.TabIndex = 2
+        Me.IxriniaGroupBoxEmergencyUpgrade.BackgroundColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxEmergencyUpgrade.BackgroundGradientColor = System.Drawing.Color.White
+        Me.IxriniaGroupBoxEmergencyUpgrade.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical
+        Me.IxriniaGroupBoxEmergencyUpgrade.BorderColor = System.Drawing.Color.Black
+        Me.IxriniaGroupBoxEmergencyUpgrade.BorderThickness = 1.0!
+        Me.IxriniaGroupBoxEmergencyUpgrade.Controls.Add(Me.TextBoxFWFile)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Controls.Add(Me.ButtonBrowse)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Controls.Add(Me.ComboBoxComPort)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Controls.Add(Me.LabelComPort)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Controls.Add(Me.ButtonUpgrade)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Controls.Add(Me.LabelAvailableFirmwareVersions)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Controls.Add(Me.ButtonCancel)
+        Me.IxriniaGroupBoxEmergencyUpgrade.CustomGroupBoxColor = System.Drawing.Color.White
+        Me.IxriniaGroupBoxEmergencyUpgrade.GroupImage = Nothing
+        Me.IxriniaGroupBoxEmergencyUpgrade.GroupTitle = ""
+        Me.IxriniaGroupBoxEmergencyUpgrade.Location = New System.Drawing.Point(5, 19)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Name = "IxriniaGroupBoxEmergencyUpgrade"
+        Me.IxriniaGroupBoxEmergencyUpgrade.OpacityControl = CType(100, Byte)
+        Me.IxriniaGroupBoxEmergencyUpgrade.Padding = New System.Windows.Forms.Padding(20)
+        Me.IxriniaGroupBoxEmergencyUpgrade.PaintGroupBox = False
+        Me.IxriniaGroupBoxEmergencyUpgrade.RoundCorners = 10
+        Me.IxriniaGroupBoxEmergencyUpgrade.ShadowColor = System.Drawing.Color.DarkGray
+        Me.IxriniaGroupBoxEmergencyUpgrade.ShadowControl = False
+        Me.IxriniaGroupBoxEmergencyUpgrade.ShadowThickness = 3
+        Me.IxriniaGroupBoxEmergencyUpgrade.Size = New System.Drawing.Size(236, 208)
+        Me.IxriniaGroupBoxEmergencyUpgrade.TabIndex = 2
         '
         'TextBoxFWFile
         '
@@ -154,7 +154,7 @@ Partial Class FormEmergency
         Me.BackColor = System.Drawing.Color.LightSkyBlue
         Me.BackgroundImage = My.Resources.TransducerInfobkgrnd
         Me.ClientSize = New System.Drawing.Size(244, 231)
-        Me.Controls.Add(Me.IxriniaGroupBox1)
+        Me.Controls.Add(Me.IxriniaGroupBoxEmergencyUpgrade)
         Me.Controls.Add(Me.LabelCaption)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.MaximizeBox = False
@@ -163,13 +163,13 @@ Partial Class FormEmergency
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "FormEmergency"
         Me.TransparencyKey = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox1.ResumeLayout(False)
-        Me.IxriniaGroupBox1.PerformLayout()
+        Me.IxriniaGroupBoxEmergencyUpgrade.ResumeLayout(False)
+        Me.IxriniaGroupBoxEmergencyUpgrade.PerformLayout()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents IxriniaGroupBox1 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents IxriniaGroupBoxEmergencyUpgrade As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
     Friend WithEvents ButtonCancel As System.Windows.Forms.Button
     Friend WithEvents ButtonUpgrade As System.Windows.Forms.Button
     Friend WithEvents LabelAvailableFirmwareVersions As System.Windows.Forms.Label

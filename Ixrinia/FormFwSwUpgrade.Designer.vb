@@ -8,7 +8,7 @@ Partial Class FormFwSwUpgrade
     Private Sub InitializeComponent()
         Me.IxriniaGroupBoxAutoDiscSettings = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
         Me.PictureBoxClose = New System.Windows.Forms.PictureBox()
-        Me.IxriniaGroupBox3 = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
+        Me.IxriniaGroupBoxServerPath = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
         Me.TextBoxServerPath = New System.Windows.Forms.TextBox()
         Me.LabelServerPth = New System.Windows.Forms.Label()
         Me.PictureBoxDownload = New System.Windows.Forms.PictureBox()
@@ -97,7 +97,7 @@ Partial Class FormFwSwUpgrade
         Me.CheckBoxAllTransducer = New System.Windows.Forms.CheckBox()
         Me.IxriniaGroupBoxAutoDiscSettings.SuspendLayout()
         CType(Me.PictureBoxClose, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.IxriniaGroupBox3.SuspendLayout()
+        Me.IxriniaGroupBoxServerPath.SuspendLayout()
         CType(Me.PictureBoxDownload, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.IxriniaGroupBoxCheckUpdate.SuspendLayout()
         Me.IxriniaGroupBoxFWUpgrade.SuspendLayout()
@@ -130,7 +130,7 @@ Partial Class FormFwSwUpgrade
         Me.IxriniaGroupBoxAutoDiscSettings.BorderColor = System.Drawing.Color.Black
         Me.IxriniaGroupBoxAutoDiscSettings.BorderThickness = 1.0!
         Me.IxriniaGroupBoxAutoDiscSettings.Controls.Add(Me.PictureBoxClose)
-        Me.IxriniaGroupBoxAutoDiscSettings.Controls.Add(Me.IxriniaGroupBox3)
+        Me.IxriniaGroupBoxAutoDiscSettings.Controls.Add(Me.IxriniaGroupBoxServerPath)
         Me.IxriniaGroupBoxAutoDiscSettings.Controls.Add(Me.IxriniaGroupBoxFWUpgrade)
         Me.IxriniaGroupBoxAutoDiscSettings.CustomGroupBoxColor = System.Drawing.Color.White
         Me.IxriniaGroupBoxAutoDiscSettings.ForeColor = System.Drawing.Color.Black
@@ -159,33 +159,33 @@ Partial Class FormFwSwUpgrade
         Me.PictureBoxClose.TabIndex = 35
         Me.PictureBoxClose.TabStop = False
         '
-        'IxriniaGroupBox3
+        'IxriniaGroupBoxServerPath
         '
-        Me.IxriniaGroupBox3.BackgroundColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox3.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox3.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.HorizontalCenter
-        Me.IxriniaGroupBox3.BorderColor = System.Drawing.Color.Black
-        Me.IxriniaGroupBox3.BorderThickness = 1.0!
-        Me.IxriniaGroupBox3.Controls.Add(Me.TextBoxServerPath)
-        Me.IxriniaGroupBox3.Controls.Add(Me.LabelServerPth)
-        Me.IxriniaGroupBox3.Controls.Add(Me.PictureBoxDownload)
-        Me.IxriniaGroupBox3.Controls.Add(Me.IxriniaGroupBoxCheckUpdate)
-        Me.IxriniaGroupBox3.Controls.Add(Me.ButtonCheckUpdate)
-        Me.IxriniaGroupBox3.CustomGroupBoxColor = System.Drawing.Color.White
-        Me.IxriniaGroupBox3.ForeColor = System.Drawing.Color.Black
-        Me.IxriniaGroupBox3.GroupImage = Nothing
-        Me.IxriniaGroupBox3.GroupTitle = ""
-        Me.IxriniaGroupBox3.Location = New System.Drawing.Point(17, 244)
-        Me.IxriniaGroupBox3.Name = "IxriniaGroupBox3"
-        Me.IxriniaGroupBox3.OpacityControl = CType(100, Byte)
-        Me.IxriniaGroupBox3.Padding = New System.Windows.Forms.Padding(20)
-        Me.IxriniaGroupBox3.PaintGroupBox = False
-        Me.IxriniaGroupBox3.RoundCorners = 10
-        Me.IxriniaGroupBox3.ShadowColor = System.Drawing.Color.DarkGray
-        Me.IxriniaGroupBox3.ShadowControl = False
-        Me.IxriniaGroupBox3.ShadowThickness = 3
-        Me.IxriniaGroupBox3.Size = New System.Drawing.Size(525, 150)
-        Me.IxriniaGroupBox3.TabIndex = 19
+        Me.IxriniaGroupBoxServerPath.BackgroundColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxServerPath.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxServerPath.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.HorizontalCenter
+        Me.IxriniaGroupBoxServerPath.BorderColor = System.Drawing.Color.Black
+        Me.IxriniaGroupBoxServerPath.BorderThickness = 1.0!
+        Me.IxriniaGroupBoxServerPath.Controls.Add(Me.TextBoxServerPath)
+        Me.IxriniaGroupBoxServerPath.Controls.Add(Me.LabelServerPth)
+        Me.IxriniaGroupBoxServerPath.Controls.Add(Me.PictureBoxDownload)
+        Me.IxriniaGroupBoxServerPath.Controls.Add(Me.IxriniaGroupBoxCheckUpdate)
+        Me.IxriniaGroupBoxServerPath.Controls.Add(Me.ButtonCheckUpdate)
+        Me.IxriniaGroupBoxServerPath.CustomGroupBoxColor = System.Drawing.Color.White
+        Me.IxriniaGroupBoxServerPath.ForeColor = System.Drawing.Color.Black
+        Me.IxriniaGroupBoxServerPath.GroupImage = Nothing
+        Me.IxriniaGroupBoxServerPath.GroupTitle = ""
+        Me.IxriniaGroupBoxServerPath.Location = New System.Drawing.Point(17, 244)
+        Me.IxriniaGroupBoxServerPath.Name = "IxriniaGroupBoxServerPath"
+        Me.IxriniaGroupBoxServerPath.OpacityControl = CType(100, Byte)
+        Me.IxriniaGroupBoxServerPath.Padding = New System.Windows.Forms.Padding(20)
+        Me.IxriniaGroupBoxServerPath.PaintGroupBox = False
+        Me.IxriniaGroupBoxServerPath.RoundCorners = 10
+        Me.IxriniaGroupBoxServerPath.ShadowColor = System.Drawing.Color.DarkGray
+        Me.IxriniaGroupBoxServerPath.ShadowControl = False
+        Me.IxriniaGroupBoxServerPath.ShadowThickness = 3
+        Me.IxriniaGroupBoxServerPath.Size = New System.Drawing.Size(525, 150)
+        Me.IxriniaGroupBoxServerPath.TabIndex = 19
         '
         'TextBoxServerPath
         '
@@ -1274,8 +1274,8 @@ Partial Class FormFwSwUpgrade
         Me.Text = "Auto Discovery Settings"
         Me.IxriniaGroupBoxAutoDiscSettings.ResumeLayout(False)
         CType(Me.PictureBoxClose, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.IxriniaGroupBox3.ResumeLayout(False)
-        Me.IxriniaGroupBox3.PerformLayout()
+        Me.IxriniaGroupBoxServerPath.ResumeLayout(False)
+        Me.IxriniaGroupBoxServerPath.PerformLayout()
         CType(Me.PictureBoxDownload, System.ComponentModel.ISupportInitialize).EndInit()
         Me.IxriniaGroupBoxCheckUpdate.ResumeLayout(False)
         Me.IxriniaGroupBoxFWUpgrade.ResumeLayout(False)

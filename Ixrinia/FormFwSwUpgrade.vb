@@ -21,7 +21,7 @@ Partial Public Class FormFwSwUpgrade
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents IxriniaGroupBox3 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents IxriniaGroupBoxServerPath As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
     Friend WithEvents IxriniaGroupBoxCheckUpdate As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
     Friend WithEvents LabelNoUpdate As System.Windows.Forms.Label
     Friend WithEvents LabelCheckUpdate As System.Windows.Forms.Label

@@ -4,7 +4,7 @@ Partial Class GraphSettings
     Friend WithEvents PressureYAxisSpan As System.Windows.Forms.TextBox
     Friend WithEvents LabelLevelYAxisMinScale As System.Windows.Forms.Label
     Friend WithEvents LabelLevelYAxisSpan As System.Windows.Forms.Label
-    Friend WithEvents IxriniaGroupBox2 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents IxriniaGroupBoxLevelBackground As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
     Friend WithEvents LabelLevelBGEndColor As System.Windows.Forms.Label
     Friend WithEvents PressureBGGradientEndcolor As ColorComboTestApp.ColorComboBox
     Friend WithEvents LabelLevelBGStartColor As System.Windows.Forms.Label
@@ -33,7 +33,7 @@ Partial Class GraphSettings
     Friend WithEvents RadioButtonConductivityBGGradient As System.Windows.Forms.RadioButton
     Friend WithEvents RadioButtonConductivityBGSolid As System.Windows.Forms.RadioButton
     Friend WithEvents ConductivityBGGradientDirection As System.Windows.Forms.ComboBox
-    Friend WithEvents IxriniaGroupBox5 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents IxriniaGroupBoxTemperatureBackground As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
     Friend WithEvents LabelTemperatureBGEndColor As System.Windows.Forms.Label
     Friend WithEvents TemperatureBGGradientEndColor As ColorComboTestApp.ColorComboBox
     Friend WithEvents LabelTemperatureBGStartColor As System.Windows.Forms.Label

@@ -124,7 +124,7 @@ Partial Class GraphSettings
         Me.LabelCondictivityYaxisMinScale = New System.Windows.Forms.Label()
         Me.LabelConductivityYAxisSpan = New System.Windows.Forms.Label()
         Me.TemperatureTab = New Mindteck.Utilities.UI.Controls.MindteckTabPage()
-        Me.IxriniaGroupBox5 = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
+        Me.IxriniaGroupBoxTemperatureBackground = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
         Me.CheckBoxTemperatureApplyToAllGraph = New System.Windows.Forms.CheckBox()
         Me.LabelTemperatureBGEndColor = New System.Windows.Forms.Label()
         Me.TemperatureBGGradientEndColor = New ColorComboTestApp.ColorComboBox()
@@ -134,7 +134,7 @@ Partial Class GraphSettings
         Me.RadioButtonTemperatureBGGradient = New System.Windows.Forms.RadioButton()
         Me.RadioButtonTemperatureBGSolid = New System.Windows.Forms.RadioButton()
         Me.TemperatureBGGradientDirection = New System.Windows.Forms.ComboBox()
-        Me.IxriniaGroupBox7 = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
+        Me.IxriniaGroupBoxTemperatureYAxis = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
         Me.LabelTemperatureYaxisScaleType = New System.Windows.Forms.Label()
         Me.RadioButtonTemperatureYAxisLog10 = New System.Windows.Forms.RadioButton()
         Me.CheckboxTemperatureYAxisGridLine = New System.Windows.Forms.CheckBox()
@@ -157,7 +157,7 @@ Partial Class GraphSettings
         Me.PressureYAxisSpan = New System.Windows.Forms.TextBox()
         Me.LabelLevelYAxisMinScale = New System.Windows.Forms.Label()
         Me.LabelLevelYAxisSpan = New System.Windows.Forms.Label()
-        Me.IxriniaGroupBox2 = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
+        Me.IxriniaGroupBoxLevelBackground = New Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox()
         Me.CheckBoxLevelApplyToAllGraph = New System.Windows.Forms.CheckBox()
         Me.LabelLevelBGEndColor = New System.Windows.Forms.Label()
         Me.PressureBGGradientEndcolor = New ColorComboTestApp.ColorComboBox()
@@ -181,11 +181,11 @@ Partial Class GraphSettings
         Me.IxriniaGroupBoxBackGroundColor.SuspendLayout()
         Me.IxriniaGroupBoxYAxis.SuspendLayout()
         Me.TemperatureTab.SuspendLayout()
-        Me.IxriniaGroupBox5.SuspendLayout()
-        Me.IxriniaGroupBox7.SuspendLayout()
+        Me.IxriniaGroupBoxTemperatureBackground.SuspendLayout()
+        Me.IxriniaGroupBoxTemperatureYAxis.SuspendLayout()
         Me.PressureTab.SuspendLayout()
         Me.PressureBGGradientType.SuspendLayout()
-        Me.IxriniaGroupBox2.SuspendLayout()
+        Me.IxriniaGroupBoxLevelBackground.SuspendLayout()
         Me.MindteckTabControl1.SuspendLayout()
         Me.IxriniaGroupBoxGraphSettings.SuspendLayout()
         CType(Me.PictureBoxClose, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -1523,8 +1523,8 @@ Partial Class GraphSettings
         'TemperatureTab
         '
         Me.TemperatureTab.BackColor = System.Drawing.Color.SteelBlue
-        Me.TemperatureTab.Controls.Add(Me.IxriniaGroupBox5)
-        Me.TemperatureTab.Controls.Add(Me.IxriniaGroupBox7)
+        Me.TemperatureTab.Controls.Add(Me.IxriniaGroupBoxTemperatureBackground)
+        Me.TemperatureTab.Controls.Add(Me.IxriniaGroupBoxTemperatureYAxis)
         Me.TemperatureTab.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TemperatureTab.ImageIndex = -1
         Me.TemperatureTab.Location = New System.Drawing.Point(4, 30)
@@ -1533,38 +1533,38 @@ Partial Class GraphSettings
         Me.TemperatureTab.TabIndex = 1
         Me.TemperatureTab.Text = ""
         '
-        'IxriniaGroupBox5
+        'IxriniaGroupBoxTemperatureBackground
         '
-        Me.IxriniaGroupBox5.BackgroundColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox5.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox5.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical_Center
-        Me.IxriniaGroupBox5.BorderColor = System.Drawing.Color.Gray
-        Me.IxriniaGroupBox5.BorderThickness = 1.0!
-        Me.IxriniaGroupBox5.Controls.Add(Me.CheckBoxTemperatureApplyToAllGraph)
-        Me.IxriniaGroupBox5.Controls.Add(Me.LabelTemperatureBGEndColor)
-        Me.IxriniaGroupBox5.Controls.Add(Me.TemperatureBGGradientEndColor)
-        Me.IxriniaGroupBox5.Controls.Add(Me.LabelTemperatureBGStartColor)
-        Me.IxriniaGroupBox5.Controls.Add(Me.TemperatureBGGradientStartColor)
-        Me.IxriniaGroupBox5.Controls.Add(Me.TemperatureBGSolidColor)
-        Me.IxriniaGroupBox5.Controls.Add(Me.RadioButtonTemperatureBGGradient)
-        Me.IxriniaGroupBox5.Controls.Add(Me.RadioButtonTemperatureBGSolid)
-        Me.IxriniaGroupBox5.Controls.Add(Me.TemperatureBGGradientDirection)
-        Me.IxriniaGroupBox5.CustomGroupBoxColor = System.Drawing.Color.White
-        Me.IxriniaGroupBox5.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.IxriniaGroupBox5.ForeColor = System.Drawing.Color.Gray
-        Me.IxriniaGroupBox5.GroupImage = Nothing
-        Me.IxriniaGroupBox5.GroupTitle = "Background Color"
-        Me.IxriniaGroupBox5.Location = New System.Drawing.Point(169, 0)
-        Me.IxriniaGroupBox5.Name = "IxriniaGroupBox5"
-        Me.IxriniaGroupBox5.OpacityControl = 100
-        Me.IxriniaGroupBox5.Padding = New System.Windows.Forms.Padding(20)
-        Me.IxriniaGroupBox5.PaintGroupBox = False
-        Me.IxriniaGroupBox5.RoundCorners = 10
-        Me.IxriniaGroupBox5.ShadowColor = System.Drawing.Color.DarkGray
-        Me.IxriniaGroupBox5.ShadowControl = False
-        Me.IxriniaGroupBox5.ShadowThickness = 3
-        Me.IxriniaGroupBox5.Size = New System.Drawing.Size(193, 110)
-        Me.IxriniaGroupBox5.TabIndex = 12
+        Me.IxriniaGroupBoxTemperatureBackground.BackgroundColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxTemperatureBackground.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxTemperatureBackground.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical_Center
+        Me.IxriniaGroupBoxTemperatureBackground.BorderColor = System.Drawing.Color.Gray
+        Me.IxriniaGroupBoxTemperatureBackground.BorderThickness = 1.0!
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.CheckBoxTemperatureApplyToAllGraph)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.LabelTemperatureBGEndColor)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.TemperatureBGGradientEndColor)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.LabelTemperatureBGStartColor)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.TemperatureBGGradientStartColor)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.TemperatureBGSolidColor)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.RadioButtonTemperatureBGGradient)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.RadioButtonTemperatureBGSolid)
+        Me.IxriniaGroupBoxTemperatureBackground.Controls.Add(Me.TemperatureBGGradientDirection)
+        Me.IxriniaGroupBoxTemperatureBackground.CustomGroupBoxColor = System.Drawing.Color.White
+        Me.IxriniaGroupBoxTemperatureBackground.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.IxriniaGroupBoxTemperatureBackground.ForeColor = System.Drawing.Color.Gray
+        Me.IxriniaGroupBoxTemperatureBackground.GroupImage = Nothing
+        Me.IxriniaGroupBoxTemperatureBackground.GroupTitle = "Background Color"
+        Me.IxriniaGroupBoxTemperatureBackground.Location = New System.Drawing.Point(169, 0)
+        Me.IxriniaGroupBoxTemperatureBackground.Name = "IxriniaGroupBoxTemperatureBackground"
+        Me.IxriniaGroupBoxTemperatureBackground.OpacityControl = 100
+        Me.IxriniaGroupBoxTemperatureBackground.Padding = New System.Windows.Forms.Padding(20)
+        Me.IxriniaGroupBoxTemperatureBackground.PaintGroupBox = False
+        Me.IxriniaGroupBoxTemperatureBackground.RoundCorners = 10
+        Me.IxriniaGroupBoxTemperatureBackground.ShadowColor = System.Drawing.Color.DarkGray
+        Me.IxriniaGroupBoxTemperatureBackground.ShadowControl = False
+        Me.IxriniaGroupBoxTemperatureBackground.ShadowThickness = 3
+        Me.IxriniaGroupBoxTemperatureBackground.Size = New System.Drawing.Size(193, 110)
+        Me.IxriniaGroupBoxTemperatureBackground.TabIndex = 12
         '
         'CheckBoxTemperatureApplyToAllGraph
         '
@@ -1672,39 +1672,39 @@ Partial Class GraphSettings
         Me.TemperatureBGGradientDirection.Size = New System.Drawing.Size(101, 21)
         Me.TemperatureBGGradientDirection.TabIndex = 2
         '
-        'IxriniaGroupBox7
+        'IxriniaGroupBoxTemperatureYAxis
         '
-        Me.IxriniaGroupBox7.BackgroundColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox7.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox7.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical
-        Me.IxriniaGroupBox7.BorderColor = System.Drawing.Color.Gray
-        Me.IxriniaGroupBox7.BorderThickness = 1.0!
-        Me.IxriniaGroupBox7.Controls.Add(Me.LabelTemperatureYaxisScaleType)
-        Me.IxriniaGroupBox7.Controls.Add(Me.RadioButtonTemperatureYAxisLog10)
-        Me.IxriniaGroupBox7.Controls.Add(Me.CheckboxTemperatureYAxisGridLine)
-        Me.IxriniaGroupBox7.Controls.Add(Me.RadioButtonTemperatureYAxisLinear)
-        Me.IxriniaGroupBox7.Controls.Add(Me.TemperatureYAxisTitle)
-        Me.IxriniaGroupBox7.Controls.Add(Me.LabelTemperatureYAxisTitle)
-        Me.IxriniaGroupBox7.Controls.Add(Me.TemperatureYAxisMinScale)
-        Me.IxriniaGroupBox7.Controls.Add(Me.TemperatureYAxisSpan)
-        Me.IxriniaGroupBox7.Controls.Add(Me.LabelTemperatureYaxisMinScale)
-        Me.IxriniaGroupBox7.Controls.Add(Me.LabelTemperatureYAxisSpan)
-        Me.IxriniaGroupBox7.CustomGroupBoxColor = System.Drawing.Color.White
-        Me.IxriniaGroupBox7.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.IxriniaGroupBox7.ForeColor = System.Drawing.Color.Gray
-        Me.IxriniaGroupBox7.GroupImage = Nothing
-        Me.IxriniaGroupBox7.GroupTitle = "Y-Axis"
-        Me.IxriniaGroupBox7.Location = New System.Drawing.Point(0, 0)
-        Me.IxriniaGroupBox7.Name = "IxriniaGroupBox7"
-        Me.IxriniaGroupBox7.OpacityControl = 100
-        Me.IxriniaGroupBox7.Padding = New System.Windows.Forms.Padding(20)
-        Me.IxriniaGroupBox7.PaintGroupBox = False
-        Me.IxriniaGroupBox7.RoundCorners = 10
-        Me.IxriniaGroupBox7.ShadowColor = System.Drawing.Color.DarkGray
-        Me.IxriniaGroupBox7.ShadowControl = False
-        Me.IxriniaGroupBox7.ShadowThickness = 3
-        Me.IxriniaGroupBox7.Size = New System.Drawing.Size(165, 110)
-        Me.IxriniaGroupBox7.TabIndex = 11
+        Me.IxriniaGroupBoxTemperatureYAxis.BackgroundColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxTemperatureYAxis.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxTemperatureYAxis.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical
+        Me.IxriniaGroupBoxTemperatureYAxis.BorderColor = System.Drawing.Color.Gray
+        Me.IxriniaGroupBoxTemperatureYAxis.BorderThickness = 1.0!
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.LabelTemperatureYaxisScaleType)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.RadioButtonTemperatureYAxisLog10)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.CheckboxTemperatureYAxisGridLine)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.RadioButtonTemperatureYAxisLinear)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.TemperatureYAxisTitle)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.LabelTemperatureYAxisTitle)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.TemperatureYAxisMinScale)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.TemperatureYAxisSpan)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.LabelTemperatureYaxisMinScale)
+        Me.IxriniaGroupBoxTemperatureYAxis.Controls.Add(Me.LabelTemperatureYAxisSpan)
+        Me.IxriniaGroupBoxTemperatureYAxis.CustomGroupBoxColor = System.Drawing.Color.White
+        Me.IxriniaGroupBoxTemperatureYAxis.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.IxriniaGroupBoxTemperatureYAxis.ForeColor = System.Drawing.Color.Gray
+        Me.IxriniaGroupBoxTemperatureYAxis.GroupImage = Nothing
+        Me.IxriniaGroupBoxTemperatureYAxis.GroupTitle = "Y-Axis"
+        Me.IxriniaGroupBoxTemperatureYAxis.Location = New System.Drawing.Point(0, 0)
+        Me.IxriniaGroupBoxTemperatureYAxis.Name = "IxriniaGroupBoxTemperatureYAxis"
+        Me.IxriniaGroupBoxTemperatureYAxis.OpacityControl = 100
+        Me.IxriniaGroupBoxTemperatureYAxis.Padding = New System.Windows.Forms.Padding(20)
+        Me.IxriniaGroupBoxTemperatureYAxis.PaintGroupBox = False
+        Me.IxriniaGroupBoxTemperatureYAxis.RoundCorners = 10
+        Me.IxriniaGroupBoxTemperatureYAxis.ShadowColor = System.Drawing.Color.DarkGray
+        Me.IxriniaGroupBoxTemperatureYAxis.ShadowControl = False
+        Me.IxriniaGroupBoxTemperatureYAxis.ShadowThickness = 3
+        Me.IxriniaGroupBoxTemperatureYAxis.Size = New System.Drawing.Size(165, 110)
+        Me.IxriniaGroupBoxTemperatureYAxis.TabIndex = 11
         '
         'LabelTemperatureYaxisScaleType
         '
@@ -1818,7 +1818,7 @@ Partial Class GraphSettings
         '
         Me.PressureTab.BackColor = System.Drawing.Color.SteelBlue
         Me.PressureTab.Controls.Add(Me.PressureBGGradientType)
-        Me.PressureTab.Controls.Add(Me.IxriniaGroupBox2)
+        Me.PressureTab.Controls.Add(Me.IxriniaGroupBoxLevelBackground)
         Me.PressureTab.Dock = System.Windows.Forms.DockStyle.Fill
         Me.PressureTab.ImageIndex = -1
         Me.PressureTab.Location = New System.Drawing.Point(4, 30)
@@ -1969,38 +1969,38 @@ Partial Class GraphSettings
         Me.LabelLevelYAxisSpan.TabIndex = 39
         Me.LabelLevelYAxisSpan.Text = "Span"
         '
-        'IxriniaGroupBox2
+        'IxriniaGroupBoxLevelBackground
         '
-        Me.IxriniaGroupBox2.BackgroundColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox2.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
-        Me.IxriniaGroupBox2.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical_Center
-        Me.IxriniaGroupBox2.BorderColor = System.Drawing.Color.Gray
-        Me.IxriniaGroupBox2.BorderThickness = 1.0!
-        Me.IxriniaGroupBox2.Controls.Add(Me.CheckBoxLevelApplyToAllGraph)
-        Me.IxriniaGroupBox2.Controls.Add(Me.LabelLevelBGEndColor)
-        Me.IxriniaGroupBox2.Controls.Add(Me.PressureBGGradientEndcolor)
-        Me.IxriniaGroupBox2.Controls.Add(Me.LabelLevelBGStartColor)
-        Me.IxriniaGroupBox2.Controls.Add(Me.PressureBGGradientStartColor)
-        Me.IxriniaGroupBox2.Controls.Add(Me.PressureBGSolidColor)
-        Me.IxriniaGroupBox2.Controls.Add(Me.RadioButtonLevelBGGradient)
-        Me.IxriniaGroupBox2.Controls.Add(Me.RadioButtonLevelBGSolid)
-        Me.IxriniaGroupBox2.Controls.Add(Me.PressureBGGradientDirection)
-        Me.IxriniaGroupBox2.CustomGroupBoxColor = System.Drawing.Color.White
-        Me.IxriniaGroupBox2.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.IxriniaGroupBox2.ForeColor = System.Drawing.Color.Gray
-        Me.IxriniaGroupBox2.GroupImage = Nothing
-        Me.IxriniaGroupBox2.GroupTitle = "Background Color"
-        Me.IxriniaGroupBox2.Location = New System.Drawing.Point(169, 0)
-        Me.IxriniaGroupBox2.Name = "IxriniaGroupBox2"
-        Me.IxriniaGroupBox2.OpacityControl = 100
-        Me.IxriniaGroupBox2.Padding = New System.Windows.Forms.Padding(20)
-        Me.IxriniaGroupBox2.PaintGroupBox = False
-        Me.IxriniaGroupBox2.RoundCorners = 10
-        Me.IxriniaGroupBox2.ShadowColor = System.Drawing.Color.DarkGray
-        Me.IxriniaGroupBox2.ShadowControl = False
-        Me.IxriniaGroupBox2.ShadowThickness = 3
-        Me.IxriniaGroupBox2.Size = New System.Drawing.Size(193, 110)
-        Me.IxriniaGroupBox2.TabIndex = 10
+        Me.IxriniaGroupBoxLevelBackground.BackgroundColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxLevelBackground.BackgroundGradientColor = System.Drawing.Color.LightSkyBlue
+        Me.IxriniaGroupBoxLevelBackground.BackgroundGradientMode = Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox.GroupBoxGradientMode.Vertical_Center
+        Me.IxriniaGroupBoxLevelBackground.BorderColor = System.Drawing.Color.Gray
+        Me.IxriniaGroupBoxLevelBackground.BorderThickness = 1.0!
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.CheckBoxLevelApplyToAllGraph)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.LabelLevelBGEndColor)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.PressureBGGradientEndcolor)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.LabelLevelBGStartColor)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.PressureBGGradientStartColor)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.PressureBGSolidColor)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.RadioButtonLevelBGGradient)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.RadioButtonLevelBGSolid)
+        Me.IxriniaGroupBoxLevelBackground.Controls.Add(Me.PressureBGGradientDirection)
+        Me.IxriniaGroupBoxLevelBackground.CustomGroupBoxColor = System.Drawing.Color.White
+        Me.IxriniaGroupBoxLevelBackground.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.IxriniaGroupBoxLevelBackground.ForeColor = System.Drawing.Color.Gray
+        Me.IxriniaGroupBoxLevelBackground.GroupImage = Nothing
+        Me.IxriniaGroupBoxLevelBackground.GroupTitle = "Background Color"
+        Me.IxriniaGroupBoxLevelBackground.Location = New System.Drawing.Point(169, 0)
+        Me.IxriniaGroupBoxLevelBackground.Name = "IxriniaGroupBoxLevelBackground"
+        Me.IxriniaGroupBoxLevelBackground.OpacityControl = 100
+        Me.IxriniaGroupBoxLevelBackground.Padding = New System.Windows.Forms.Padding(20)
+        Me.IxriniaGroupBoxLevelBackground.PaintGroupBox = False
+        Me.IxriniaGroupBoxLevelBackground.RoundCorners = 10
+        Me.IxriniaGroupBoxLevelBackground.ShadowColor = System.Drawing.Color.DarkGray
+        Me.IxriniaGroupBoxLevelBackground.ShadowControl = False
+        Me.IxriniaGroupBoxLevelBackground.ShadowThickness = 3
+        Me.IxriniaGroupBoxLevelBackground.Size = New System.Drawing.Size(193, 110)
+        Me.IxriniaGroupBoxLevelBackground.TabIndex = 10
         '
         'CheckBoxLevelApplyToAllGraph
         '
@@ -2253,15 +2253,15 @@ Partial Class GraphSettings
         Me.IxriniaGroupBoxYAxis.ResumeLayout(False)
         Me.IxriniaGroupBoxYAxis.PerformLayout()
         Me.TemperatureTab.ResumeLayout(False)
-        Me.IxriniaGroupBox5.ResumeLayout(False)
-        Me.IxriniaGroupBox5.PerformLayout()
-        Me.IxriniaGroupBox7.ResumeLayout(False)
-        Me.IxriniaGroupBox7.PerformLayout()
+        Me.IxriniaGroupBoxTemperatureBackground.ResumeLayout(False)
+        Me.IxriniaGroupBoxTemperatureBackground.PerformLayout()
+        Me.IxriniaGroupBoxTemperatureYAxis.ResumeLayout(False)
+        Me.IxriniaGroupBoxTemperatureYAxis.PerformLayout()
         Me.PressureTab.ResumeLayout(False)
         Me.PressureBGGradientType.ResumeLayout(False)
         Me.PressureBGGradientType.PerformLayout()
-        Me.IxriniaGroupBox2.ResumeLayout(False)
-        Me.IxriniaGroupBox2.PerformLayout()
+        Me.IxriniaGroupBoxLevelBackground.ResumeLayout(False)
+        Me.IxriniaGroupBoxLevelBackground.PerformLayout()
         Me.MindteckTabControl1.ResumeLayout(False)
         Me.IxriniaGroupBoxGraphSettings.ResumeLayout(False)
         Me.IxriniaGroupBoxGraphSettings.PerformLayout()

@@ -35,7 +35,7 @@ Partial Class GraphSettings
     Friend WithEvents ColorTansducer13 As ColorComboTestApp.ColorComboBox
     Friend WithEvents LabelMarkerStyle As System.Windows.Forms.Label
     Friend WithEvents LabelLineStyle As System.Windows.Forms.Label
-    Friend WithEvents IxriniaGroupBox7 As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
+    Friend WithEvents IxriniaGroupBoxTemperatureYAxis As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
     Friend WithEvents LabelTemperatureYaxisScaleType As System.Windows.Forms.Label
     Friend WithEvents RadioButtonTemperatureYAxisLog10 As System.Windows.Forms.RadioButton
     Friend WithEvents CheckboxTemperatureYAxisGridLine As System.Windows.Forms.CheckBox

@@ -707,7 +707,7 @@ Partial Public Class TestSetupWizard
         'called from menu "view"-->"testlist"
 
         ComboBoxTestCode.Enabled = True
-        Label1.Enabled = True
+        LabelTestCode.Enabled = True
         Try
             If Not bEnableAll Then
                 ButtonBrowseCopyTest.Enabled = False
@@ -726,14 +726,14 @@ Partial Public Class TestSetupWizard
                 End If
 
                 ButtonNext.Enabled = False
-                Label2.Enabled = False
-                Label13.Enabled = False
+                LabelCopyTestFrom.Enabled = False
+                LabelTestName.Enabled = False
                 LabelTransducer.Enabled = False
 
-                GroupBox2.Enabled = False
-                GroupBox3.Enabled = False
-                GroupBox4.Enabled = False
-                GroupBox5.Enabled = False
+                GroupBoxSchedule.Enabled = False
+                GroupBoxScanParameters.Enabled = False
+                GroupBoxApplyTo.Enabled = False
+                GroupBoxMeasure.Enabled = False
                 TextBoxCopyFilePath.Enabled = False
                 TextBoxTestName.Enabled = False
 
@@ -745,14 +745,14 @@ Partial Public Class TestSetupWizard
                 ButtonEndActiveTest.Enabled = False
                 ButtonNext.Enabled = True
                 ComboBoxTransducer.Enabled = True
-                Label2.Enabled = True
-                Label13.Enabled = True
+                LabelCopyTestFrom.Enabled = True
+                LabelTestName.Enabled = True
                 LabelTransducer.Enabled = True
 
-                GroupBox2.Enabled = True
-                GroupBox3.Enabled = True
-                GroupBox4.Enabled = True
-                GroupBox5.Enabled = True
+                GroupBoxSchedule.Enabled = True
+                GroupBoxScanParameters.Enabled = True
+                GroupBoxApplyTo.Enabled = True
+                GroupBoxMeasure.Enabled = True
                 TextBoxCopyFilePath.Enabled = True
                 TextBoxTestName.Enabled = True
             End If

@@ -59,8 +59,8 @@ Partial Class TestSetupWizard
         Me.ButtonEndActiveTest = New System.Windows.Forms.Button()
         Me.ButtonAddTest = New System.Windows.Forms.Button()
         Me.ComboBoxTestCode = New System.Windows.Forms.ComboBox()
-        Me.GroupBox3 = New PSIGroupBox()
-        Me.Label5 = New System.Windows.Forms.Label()
+        Me.GroupBoxScanParameters = New PSIGroupBox()
+        Me.LabelScanType = New System.Windows.Forms.Label()
         Me.LabelDelta = New System.Windows.Forms.Label()
         Me.MaskedTextBoxPeriod = New System.Windows.Forms.MaskedTextBox()
         Me.TextBoxDelta = New System.Windows.Forms.TextBox()
@@ -73,7 +73,7 @@ Partial Class TestSetupWizard
         Me.RadioButtonTemperature = New System.Windows.Forms.RadioButton()
         Me.TextBoxDefaultScan = New System.Windows.Forms.TextBox()
         Me.RadioButtonLevel = New System.Windows.Forms.RadioButton()
-        Me.GroupBox4 = New PSIGroupBox()
+        Me.GroupBoxApplyTo = New PSIGroupBox()
         Me.PanelName = New PSIPanel()
         Me.CheckBoxAllTransducer = New System.Windows.Forms.CheckBox()
         Me.PanelMainScroll = New PSIPanel()
@@ -112,17 +112,17 @@ Partial Class TestSetupWizard
         Me.CheckBoxTransducer1 = New System.Windows.Forms.CheckBox()
         Me.ButtonAdvanceSettings = New System.Windows.Forms.Button()
         Me.ButtonNext = New System.Windows.Forms.Button()
-        Me.GroupBox2 = New PSIGroupBox()
+        Me.GroupBoxSchedule = New PSIGroupBox()
         Me.PanelHideEndTime = New PSIPanel()
         Me.PanelHideEndDate = New PSIPanel()
         Me.DateTimePickEndTime = New System.Windows.Forms.DateTimePicker()
         Me.DateTimePickEndDate = New System.Windows.Forms.DateTimePicker()
         Me.DateTimePickStartTime = New System.Windows.Forms.DateTimePicker()
         Me.DateTimePickStartDate = New System.Windows.Forms.DateTimePicker()
-        Me.Label15 = New System.Windows.Forms.Label()
-        Me.Label14 = New System.Windows.Forms.Label()
+        Me.LabelStartTime = New System.Windows.Forms.Label()
+        Me.LabelEndTime = New System.Windows.Forms.Label()
         Me.ButtonCancel = New System.Windows.Forms.Button()
-        Me.GroupBox5 = New PSIGroupBox()
+        Me.GroupBoxMeasure = New PSIGroupBox()
         Me.PanelMeasure = New PSIPanel()
         Me.CheckBoxAllMeasure = New System.Windows.Forms.CheckBox()
         Me.PanelMainMeasure = New PSIPanel()
@@ -136,9 +136,9 @@ Partial Class TestSetupWizard
         Me.CheckBoxConductivity = New System.Windows.Forms.CheckBox()
         Me.PanelLevel = New PSIPanel()
         Me.CheckBoxlevel = New System.Windows.Forms.CheckBox()
-        Me.Label13 = New System.Windows.Forms.Label()
-        Me.Label1 = New System.Windows.Forms.Label()
-        Me.Label2 = New System.Windows.Forms.Label()
+        Me.LabelTestName = New System.Windows.Forms.Label()
+        Me.LabelTestCode = New System.Windows.Forms.Label()
+        Me.LabelCopyTestFrom = New System.Windows.Forms.Label()
         Me.ButtonBrowseCopyTest = New System.Windows.Forms.Button()
         Me.TextBoxTestName = New System.Windows.Forms.TextBox()
         Me.TextBoxCopyFilePath = New System.Windows.Forms.TextBox()
@@ -177,8 +177,8 @@ Partial Class TestSetupWizard
         Me.GroupMemory.SuspendLayout()
         Me.PanelTestWizard.SuspendLayout()
         Me.IxriniaGroupBoxSettings.SuspendLayout()
-        Me.GroupBox3.SuspendLayout()
-        Me.GroupBox4.SuspendLayout()
+        Me.GroupBoxScanParameters.SuspendLayout()
+        Me.GroupBoxApplyTo.SuspendLayout()
         Me.PanelName.SuspendLayout()
         Me.PanelMainScroll.SuspendLayout()
         Me.PanelMain.SuspendLayout()
@@ -198,8 +198,8 @@ Partial Class TestSetupWizard
         Me.PanelTrans2.SuspendLayout()
         Me.PanelTrans3.SuspendLayout()
         Me.PanelTrans1.SuspendLayout()
-        Me.GroupBox2.SuspendLayout()
-        Me.GroupBox5.SuspendLayout()
+        Me.GroupBoxSchedule.SuspendLayout()
+        Me.GroupBoxMeasure.SuspendLayout()
         Me.PanelMeasure.SuspendLayout()
         Me.PanelMainMeasure.SuspendLayout()
         Me.PanelExternalSupplyVolt.SuspendLayout()
@@ -745,16 +745,16 @@ Partial Class TestSetupWizard
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.ButtonEndActiveTest)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.ButtonAddTest)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.ComboBoxTestCode)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBox3)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBox4)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBoxScanParameters)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBoxApplyTo)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.ButtonAdvanceSettings)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.ButtonNext)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBox2)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBoxSchedule)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.ButtonCancel)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBox5)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.Label13)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.Label1)
-        Me.IxriniaGroupBoxSettings.Controls.Add(Me.Label2)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.GroupBoxMeasure)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.LabelTestName)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.LabelTestCode)
+        Me.IxriniaGroupBoxSettings.Controls.Add(Me.LabelCopyTestFrom)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.ButtonBrowseCopyTest)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.TextBoxTestName)
         Me.IxriniaGroupBoxSettings.Controls.Add(Me.TextBoxCopyFilePath)
@@ -827,38 +827,38 @@ Partial Class TestSetupWizard
         Me.ComboBoxTestCode.Size = New System.Drawing.Size(108, 21)
         Me.ComboBoxTestCode.TabIndex = 30
         '
-        'GroupBox3
+        'GroupBoxScanParameters
         '
-        Me.GroupBox3.Controls.Add(Me.Label5)
-        Me.GroupBox3.Controls.Add(Me.LabelDelta)
-        Me.GroupBox3.Controls.Add(Me.MaskedTextBoxPeriod)
-        Me.GroupBox3.Controls.Add(Me.TextBoxDelta)
-        Me.GroupBox3.Controls.Add(Me.LabelAverageCount)
-        Me.GroupBox3.Controls.Add(Me.LabelPeriodScan)
-        Me.GroupBox3.Controls.Add(Me.LabelDefaultScan)
-        Me.GroupBox3.Controls.Add(Me.TextBoxAverageCount)
-        Me.GroupBox3.Controls.Add(Me.ComboBoxScanType)
-        Me.GroupBox3.Controls.Add(Me.LabelEvent)
-        Me.GroupBox3.Controls.Add(Me.RadioButtonTemperature)
-        Me.GroupBox3.Controls.Add(Me.TextBoxDefaultScan)
-        Me.GroupBox3.Controls.Add(Me.RadioButtonLevel)
-        Me.GroupBox3.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox3.ForeColor = System.Drawing.Color.Black
-        Me.GroupBox3.Location = New System.Drawing.Point(194, 194)
-        Me.GroupBox3.Name = "GroupBox3"
-        Me.GroupBox3.Size = New System.Drawing.Size(249, 161)
-        Me.GroupBox3.TabIndex = 27
-        Me.GroupBox3.TabStop = False
-        Me.GroupBox3.Text = "Scan Parameters"
+        Me.GroupBoxScanParameters.Controls.Add(Me.LabelScanType)
+        Me.GroupBoxScanParameters.Controls.Add(Me.LabelDelta)
+        Me.GroupBoxScanParameters.Controls.Add(Me.MaskedTextBoxPeriod)
+        Me.GroupBoxScanParameters.Controls.Add(Me.TextBoxDelta)
+        Me.GroupBoxScanParameters.Controls.Add(Me.LabelAverageCount)
+        Me.GroupBoxScanParameters.Controls.Add(Me.LabelPeriodScan)
+        Me.GroupBoxScanParameters.Controls.Add(Me.LabelDefaultScan)
+        Me.GroupBoxScanParameters.Controls.Add(Me.TextBoxAverageCount)
+        Me.GroupBoxScanParameters.Controls.Add(Me.ComboBoxScanType)
+        Me.GroupBoxScanParameters.Controls.Add(Me.LabelEvent)
+        Me.GroupBoxScanParameters.Controls.Add(Me.RadioButtonTemperature)
+        Me.GroupBoxScanParameters.Controls.Add(Me.TextBoxDefaultScan)
+        Me.GroupBoxScanParameters.Controls.Add(Me.RadioButtonLevel)
+        Me.GroupBoxScanParameters.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBoxScanParameters.ForeColor = System.Drawing.Color.Black
+        Me.GroupBoxScanParameters.Location = New System.Drawing.Point(194, 194)
+        Me.GroupBoxScanParameters.Name = "GroupBoxScanParameters"
+        Me.GroupBoxScanParameters.Size = New System.Drawing.Size(249, 161)
+        Me.GroupBoxScanParameters.TabIndex = 27
+        Me.GroupBoxScanParameters.TabStop = False
+        Me.GroupBoxScanParameters.Text = "Scan Parameters"
         '
-        'Label5
+        'LabelScanType
         '
-        Me.Label5.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.Location = New System.Drawing.Point(7, 19)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(67, 16)
-        Me.Label5.TabIndex = 4
-        Me.Label5.Text = "Scan Type"
+        Me.LabelScanType.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelScanType.Location = New System.Drawing.Point(7, 19)
+        Me.LabelScanType.Name = "LabelScanType"
+        Me.LabelScanType.Size = New System.Drawing.Size(67, 16)
+        Me.LabelScanType.TabIndex = 4
+        Me.LabelScanType.Text = "Scan Type"
         '
         'LabelDelta
         '
@@ -991,18 +991,18 @@ Partial Class TestSetupWizard
         Me.RadioButtonLevel.Text = "Level"
         Me.RadioButtonLevel.UseVisualStyleBackColor = True
         '
-        'GroupBox4
+        'GroupBoxApplyTo
         '
-        Me.GroupBox4.Controls.Add(Me.PanelName)
-        Me.GroupBox4.Controls.Add(Me.PanelMainScroll)
-        Me.GroupBox4.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox4.ForeColor = System.Drawing.Color.Black
-        Me.GroupBox4.Location = New System.Drawing.Point(11, 268)
-        Me.GroupBox4.Name = "GroupBox4"
-        Me.GroupBox4.Size = New System.Drawing.Size(172, 120)
-        Me.GroupBox4.TabIndex = 28
-        Me.GroupBox4.TabStop = False
-        Me.GroupBox4.Text = "Apply to"
+        Me.GroupBoxApplyTo.Controls.Add(Me.PanelName)
+        Me.GroupBoxApplyTo.Controls.Add(Me.PanelMainScroll)
+        Me.GroupBoxApplyTo.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBoxApplyTo.ForeColor = System.Drawing.Color.Black
+        Me.GroupBoxApplyTo.Location = New System.Drawing.Point(11, 268)
+        Me.GroupBoxApplyTo.Name = "GroupBoxApplyTo"
+        Me.GroupBoxApplyTo.Size = New System.Drawing.Size(172, 120)
+        Me.GroupBoxApplyTo.TabIndex = 28
+        Me.GroupBoxApplyTo.TabStop = False
+        Me.GroupBoxApplyTo.Text = "Apply to"
         '
         'PanelName
         '
@@ -1450,24 +1450,24 @@ Partial Class TestSetupWizard
         Me.ButtonNext.Text = "Next >>"
         Me.ButtonNext.UseVisualStyleBackColor = True
         '
-        'GroupBox2
+        'GroupBoxSchedule
         '
-        Me.GroupBox2.Controls.Add(Me.PanelHideEndTime)
-        Me.GroupBox2.Controls.Add(Me.PanelHideEndDate)
-        Me.GroupBox2.Controls.Add(Me.DateTimePickEndTime)
-        Me.GroupBox2.Controls.Add(Me.DateTimePickEndDate)
-        Me.GroupBox2.Controls.Add(Me.DateTimePickStartTime)
-        Me.GroupBox2.Controls.Add(Me.DateTimePickStartDate)
-        Me.GroupBox2.Controls.Add(Me.Label15)
-        Me.GroupBox2.Controls.Add(Me.Label14)
-        Me.GroupBox2.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox2.ForeColor = System.Drawing.Color.Black
-        Me.GroupBox2.Location = New System.Drawing.Point(194, 122)
-        Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(249, 65)
-        Me.GroupBox2.TabIndex = 12
-        Me.GroupBox2.TabStop = False
-        Me.GroupBox2.Text = "Schedule"
+        Me.GroupBoxSchedule.Controls.Add(Me.PanelHideEndTime)
+        Me.GroupBoxSchedule.Controls.Add(Me.PanelHideEndDate)
+        Me.GroupBoxSchedule.Controls.Add(Me.DateTimePickEndTime)
+        Me.GroupBoxSchedule.Controls.Add(Me.DateTimePickEndDate)
+        Me.GroupBoxSchedule.Controls.Add(Me.DateTimePickStartTime)
+        Me.GroupBoxSchedule.Controls.Add(Me.DateTimePickStartDate)
+        Me.GroupBoxSchedule.Controls.Add(Me.LabelStartTime)
+        Me.GroupBoxSchedule.Controls.Add(Me.LabelEndTime)
+        Me.GroupBoxSchedule.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBoxSchedule.ForeColor = System.Drawing.Color.Black
+        Me.GroupBoxSchedule.Location = New System.Drawing.Point(194, 122)
+        Me.GroupBoxSchedule.Name = "GroupBoxSchedule"
+        Me.GroupBoxSchedule.Size = New System.Drawing.Size(249, 65)
+        Me.GroupBoxSchedule.TabIndex = 12
+        Me.GroupBoxSchedule.TabStop = False
+        Me.GroupBoxSchedule.Text = "Schedule"
         '
         'PanelHideEndTime
         '
@@ -1527,23 +1527,23 @@ Partial Class TestSetupWizard
         Me.DateTimePickStartDate.Size = New System.Drawing.Size(81, 21)
         Me.DateTimePickStartDate.TabIndex = 31
         '
-        'Label15
+        'LabelStartTime
         '
-        Me.Label15.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label15.Location = New System.Drawing.Point(7, 19)
-        Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(67, 14)
-        Me.Label15.TabIndex = 0
-        Me.Label15.Text = "Start Time"
+        Me.LabelStartTime.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelStartTime.Location = New System.Drawing.Point(7, 19)
+        Me.LabelStartTime.Name = "LabelStartTime"
+        Me.LabelStartTime.Size = New System.Drawing.Size(67, 14)
+        Me.LabelStartTime.TabIndex = 0
+        Me.LabelStartTime.Text = "Start Time"
         '
-        'Label14
+        'LabelEndTime
         '
-        Me.Label14.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label14.Location = New System.Drawing.Point(7, 41)
-        Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(67, 13)
-        Me.Label14.TabIndex = 3
-        Me.Label14.Text = "End Time"
+        Me.LabelEndTime.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelEndTime.Location = New System.Drawing.Point(7, 41)
+        Me.LabelEndTime.Name = "LabelEndTime"
+        Me.LabelEndTime.Size = New System.Drawing.Size(67, 13)
+        Me.LabelEndTime.TabIndex = 3
+        Me.LabelEndTime.Text = "End Time"
         '
         'ButtonCancel
         '
@@ -1557,20 +1557,20 @@ Partial Class TestSetupWizard
         Me.ButtonCancel.UseVisualStyleBackColor = True
         Me.ButtonCancel.Visible = False
         '
-        'GroupBox5
+        'GroupBoxMeasure
         '
-        Me.GroupBox5.BackColor = System.Drawing.Color.Transparent
-        Me.GroupBox5.Controls.Add(Me.PanelMeasure)
-        Me.GroupBox5.Controls.Add(Me.PanelMainMeasure)
-        Me.GroupBox5.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.GroupBox5.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.GroupBox5.ForeColor = System.Drawing.Color.Black
-        Me.GroupBox5.Location = New System.Drawing.Point(11, 122)
-        Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(172, 143)
-        Me.GroupBox5.TabIndex = 29
-        Me.GroupBox5.TabStop = False
-        Me.GroupBox5.Text = "Measure "
+        Me.GroupBoxMeasure.BackColor = System.Drawing.Color.Transparent
+        Me.GroupBoxMeasure.Controls.Add(Me.PanelMeasure)
+        Me.GroupBoxMeasure.Controls.Add(Me.PanelMainMeasure)
+        Me.GroupBoxMeasure.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.GroupBoxMeasure.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GroupBoxMeasure.ForeColor = System.Drawing.Color.Black
+        Me.GroupBoxMeasure.Location = New System.Drawing.Point(11, 122)
+        Me.GroupBoxMeasure.Name = "GroupBoxMeasure"
+        Me.GroupBoxMeasure.Size = New System.Drawing.Size(172, 143)
+        Me.GroupBoxMeasure.TabIndex = 29
+        Me.GroupBoxMeasure.TabStop = False
+        Me.GroupBoxMeasure.Text = "Measure "
         '
         'PanelMeasure
         '
@@ -1736,35 +1736,35 @@ Partial Class TestSetupWizard
         Me.CheckBoxlevel.Text = "Level"
         Me.CheckBoxlevel.UseVisualStyleBackColor = True
         '
-        'Label13
+        'LabelTestName
         '
-        Me.Label13.AutoSize = True
-        Me.Label13.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label13.Location = New System.Drawing.Point(277, 46)
-        Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(57, 13)
-        Me.Label13.TabIndex = 0
-        Me.Label13.Text = "Test Name"
+        Me.LabelTestName.AutoSize = True
+        Me.LabelTestName.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelTestName.Location = New System.Drawing.Point(277, 46)
+        Me.LabelTestName.Name = "LabelTestName"
+        Me.LabelTestName.Size = New System.Drawing.Size(57, 13)
+        Me.LabelTestName.TabIndex = 0
+        Me.LabelTestName.Text = "Test Name"
         '
-        'Label1
+        'LabelTestCode
         '
-        Me.Label1.AutoSize = True
-        Me.Label1.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.Location = New System.Drawing.Point(16, 46)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(53, 13)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Test Code"
+        Me.LabelTestCode.AutoSize = True
+        Me.LabelTestCode.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelTestCode.Location = New System.Drawing.Point(16, 46)
+        Me.LabelTestCode.Name = "LabelTestCode"
+        Me.LabelTestCode.Size = New System.Drawing.Size(53, 13)
+        Me.LabelTestCode.TabIndex = 0
+        Me.LabelTestCode.Text = "Test Code"
         '
-        'Label2
+        'LabelCopyTestFrom
         '
-        Me.Label2.AutoSize = True
-        Me.Label2.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.Location = New System.Drawing.Point(16, 98)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(78, 13)
-        Me.Label2.TabIndex = 3
-        Me.Label2.Text = "Copy Test From"
+        Me.LabelCopyTestFrom.AutoSize = True
+        Me.LabelCopyTestFrom.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelCopyTestFrom.Location = New System.Drawing.Point(16, 98)
+        Me.LabelCopyTestFrom.Name = "LabelCopyTestFrom"
+        Me.LabelCopyTestFrom.Size = New System.Drawing.Size(78, 13)
+        Me.LabelCopyTestFrom.TabIndex = 3
+        Me.LabelCopyTestFrom.Text = "Copy Test From"
         '
         'ButtonBrowseCopyTest
         '
@@ -2114,9 +2114,9 @@ Partial Class TestSetupWizard
         Me.PanelTestWizard.ResumeLayout(False)
         Me.IxriniaGroupBoxSettings.ResumeLayout(False)
         Me.IxriniaGroupBoxSettings.PerformLayout()
-        Me.GroupBox3.ResumeLayout(False)
-        Me.GroupBox3.PerformLayout()
-        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBoxScanParameters.ResumeLayout(False)
+        Me.GroupBoxScanParameters.PerformLayout()
+        Me.GroupBoxApplyTo.ResumeLayout(False)
         Me.PanelName.ResumeLayout(False)
         Me.PanelMainScroll.ResumeLayout(False)
         Me.PanelMain.ResumeLayout(False)
@@ -2152,8 +2152,8 @@ Partial Class TestSetupWizard
         Me.PanelTrans3.PerformLayout()
         Me.PanelTrans1.ResumeLayout(False)
         Me.PanelTrans1.PerformLayout()
-        Me.GroupBox2.ResumeLayout(False)
-        Me.GroupBox5.ResumeLayout(False)
+        Me.GroupBoxSchedule.ResumeLayout(False)
+        Me.GroupBoxMeasure.ResumeLayout(False)
         Me.PanelMeasure.ResumeLayout(False)
         Me.PanelMainMeasure.ResumeLayout(False)
         Me.PanelExternalSupplyVolt.ResumeLayout(False)

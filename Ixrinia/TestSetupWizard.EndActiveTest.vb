@@ -81,11 +81,11 @@ Partial Public Class TestSetupWizard
             Me.Text = LangDef.LoadString("TestConfigurationTxt")
             ButtonAdvanceSettings.Text = LangDef.LoadString("AdvanceSettingsTxt")
             ButtonNext.Text = LangDef.LoadString("NextTxt")
-            GroupBox2.Text = LangDef.LoadString("ScheduleTxt")
-            Label15.Text = LangDef.LoadString("StartTimeTxt")
-            Label14.Text = LangDef.LoadString("EndTimeTxt")
+            GroupBoxSchedule.Text = LangDef.LoadString("ScheduleTxt")
+            LabelStartTime.Text = LangDef.LoadString("StartTimeTxt")
+            LabelEndTime.Text = LangDef.LoadString("EndTimeTxt")
             ButtonCancel.Text = LangDef.LoadString("BackTxt")
-            GroupBox5.Text = LangDef.LoadString("MeasureTxt")
+            GroupBoxMeasure.Text = LangDef.LoadString("MeasureTxt")
             CheckBoxAllMeasure.Text = LangDef.LoadString("MeasureTxt")
             CheckBoxTemperature.Text = LangDef.LoadString("TemperatureTxt")
             CheckBoxConductivity.Text = LangDef.LoadString("ConductivityTxt")
@@ -93,9 +93,9 @@ Partial Public Class TestSetupWizard
 
             CheckBoxBatteryVolt.Text = LangDef.LoadString("BatteryVoltTxt")
 
-            Label13.Text = LangDef.LoadString("TestNameTxt")
-            Label1.Text = LangDef.LoadString("TestCodeTxt")
-            Label2.Text = LangDef.LoadString("CopyTestFromTxt")
+            LabelTestName.Text = LangDef.LoadString("TestNameTxt")
+            LabelTestCode.Text = LangDef.LoadString("TestCodeTxt")
+            LabelCopyTestFrom.Text = LangDef.LoadString("CopyTestFromTxt")
             ButtonBrowseCopyTest.Text = LangDef.LoadString("...Txt")
             GroupBoxCondictivityAlarm.Text = LangDef.LoadString("ConductivityTxt")
             lblConductivityHighAlarm.Text = LangDef.LoadString("HighAlarmTxt")
@@ -105,8 +105,8 @@ Partial Public Class TestSetupWizard
             lblConductivityLowAlarm.Text = LangDef.LoadString("LowAlarmTxt")
             GroupBoxLevelAlarm.Text = LangDef.LoadString("LevelTxt")
             lblLevelHighAlarm.Text = LangDef.LoadString("HighAlarmTxt")
-            GroupBox3.Text = LangDef.LoadString("ScanParametersTxt")
-            Label5.Text = LangDef.LoadString("ScanTypeTxt")
+            GroupBoxScanParameters.Text = LangDef.LoadString("ScanParametersTxt")
+            LabelScanType.Text = LangDef.LoadString("ScanTypeTxt")
             LabelDelta.Text = LangDef.LoadString("DeltaTxt")
             LabelAverageCount.Text = LangDef.LoadString("AverageCountTxt")
 
@@ -119,7 +119,7 @@ Partial Public Class TestSetupWizard
             LabelEvent.Text = LangDef.LoadString("EventTxt")
             RadioButtonTemperature.Text = LangDef.LoadString("TemperatureTxt")
             RadioButtonLevel.Text = LangDef.LoadString("LevelTxt")
-            GroupBox4.Text = LangDef.LoadString("ApplytoTxt")
+            GroupBoxApplyTo.Text = LangDef.LoadString("ApplytoTxt")
             CheckBoxAllTransducer.Text = LangDef.LoadString("NameSLTxt")
 
         Catch Exp As Exception

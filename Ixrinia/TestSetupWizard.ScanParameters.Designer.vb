@@ -10,8 +10,8 @@ Partial Class TestSetupWizard
     Friend WithEvents IxriniaGroupBoxSettings As Ixrinia_CustomGroupBox.Controls.IxriniaGroupBox
     Friend WithEvents ComboBoxTestCode As System.Windows.Forms.ComboBox
   
-    Friend WithEvents GroupBox3 As PSIGroupBox
-    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents GroupBoxScanParameters As PSIGroupBox
+    Friend WithEvents LabelScanType As System.Windows.Forms.Label
     Friend WithEvents LabelDelta As System.Windows.Forms.Label
     Friend WithEvents MaskedTextBoxPeriod As System.Windows.Forms.MaskedTextBox
     Friend WithEvents TextBoxDelta As System.Windows.Forms.TextBox
@@ -25,7 +25,7 @@ Partial Class TestSetupWizard
     Friend WithEvents TextBoxDefaultScan As System.Windows.Forms.TextBox
     Friend WithEvents RadioButtonLevel As System.Windows.Forms.RadioButton
  
-    Friend WithEvents GroupBox4 As PSIGroupBox
+    Friend WithEvents GroupBoxApplyTo As PSIGroupBox
     Friend WithEvents PanelName As PSIPanel
     Friend WithEvents CheckBoxAllTransducer As System.Windows.Forms.CheckBox
     Friend WithEvents PanelMainScroll As PSIPanel

@@ -4,17 +4,17 @@ Partial Class TestSetupWizard
     Friend WithEvents CheckBoxTransducer1 As System.Windows.Forms.CheckBox
     Friend WithEvents ButtonAdvanceSettings As System.Windows.Forms.Button
     Friend WithEvents ButtonNext As System.Windows.Forms.Button
-    Friend WithEvents GroupBox2 As Ixrinia.PSIGroupBox
+    Friend WithEvents GroupBoxSchedule As Ixrinia.PSIGroupBox
     Friend WithEvents PanelHideEndTime As Ixrinia.PSIPanel
     Friend WithEvents PanelHideEndDate As Ixrinia.PSIPanel
     Friend WithEvents DateTimePickEndTime As System.Windows.Forms.DateTimePicker
     Friend WithEvents DateTimePickEndDate As System.Windows.Forms.DateTimePicker
     Friend WithEvents DateTimePickStartTime As System.Windows.Forms.DateTimePicker
     Friend WithEvents DateTimePickStartDate As System.Windows.Forms.DateTimePicker
-    Friend WithEvents Label15 As System.Windows.Forms.Label
-    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents LabelStartTime As System.Windows.Forms.Label
+    Friend WithEvents LabelEndTime As System.Windows.Forms.Label
     Friend WithEvents ButtonCancel As System.Windows.Forms.Button
-    Friend WithEvents GroupBox5 As Ixrinia.PSIGroupBox
+    Friend WithEvents GroupBoxMeasure As Ixrinia.PSIGroupBox
     Friend WithEvents PanelMeasure As Ixrinia.PSIPanel
     Friend WithEvents CheckBoxAllMeasure As System.Windows.Forms.CheckBox
     Friend WithEvents PanelMainMeasure As Ixrinia.PSIPanel
@@ -24,9 +24,9 @@ Partial Class TestSetupWizard
     Friend WithEvents CheckBoxConductivity As System.Windows.Forms.CheckBox
     Friend WithEvents PanelLevel As Ixrinia.PSIPanel
     Friend WithEvents CheckBoxlevel As System.Windows.Forms.CheckBox
-    Friend WithEvents Label13 As System.Windows.Forms.Label
-    Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents LabelTestName As System.Windows.Forms.Label
+    Friend WithEvents LabelTestCode As System.Windows.Forms.Label
+    Friend WithEvents LabelCopyTestFrom As System.Windows.Forms.Label
     Friend WithEvents ButtonBrowseCopyTest As System.Windows.Forms.Button
     Friend WithEvents TextBoxTestName As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxCopyFilePath As System.Windows.Forms.TextBox
