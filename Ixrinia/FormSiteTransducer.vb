@@ -36,54 +36,54 @@ Public Class FormSiteTransducer
         Dim bColorChange As Boolean = True
         Try
             Using xmlSiteReader As New Xml.XmlTextReader(strFileName)
-            ' Stops the reader from fetching external resources that the file refers to.
-            xmlSiteReader.XmlResolver = Nothing
-            While xmlSiteReader.Read()
-                Dim strSerialNo As String = xmlSiteReader.GetAttribute("SerialNo")
-                Dim strSiteName As String = ""
-                Dim strSiteLocation As String = ""
-                ' GetAttribute gives Nothing on nodes without the attribute, and VB treats Nothing
-                ' as equal to "", so those nodes are skipped.
-                If strSerialNo <> "" Then
-                    ' The subtree reader stays inside this element. Closing it at the end moves
-                    ' the outer reader past the element.
-                    Dim xmlTransducerReader As Xml.XmlReader = xmlSiteReader.ReadSubtree()
-                    While xmlTransducerReader.Read
-                        If xmlTransducerReader.NodeType = Xml.XmlNodeType.Element And xmlTransducerReader.Name = "Site" Then
-                            strSiteLocation = xmlTransducerReader.ReadElementString
-                            If strSiteLocation = m_strSiteName Then
-                            Else
-                                ' A Site that does not match clears everything, including a Name
-                                ' already read, so the row is not added.
-                                strSiteLocation = ""
-                                strSiteName = ""
-                                strSerialNo = ""
-                                Exit While
+                ' Stops the reader from fetching external resources that the file refers to.
+                xmlSiteReader.XmlResolver = Nothing
+                While xmlSiteReader.Read()
+                    Dim strSerialNo As String = xmlSiteReader.GetAttribute("SerialNo")
+                    Dim strSiteName As String = ""
+                    Dim strSiteLocation As String = ""
+                    ' GetAttribute gives Nothing on nodes without the attribute, and VB treats Nothing
+                    ' as equal to "", so those nodes are skipped.
+                    If strSerialNo <> "" Then
+                        ' The subtree reader stays inside this element. Closing it at the end moves
+                        ' the outer reader past the element.
+                        Dim xmlTransducerReader As Xml.XmlReader = xmlSiteReader.ReadSubtree()
+                        While xmlTransducerReader.Read
+                            If xmlTransducerReader.NodeType = Xml.XmlNodeType.Element And xmlTransducerReader.Name = "Site" Then
+                                strSiteLocation = xmlTransducerReader.ReadElementString
+                                If strSiteLocation = m_strSiteName Then
+                                Else
+                                    ' A Site that does not match clears everything, including a Name
+                                    ' already read, so the row is not added.
+                                    strSiteLocation = ""
+                                    strSiteName = ""
+                                    strSerialNo = ""
+                                    Exit While
+                                End If
+                            ElseIf xmlTransducerReader.NodeType = Xml.XmlNodeType.Element And xmlTransducerReader.Name = "Name" Then
+                                strSiteName = xmlTransducerReader.ReadElementString
                             End If
-                        ElseIf xmlTransducerReader.NodeType = Xml.XmlNodeType.Element And xmlTransducerReader.Name = "Name" Then
-                            strSiteName = xmlTransducerReader.ReadElementString
-                        End If
-                    End While
-                    ' A transducer with no Site element is never listed. A missing Name still
-                    ' gives a row with an empty name.
-                    If strSiteLocation <> "" AndAlso strSerialNo <> "" Then
-                        DataGridViewTransducers.Rows.Add()
-                        DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).Cells(ColumnHeader.SerialNo).Value = strSerialNo
-                        DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).Cells(ColumnHeader.Name).Value = strSiteName
+                        End While
+                        ' A transducer with no Site element is never listed. A missing Name still
+                        ' gives a row with an empty name.
+                        If strSiteLocation <> "" AndAlso strSerialNo <> "" Then
+                            DataGridViewTransducers.Rows.Add()
+                            DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).Cells(ColumnHeader.SerialNo).Value = strSerialNo
+                            DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).Cells(ColumnHeader.Name).Value = strSiteName
 
-                        ' Rows alternate colours, starting with light blue on the first row.
-                        If bColorChange Then
-                            DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).DefaultCellStyle.BackColor = Color.FromArgb(225, 244, 250)
-                            bColorChange = False
-                        Else
-                            DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).DefaultCellStyle.BackColor = Color.White
-                            bColorChange = True
+                            ' Rows alternate colours, starting with light blue on the first row.
+                            If bColorChange Then
+                                DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).DefaultCellStyle.BackColor = Color.FromArgb(225, 244, 250)
+                                bColorChange = False
+                            Else
+                                DataGridViewTransducers.Rows(DataGridViewTransducers.Rows.Count - 1).DefaultCellStyle.BackColor = Color.White
+                                bColorChange = True
+                            End If
                         End If
+                        xmlTransducerReader.Close()
                     End If
-                    xmlTransducerReader.Close()
-                End If
-            End While
-            xmlSiteReader.Close()
+                End While
+                xmlSiteReader.Close()
             End Using
         Catch ex As Exception
             Trace.WriteLine("Exception " & ex.StackTrace & ex.Message)
