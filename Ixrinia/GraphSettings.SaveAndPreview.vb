@@ -123,8 +123,8 @@ Partial Public Class GraphSettings
             FormMain.Graph.Xaxis.Title = XAxisTitle.Text
 
             ' The date and time text is joined and parsed with the picker formats set on load.
-            ' ToOADate counts days, with the time
-            ' of day as a fraction: noon adds 0.5 to the day's whole number.
+            ' ToOADate counts days, with the time of day as a fraction: noon adds 0.5 to the day's
+            ' whole number.
             FormMain.Graph.Xaxis.MinScale = _
                         DateTime.ParseExact(DateTimePickMinScaleDate.Text + " " + DateTimePickMinScaleTime.Text, _
                             DateTimePickMinScaleDate.CustomFormat + " " + DateTimePickMinScaleTime.CustomFormat, _
