@@ -1397,13 +1397,7 @@ Public Class GraphPlot
 
         If FormMain.nNoOfConductivitySupportTrans = 1 Then
             Try
-                Dim nCondIndex As Integer = 0
-                For k As Integer = 0 To FormMain.Common.TransducerList.Count - 1
-                    If FormMain.Common.TransducerList(k).SupportConductivity Then
-                        nCondIndex = k
-                        Exit For
-                    End If
-                Next
+                Dim nCondIndex As Integer = Math.Max(0, FormMain.Common.TransducerList.FindIndex(Function(t) t.SupportConductivity))
                 pChannelNO = FormMain.Common.TransducerList(nCondIndex).GraphChannel
                 Dim pUnit As Integer = FormMain.Common.TransducerList(nCondIndex).Conductivity.Unit
 
