@@ -469,8 +469,8 @@ Partial Public Class FormMain
             If retStr.Contains("BARO") Then
                 retStr = Convert.ToDouble("16").ToString("##0.###")
             Else
-                ' Parsing uses the invariant culture and formatting the current culture. With a "." decimal separator,
-                ' "010.500" becomes "10.5" and "000.000" becomes "0".
+                ' Parsing uses the invariant culture and formatting the current culture. With a "."
+                ' decimal separator, "010.500" becomes "10.5" and "000.000" becomes "0".
                 retStr = Convert.ToDouble(retStr, CultureInfo.InvariantCulture).ToString("##0.###")
             End If
         Catch ex As Exception
