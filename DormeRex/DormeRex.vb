@@ -549,6 +549,9 @@ Partial Public Class DormeRex
         Catch ex As Exception
             RaiseEvent ReceivedDataFromDevice(CurTransAddr, "DiscoverException: ", ex.ToString())
         End Try
+        ' A search that ends without an answer at its last rate, or on a timeout or an error, hands
+        ' the port back to BackgroundWorkerRx too.
+        bBroadcastCmd = False
         bAutoDiscovering = False
         Return XducerList
     End Function
@@ -1692,6 +1695,12 @@ Partial Public Class DormeRex
                 End While
             Else
                 bFWUpgradeSuccess = False
+                ' A port that did not open leaves BackgroundWorkerFW nothing to read: the upgrade
+                ' ends here and the port goes back to CurPort at CurBaudRate 7E1.
+                If Not bPortSuccess Then
+                    bFWUpgrading = False
+                    InitializePort(CurPort, CurBaudRate, Parity.Even, 7, StopBits.One)
+                End If
             End If
             bResult = bFWUpgradeSuccess
         Catch ex As Exception

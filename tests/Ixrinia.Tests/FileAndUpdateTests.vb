@@ -275,12 +275,11 @@ Public Class EmergencyUpgradeTests
         Try
             Using prog As New RunningProgram()
                 Assert.True(prog.WaitUntilOnUI(Function() prog.Form.Formload AndAlso Not prog.Form.FirstAutoDiscoverTimer.Enabled AndAlso Not prog.Form.IsAutoDiscoverInProgress, 60))
-                ' As when the user starts it minutes later: the boot loader's "^" prompts fill more
-                ' than the firmware loop's 11-byte receive buffer. (Not when a prompt came just
-                ' after one of the discovery's broadcasts: taken for an answer, it lets the
-                ' receive loop read the prompts as they come, and none wait.)
+                ' The discovery found no answer at its last rate and still hands the port back to
+                ' the receive loop, which reads the boot loader's "^" prompts (one each 2 s) as
+                ' they come: none wait.
                 Dim port As IO.Ports.SerialPort = CType(GetType(DormeRex.DormeRex).GetField("m_SerialPort", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(prog.Form.DormeRex1), IO.Ports.SerialPort)
-                prog.WaitUntilOnUI(Function() port.BytesToRead > 11, 60)
+                Assert.False(prog.WaitUntilOnUI(Function() port.BytesToRead > 2, 7))
                 Dim frm As Ixrinia.FormFwSwUpgrade = prog.OnUI(Function()
                                                                     prog.Form.SystemToolStripMenuItem.PerformClick()
                                                                     Return Ixrinia.My.MyProject.Forms.FormFwSwUpgrade

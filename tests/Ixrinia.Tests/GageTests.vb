@@ -122,4 +122,15 @@ Public Class GageTests
         Assert.False(Line.Rex.UpgradeXducerFirmware(a, bad))
     End Sub
 
+    ''' <summary>An emergency upgrade on a port that does not open fails, and the gage on the line still answers.</summary>
+    <Fact>
+    Public Sub UpgradeXducerFirmware_OnAPortThatDoesNotOpen_FailsAndLeavesTheLineWorking()
+        Dim strFile As String = Path.GetTempFileName()
+        File.WriteAllLines(strFile, {":00000001FF"})
+        Assert.False(Line.Rex.UpgradeXducerFirmware("", strFile, True, Line.Port & "-none"))
+        Dim info As String = ""
+        Line.Rex.GetInfoFromXducer(Line.Addresses(0), info)
+        Assert.StartsWith(Line.Addresses(0), info)
+    End Sub
+
 End Class
