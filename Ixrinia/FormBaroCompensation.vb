@@ -381,9 +381,9 @@ Public Class FormBaroCompensation
 
                     ' If splitline is not having header row
                     If strSplitLine(0) <> "ID" Then
-                        ' Rows with an empty date cell are skipped. CDbl on column 5 throws for
-                        ' non-numeric text, which aborts the baro read.
-                        If Not String.IsNullOrEmpty(strSplitLine(3)) Then
+                        ' Rows with an empty date or level cell are skipped. CDbl on column 5 throws
+                        ' for non-numeric text, which aborts the baro read.
+                        If Not String.IsNullOrEmpty(strSplitLine(3)) AndAlso Not String.IsNullOrEmpty(strSplitLine(5)) Then
                             Dim splitline() As String = strSplitLine(3).Split("'")
                             Dim newRow As DataRow = baroData.NewRow()
                             Dim timeCulumn As DataColumn = baroData.Columns("AQTIME")
@@ -507,9 +507,9 @@ Public Class FormBaroCompensation
                     ' If splitline is not having header row
                     If strSplitLine(0) <> "ID" Then
 
-                        ' Or evaluates both sides. A row is compensated if it has either a date or
-                        ' a level; rows with both empty are copied unchanged below.
-                        If Not String.IsNullOrEmpty(strSplitLine(3)) Or Not String.IsNullOrEmpty(strSplitLine(5)) Then
+                        ' A row is compensated if it has both a date and a level, in the column
+                        ' the header named; other rows are copied unchanged below.
+                        If Not String.IsNullOrEmpty(strSplitLine(3)) AndAlso Not String.IsNullOrEmpty(strSplitLine(levelDataNumber)) Then
                             ' When the date cell holds an apostrophe, the part after the first one
                             ' is used, so "'11/22/2008" gives "11/22/2008". The time in column 4
                             ' is added to the date.
@@ -520,9 +520,9 @@ Public Class FormBaroCompensation
                                 levelDataObject.AqTime = CType(strSplitLine(3) & " " & strSplitLine(4), Date)
                             End If
                             ' levelDataNumber stays -1 until the ID header row has been read, so a
-                            ' data row before the header fails here and ends the run. The level is
-                            ' read from the column the header named, but the compensated value is
-                            ' always written back into column 5.
+                            ' data row with a date before the header fails above and ends the run.
+                            ' The level is read from, and its compensated value written back into,
+                            ' the column the header named.
                             levelDataObject.RawValue = Convert.ToDouble(strSplitLine(levelDataNumber))
                             ' strUnit holds the heading of the level column, e.g. "Level(ftH2O)".
                             ' The reading is brought to psi so it matches the baro values, which
@@ -602,7 +602,7 @@ Public Class FormBaroCompensation
                             ' using ByRef after prepairing value storing ro string variable rather than writing into file in same call
                             ' implementing this code to store data to Level Value generic list rather than writing into file  
                             Dim compensetedLineData As String = String.Empty
-                            If PrepareCompensetedFileDataOneLineAtATime(strSplitLine, levelDataObject, message, compensetedLineData) Then
+                            If PrepareCompensetedFileDataOneLineAtATime(strSplitLine, levelDataObject, message, compensetedLineData, levelDataNumber) Then
                                 levelData.Add(compensetedLineData)
                                 ' Each compensated row is written as soon as it is built, and the
                                 ' list is then cleared. The next write call therefore sends only
@@ -613,7 +613,7 @@ Public Class FormBaroCompensation
                             End If
 
                         Else
-                            ' Data rows with neither date nor level are copied unchanged, in their
+                            ' Data rows without a date or a level are copied unchanged, in their
                             ' place.
                             levelData.Add(strLine)
                             WriteCompensetedDataToFile()
@@ -753,7 +753,8 @@ Public Class FormBaroCompensation
     ''' </summary>
     ''' <param name="splitLine">Seperated Level Data</param>
     ''' <param name="levelData">Level Data object</param>
-    Private Function PrepareCompensetedFileDataOneLineAtATime(ByVal splitLine() As String, ByVal levelData As LevelData, ByVal message As String, ByRef compensetedFileLine As String) As Boolean
+    ''' <param name="levelColumn">The level column the header named</param>
+    Private Function PrepareCompensetedFileDataOneLineAtATime(ByVal splitLine() As String, ByVal levelData As LevelData, ByVal message As String, ByRef compensetedFileLine As String, ByVal levelColumn As Integer) As Boolean
         Dim result As Boolean = True
         compensetedFileLine = String.Empty
 
@@ -763,16 +764,16 @@ Public Class FormBaroCompensation
             Try
 
                 ' putting Compensted value in the Compenset data file 
-                splitLine(5) = levelData.CompensatedValue.ToString("##0.######")
+                splitLine(levelColumn) = levelData.CompensatedValue.ToString("##0.######")
 
                 'generating Splited line to store in Oulput
                 Dim cellNumber As Integer
-                ' Empty cells are skipped rather than written as blank fields, so a row with blank
-                ' fields comes out with fewer columns than its header. Each kept cell is followed
-                ' by a comma. The message, which may be empty, is added last under the Remark
+                ' Blank cells stay in their place, so each value keeps its heading; only an empty
+                ' last cell (the row's closing comma) is left out. Each written cell is followed by
+                ' a comma. The message, which may be empty, is added last under the Remark
                 ' heading, so every row ends with a comma.
                 For cellNumber = 0 To splitLine.Length() - 1
-                    If splitLine(cellNumber).Length > 0 Then
+                    If splitLine(cellNumber).Length > 0 OrElse cellNumber < splitLine.Length() - 1 Then
                         compensetedFileLine += splitLine(cellNumber) & ","
                     End If
 

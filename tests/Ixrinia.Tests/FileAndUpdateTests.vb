@@ -81,13 +81,14 @@ Public Class FileAndUpdateTests
     End Function
 
     ''' <summary>
-    ''' Baro 14.60 psi at 10:00 and 14.72 psi at 11:00: the 10:30 reading is compensated with 14.66
-    ''' psi, each in cmH2O (70.3265 per psi); the heading names the unit.
+    ''' Baro 14.60 psi at 10:00 and 14.72 psi at 11:00 (a baro row without a level between them is
+    ''' left out): the 10:30 reading is compensated with 14.66 psi, each in cmH2O (70.3265 per psi);
+    ''' the heading names the unit.
     ''' </summary>
     <Fact>
     Public Sub BaroCompensation_LevelAndBaroFile_GiveTheCompensatedFileBesideTheInput()
         Dim strLevel As String = LevelFile("well.csv", "2026/12/14,10:00:00,20", "2026/12/14,10:30:00,20.1", "2026/12/14,11:00:00,20.2")
-        Dim strBaro As String = Write("baro.csv", "ID,Scan No,Serial No,Date,Time,Level(PSI),Temp(C)", "Baro,1,1,2026/12/14,10:00:00,14.6,9", "Baro,2,1,2026/12/14,11:00:00,14.72,9")
+        Dim strBaro As String = Write("baro.csv", "ID,Scan No,Serial No,Date,Time,Level(PSI),Temp(C)", "Baro,1,1,2026/12/14,10:00:00,14.6,9", "Baro,9,1,2026/12/14,10:40:00,,9", "Baro,2,1,2026/12/14,11:00:00,14.72,9")
         Assert.Equal("Output file completed", Compensate(strLevel, strBaro, "cmH2O"))
         Assert.Equal({5.4 * 70.3265, 5.44 * 70.3265, 5.48 * 70.3265}, Compensated(strLevel), New DoubleComparer())
         Assert.Contains("ID,Scan No,Serial No,Date,Time,Level(cmH2O),Temp(C),Remark,", File.ReadAllLines(strLevel.Replace(".csv", "_Compensated.csv")))
@@ -110,6 +111,18 @@ Public Class FileAndUpdateTests
 
         Dim strNoHeader As String = Write("noheader.csv", "Well1,1,0240100,2026/12/14,10:00:00,20,12.5")
         Assert.Equal("Unable to create output file, please check log file for more details", Compensate(strNoHeader, "14.7", "psi"))
+    End Sub
+
+    ''' <summary>
+    ''' The level in the seventh column, a blank serial number and a row without a level: each value
+    ''' stays under its heading and the row without a level is copied as it is.
+    ''' </summary>
+    <Fact>
+    Public Sub BaroCompensation_KeepsEachValueUnderItsHeading()
+        Dim astrLines() As String = {"ID,Scan No,Serial No,Date,Time,Temp(C),Level(PSI)", "Well1,1,,2026/12/14,10:00:00,12.5,20", "Well1,2,0240100,2026/12/14,10:30:00,12.5,"}
+        Dim strLevel As String = Write("columns.csv", astrLines)
+        Assert.Equal("Output file completed", Compensate(strLevel, "14.5", "psi"))
+        Assert.Equal({astrLines(0) & ",Remark,", "Well1,1,,2026/12/14,10:00:00,12.5,5.5,,", astrLines(2)}, File.ReadAllLines(strLevel.Replace(".csv", "_Compensated.csv")))
     End Sub
 
     ''' <summary>Opens the System screen from the Tools menu.</summary>
