@@ -13,7 +13,7 @@ Public Class DownloadSWUpdate
             Me.FWFileNames = FWFileNames
             Reset()
 
-            If FormMain.m_stcUpdateInfo.strSWVersion > Application.ProductVersion Then
+            If FormMain.IsNewerSoftwareVersion(FormMain.m_stcUpdateInfo.strSWVersion) Then
                 Dim strSWFilePath As String = Application.StartupPath & "\Update\Software Update\" & strSWFileName
                 If File.Exists(strSWFilePath) = False Then
                     CheckBoxUpdateSoftware.Text = "Download Software Update Version " & FormMain.m_stcUpdateInfo.strSWVersion
@@ -24,6 +24,8 @@ Public Class DownloadSWUpdate
                     LabelNoSWUpdate.Text = LangDef.LoadString("NoSWUpdateTxt")
                     CheckBoxUpdateSoftware.Checked = False
                 End If
+            Else
+                CheckBoxUpdateSoftware.Checked = False
             End If
             Me.DataGridViewFirmwareUpdate.Rows.Clear()
 
@@ -142,6 +144,7 @@ Public Class DownloadSWUpdate
                     Next
                 Catch ex As Exception
                     FormMain.LogExceptionInfo(ex)
+                    rc = Status.Err
                 End Try
             Catch ex As Exception
                 FormMain.LogExceptionInfo(ex)

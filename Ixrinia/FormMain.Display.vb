@@ -263,7 +263,7 @@ Partial Public Class FormMain
     ''' True when strVersion (e.g. "2.10.0") is later than this program's ProductVersion (without
     ''' its "+" build part). The parts compare as numbers, so 10.0 is later than 9.0.
     ''' </summary>
-    Private Function IsNewerSoftwareVersion(ByVal strVersion As String) As Boolean
+    Friend Function IsNewerSoftwareVersion(ByVal strVersion As String) As Boolean
         Dim objVersion As Version = Nothing
         Dim objCurrent As Version = Nothing
         Return Version.TryParse(strVersion, objVersion) AndAlso Version.TryParse(Application.ProductVersion.Split("+"c)(0), objCurrent) _

@@ -232,17 +232,33 @@ Public Class FileAndUpdateTests
         Assert.Equal("Software Update Version 10.0.1", p.OnUI(Function() If(p.Form.NotifyIconSwUpdate.Visible, p.Form.NotifyIconSwUpdate.BalloonTipText, "no icon")))
         Assert.True(p.OnUI(Function() p.Form.NotifyIconSwUpdate.Icon IsNot Nothing), "the notify icon has no image, so the tray shows nothing to click")
 
-        p.OnUI(Function() p.Form.BeginInvoke(New Action(Sub() GetType(NotifyIcon).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.Form.NotifyIconSwUpdate, {EventArgs.Empty}))) IsNot Nothing)
         Dim dlg As Ixrinia.DownloadSWUpdate = Nothing
-        Assert.True(p.WaitUntilOnUI(Function()
-                                        dlg = Application.OpenForms.OfType(Of Ixrinia.DownloadSWUpdate)().FirstOrDefault(Function(f) f.Visible)
-                                        Return dlg IsNot Nothing
-                                    End Function, 10))
+        Dim OpenDialog As Action = Sub()
+                                       p.OnUI(Function() p.Form.BeginInvoke(New Action(Sub() GetType(NotifyIcon).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(p.Form.NotifyIconSwUpdate, {EventArgs.Empty}))) IsNot Nothing)
+                                       Assert.True(p.WaitUntilOnUI(Function()
+                                                                       dlg = Application.OpenForms.OfType(Of Ixrinia.DownloadSWUpdate)().FirstOrDefault(Function(f) f.Visible)
+                                                                       Return dlg IsNot Nothing
+                                                                   End Function, 10))
+                                   End Sub
+        OpenDialog()
         Assert.Equal({"Download Software Update Version 10.0.1", strFWName}, p.OnUI(Function() {dlg.CheckBoxUpdateSoftware.Text, CStr(dlg.DataGridViewFirmwareUpdate.Rows(0).Cells(1).Value)}))
         Assert.False(p.OnUI(Function()
                                 dlg.Close()
                                 Return p.Form.NotifyIconSwUpdate.Visible
                             End Function))
+
+        ' Only the firmware file is new: the software box is hidden and not ticked, so Download
+        ' leaves the older installer on the server.
+        Dim strOld As String = Path.Combine(Dir, "fwonly")
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(strOld, "Software Update")).FullName, "TruWare_0.9.msi"), "older")
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(strOld, "Firmware Update")).FullName, strFWName), ":00000001FF")
+        CheckForUpdate(strOld)
+        OpenDialog()
+        Assert.Equal({False, False}, p.OnUI(Function() {dlg.CheckBoxUpdateSoftware.Visible, dlg.CheckBoxUpdateSoftware.Checked}))
+        p.OnUI(Function()
+                   dlg.Close()
+                   Return True
+               End Function)
     End Sub
 
     ''' <summary>An empty server path, and a folder with nothing newer, report that no update is available.</summary>
