@@ -559,10 +559,10 @@ Partial Public Class FormMain
                 Case Ixrinia.Common.LevelUnit.mmH2O
                     convertedValue = value / 703.265
                 Case Ixrinia.Common.LevelUnit.UserUnit
-                    ' User units use transducer 0's scaling as value / Slope - Offset. With Slope
-                    ' 2, Offset 1 and value 9, the result is 3.5. A zero Slope yields infinity or
+                    ' User units use transducer 0's scaling as (value - Offset) / Slope. With Slope
+                    ' 2, Offset 1 and value 9, the result is 4. A zero Slope yields infinity or
                     ' NaN, since Double division does not throw.
-                    convertedValue = value / Common.TransducerList.Item(0).UserUnit.Slope - Common.TransducerList.Item(0).UserUnit.Offset
+                    convertedValue = (value - Common.TransducerList.Item(0).UserUnit.Offset) / Common.TransducerList.Item(0).UserUnit.Slope
             End Select
 
         Catch ex As System.Exception
