@@ -376,7 +376,7 @@ Partial Public Class TestSetupWizard
             If ConnectedTransducer > 0 Then
                 For nCount = 0 To ConnectedTransducer - 1
                     If CheckBoxList(nCount).Checked = True Then
-                        LabelTransducerName.Text = LabelTransducerName.Text & FormMain.Common.TransducerList(m_nTransducerIndex).TransducerName & ","
+                        LabelTransducerName.Text = LabelTransducerName.Text & CheckBoxList(nCount).Text & ","
                     End If
                 Next
                 ' Trim removes commas at both ends, for example "Name : A,B," becomes "Name :

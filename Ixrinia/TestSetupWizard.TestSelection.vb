@@ -329,10 +329,11 @@ Partial Public Class TestSetupWizard
                                 c(0) = "_"c
                                 c(1) = ":"c
                                 astrPeriodFields = strPeriod.Split(c)
-                                ' The third field must parse as Int16. An empty or partial field
-                                ' throws, and the catch shows the message box. This runs on every
-                                ' text change.
-                                Dim nSeconds As Short = Convert.ToInt16(astrPeriodFields(2))
+                                ' This runs on every text change. A third field that is not a
+                                ' number yet, such as an empty one while the user types, gives no
+                                ' warning.
+                                Dim nSeconds As Short
+                                If Not Short.TryParse(astrPeriodFields(2), nSeconds) Then Exit Sub
                                 ' Example: "00:00:10" sets the warning, "00:00:20" clears the
                                 ' status bar, and "00:01:05" leaves the status bar as it was.
                                 If astrPeriodFields(0) = "00" AndAlso astrPeriodFields(1) = "00" AndAlso nSeconds < 15 Then

@@ -182,6 +182,9 @@ Public Class TestJobTests
         ' Gage 0's clock an hour off the PC's.
         Run(Sub() Main.SendNormalCommandToSetData(Main.Common.TransducerList(0).TransducerAddress, CommandSet.DateTime, "", Now.AddHours(1).ToString("yyyy/MM/dd_HH:mm:ss", Globalization.CultureInfo.InvariantCulture)))
         Dim wizard As Ixrinia.TestSetupWizard = OpenWizard()
+        ' The minutes left empty while the period is typed: no error box.
+        Dim ar As IAsyncResult = P.OnUI(Function() Main.BeginInvoke(New Action(Sub() wizard.MaskedTextBoxPeriod.Text = "00_00:  :01.00")))
+        Assert.True(ar.AsyncWaitHandle.WaitOne(10000), "the period box showed an error")
         Run(Sub()
                 wizard.TextBoxTestName.Text = "Well A"
                 wizard.MaskedTextBoxPeriod.Text = "00_00:00:01.00"
